@@ -1,0 +1,52 @@
+Partial Class FormHome
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ThemeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents WordWrapToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As ToolStripSeparator
+    Friend WithEvents ToolStripButton20 As ToolStripButton
+    Friend WithEvents ToolStripSeparator16 As ToolStripSeparator
+    Friend WithEvents ToolStripButton17 As ToolStripButton
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents ToolStrip7 As ToolStrip
+    Friend WithEvents ButtonCreateActionPage As ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents ButtonDuplicateActionPage As ToolStripButton
+    Friend WithEvents ToolStripSeparator15 As ToolStripSeparator
+    Friend WithEvents ButtonRemoveDataView As ToolStripButton
+    Friend WithEvents ToolStrip8 As ToolStrip
+    Friend WithEvents ToolStripButton12 As ToolStripButton
+    Friend WithEvents ToolStripSeparator17 As ToolStripSeparator
+    Friend WithEvents BtnManageDB As ToolStripButton
+    Friend WithEvents ViewHelperToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ActActionPageInlineEditPanel As Panel
+    Friend WithEvents ToolStripButton18 As ToolStripButton
+    Friend WithEvents BtnWebForward As Button
+    Friend WithEvents BtnPrevBack As Button
+    Friend WithEvents ToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents ToolStripButton19 As ToolStripButton
+    Friend WithEvents ToolStripButton21 As ToolStripButton
+    Friend WithEvents ToolStrip6 As ToolStrip
+    Friend WithEvents TabPage6 As TabPage
+    Friend WithEvents SplitContainer7 As SplitContainer
+    Friend WithEvents TreeViewProjectDirectory As TreeView
+    Friend WithEvents ListViewDirectoryExplorer As ListView
+    Friend WithEvents ImageList3 As ImageList
+    Friend WithEvents ToolStrip9 As ToolStrip
+    Friend WithEvents ToolStripButton24 As ToolStripButton
+    Friend WithEvents ToolStripSeparator19 As ToolStripSeparator
+    Friend WithEvents ToolStripButton25 As ToolStripButton
+    Friend WithEvents ToolStripButton15 As ToolStripButton
+    Friend WithEvents ToolStripButton22 As ToolStripButton
+    Friend WithEvents ToolStripDashboard As ToolStrip
+    Friend WithEvents LabelDashboardStatus As ToolStripLabel
+    Friend WithEvents BtnAddDashboard As ToolStripButton
+    Friend WithEvents BtnRemoveDashboard As ToolStripButton
+    Friend WithEvents ToolStripButtonPreviewBrowser As ToolStripSplitButton
+    Friend WithEvents EdgeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ChromeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FirefoxToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents InternetExplorerToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CheckBoxToggleActionFields As CheckBox
+End Class

@@ -1,0 +1,49 @@
+Partial Class FormHome
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RadioButtonTextboxField As RadioButton
+    Friend WithEvents RadioButtonSelectField As RadioButton
+    Friend WithEvents RadioButtonRadioField As RadioButton
+    Friend WithEvents RadioButtonCheckboxField As RadioButton
+    Friend WithEvents RadioButtonTextareaField As RadioButton
+    Friend WithEvents RadioButtonFileField As RadioButton
+    Friend WithEvents SplitContainerPageFieldAndControlProperties As SplitContainer
+    Friend WithEvents ToolStrip3 As ToolStrip
+    Friend WithEvents ToolStripButtonMoveActionFieldUp As ToolStripButton
+    Friend WithEvents ToolStripButtonMoveActionFieldDown As ToolStripButton
+    Friend WithEvents Panel16 As Panel
+    Friend WithEvents Label8 As Label
+    Friend WithEvents SplitContainerPageControlAndActionPages As SplitContainer
+    Friend WithEvents LabelCurrentDBtable As Label
+    Friend WithEvents DataGridViewActionPages As DataGridView
+    Friend WithEvents UpdateDatabaseView As ToolStripMenuItem
+    Friend WithEvents Panel13 As Panel
+    Friend WithEvents LabelCurrentFieldProperties As Label
+    Friend WithEvents SplitContainertableandfields As SplitContainer
+    Friend WithEvents DataGridViewTablesDetail As DataGridView
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents LabelCurrentPageFields As Label
+    Friend WithEvents SplitContainer2 As SplitContainer
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents Label4 As Label
+    Friend WithEvents ActTablePropertyGrid As PropertyGrid
+    Friend WithEvents BackgroundWorkerPublish As System.ComponentModel.BackgroundWorker
+    Friend WithEvents PreviewWebView As WebBrowser
+    Friend WithEvents NewProjectToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpenProjectToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SaveProjectToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SaveProjectAsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents ExitApllicationToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SupportToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SystemTutorialToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents FaceBookToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GitHubToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TwitterToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents DonateToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SplitContainer5 As SplitContainer
+    Friend WithEvents PropertyGridPageProperty As PropertyGrid
+End Class
