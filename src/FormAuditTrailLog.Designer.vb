@@ -879,11 +879,11 @@ Partial Class FormAuditTrailLog
     Friend WithEvents Label1 As Label
     Friend WithEvents Button1 As Button
     Friend WithEvents TabControlLogContentSetup As TabControl
-    Friend WithEvents TabPageLogToTable As TabPage
-    Friend WithEvents TabPageLogToFile As TabPage
+    Friend WithEvents TabPageLogToTable As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageLogToFile As System.Windows.Forms.TabPage
     Friend WithEvents TxtFilePath As TextBox
     Friend WithEvents Label3 As Label
-    Friend WithEvents TabPageLogToEmail As TabPage
+    Friend WithEvents TabPageLogToEmail As System.Windows.Forms.TabPage
     Friend WithEvents Label6 As Label
     Friend WithEvents TxtMailReceiver As TextBox
     Friend WithEvents BtnStartMailConfig As Button

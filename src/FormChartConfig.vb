@@ -28,9 +28,8 @@ Public Class FormChartConfig
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim ca As ChartDataset = New ChartDataset("")
-
+        FormConfigureChart.ActiveDataset = ca
         If FormConfigureChart.ShowDialog() = DialogResult.OK Then
-            FormConfigureChart.ActiveDataset = ca
             ActiveChart.DataSet.Add(ca)
             UpdateBindings()
         End If
@@ -61,9 +60,9 @@ Public Class FormChartConfig
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If DIndex >= 0 Then
+            FormConfigureChart.ActiveDataset = ActiveChart.DataSet(DIndex)
             If FormConfigureChart.ShowDialog() = DialogResult.OK Then
 
-                FormConfigureChart.ActiveDataset = ActiveChart.DataSet(DIndex)
                 UpdateBindings()
             End If
         End If

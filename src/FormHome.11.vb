@@ -232,7 +232,7 @@ Partial Public Class FormHome
 
                         End If
 
-                        Dim modalname As String = "Modal" & tabComponent.Pages.FindAll(Function(p) p.PageType = "Modal").Count
+                        Dim modalname As String = "Modal" & tabComponent.Pages.FindAll(Function(p) p.Parent.DisplayAs = "Modal").Count
                         pagecontent = ReplacePseudoCode(pagecontent, "modalname", modalname)
                         pagecontent = ReplacePseudoCode(pagecontent, "pageid", pageid)
                         pagecontent = ReplacePseudoCode(pagecontent, "compid", CompIndex)
@@ -835,7 +835,7 @@ Partial Public Class FormHome
                 Dim res As String = CodeViews("page_include_view")
                 res = ReplacePseudoCode(res, "wrapperclass", pagecomp.WrapperClass)
                 ' The linked action page is looked up by table name and then by action name.
-                Dim linkedpage As ActionPage = ActiveTables.FirstOrDefault(Function(t) t.Name = pagecomp.PageName).ActionPages.FirstOrDefault(Function(p) p.Name = pagecomp.ActionName)
+                Dim linkedpage As ActionPage = ActiveTables.FirstOrDefault(Function(t) t.Name.ToLower = pagecomp.TableName).ActionPages.FirstOrDefault(Function(p) p.Name.ToLower = pagecomp.PageName)
 
                 Dim path As String = pagecomp.Link
                 If linkedpage.Type.ToLower = "add" Then

@@ -446,7 +446,7 @@ Partial Public Class FormHome
             ' without a phrase stay in the text.
             For Each langMatch As Match In regReplacePseudoHtmlLang.Matches(page)
                 Dim langkey = langMatch.Groups(1).Value
-                Dim phrase = AppLanguagePhrases.FirstOrDefault(Function(f) f.LanguageKey = langkey)
+                Dim phrase = AppLanguagePhrases.FirstOrDefault(Function(f) f.CodeID = langkey)
                 If phrase IsNot Nothing Then
                     Dim translation = ""
                     If ishtml Then

@@ -304,7 +304,7 @@ Partial Public Class FormHome
                         Dim searchCompontentHTML = pageViewCode.Substring(searchComponentStartIndex, searchComponentLength)
                         Dim searchPageContent As String = CodeViews("searchpageajaxtemplate")
                         searchPageContent = ReplacePseudoCode(searchPageContent, "templates", searchCompontentHTML)
-                        If LoginRegistrationConfig.isConfigured And LoginRegistrationConfig.RolePermType <> RolePermissionType.None Then
+                        If LoginRegistrationConfig.isConfigured And LoginRegistrationConfig.RolePermType <> RolePermType.None Then
                             Dim rolePathAccSearch As String = CodeViews("rolepagepathaccess")
                             rolePathAccSearch = ReplacePseudoCode(rolePathAccSearch, "tablename", action.Table.Name)
                             ' Role checks are prepended so they run before any other generated PHP
@@ -346,7 +346,7 @@ Partial Public Class FormHome
                         pageContent = pageContent.Replace("//pagefilterlistgoeshere", "")
                     End If
 
-                    If LoginRegistrationConfig.isConfigured And LoginRegistrationConfig.RolePermType <> RolePermissionType.None Then
+                    If LoginRegistrationConfig.isConfigured And LoginRegistrationConfig.RolePermType <> RolePermType.None Then
                         If action.Type.ToLower = "list" Or action.Type.ToLower = "view" Then
                             Dim rolePathAccess As String = CodeViews("rolepagepathaccess")
                             rolePathAccess = ReplacePseudoCode(rolePathAccess, "tablename", _tb.Name)
@@ -487,7 +487,7 @@ Partial Public Class FormHome
 
             ' Only the first add page per table whose parent path matches "Table/Page" is used.
             ' The comparison ignores case.
-            Dim AddPage = tb.ActionPages.FirstOrDefault(Function(d) d.Type = "add" And d.ParentPage IsNot Nothing AndAlso d.ParentPage.Path.ToLower = vpath.ToLower)
+            Dim AddPage = tb.ActionPages.FirstOrDefault(Function(d) d.Type = "add" And d.AddPageProperty.MasterForm.ToLower = vpath.ToLower)
             If AddPage IsNot Nothing Then
                 Dim xHtml = AddPage.ViewCode
                 ' The extracted text includes the start marker and excludes the end marker. A

@@ -7,9 +7,9 @@ Partial Public Class FormHome
     ''' Snippet collections keyed by placeholder name. Looking up a key that is absent throws an
     ''' ArgumentException instead of returning Nothing.
     ''' </summary>
-    Public CodeViews As Collection,
-        CodeActions As Collection,
-        CodeSys As Collection
+    'Public CodeViews As Collection,
+    '    CodeActions As Collection,
+    '    CodeSys As Collection
 
     ''' <summary>
     ''' Fills MenuHelperCode and AppHeaderCode with menu arrays and menu HTML. AllPageMenuList
@@ -131,7 +131,7 @@ Partial Public Class FormHome
                     AppHeaderCode = ReplacePseudoCode(AppHeaderCode, "usermenubigicon", CodeViews("usermenuicon"), False, False)
                 End If
                 ' The role label is filled only when a role permission type is set.
-                If LoginRegistrationConfig.RolePermType <> ProjectLoginRegistrationConfiguration.PermissionType.NoRole Then
+                If LoginRegistrationConfig.RolePermType <> RolePermType.None Then
                     AppHeaderCode = ReplacePseudoCode(AppHeaderCode, "userrolelabel", CodeViews("userrolelabel"), False, False)
                 End If
                 AppHeaderCode = ReplacePseudoCode(AppHeaderCode, "activeusernamefield", LoginRegistrationConfig.UserNameField, False, False)
@@ -281,7 +281,7 @@ Partial Public Class FormHome
                 ' keyed by the lowercase page name, and one path access check is collected per
                 ' tab. Without roles they are concatenated as they are, and
                 ' RolePageAccessCondition stays empty.
-                If LoginRegistrationConfig.isConfigured And LoginRegistrationConfig.RolePermType <> ProjectLoginRegistrationConfiguration.PermissionType.NoRole Then
+                If LoginRegistrationConfig.isConfigured And LoginRegistrationConfig.RolePermType <> RolePermType.None Then
                     Dim UserRoleCond As String = CodeViews("rolepagecondition")
                     UserRoleCond = ReplacePseudoCode(UserRoleCond, "pagetype", DetailPage.PageName.ToLower, False, False)
                     UserRoleCond = ReplacePseudoCode(UserRoleCond, "btncode", MasterDetailPageCode, False, False)
@@ -424,7 +424,7 @@ Partial Public Class FormHome
         Dim SubPagePath As String = $"{MasterPage.Table.Name}/{MasterPage.Name}"
         GetSubPageFormsControllerCall = ""
         For Each dbt As DBTable In ActiveTables
-            Dim sbtm As ActionPage = dbt.ActionPages.FirstOrDefault(Function(d) d.PagePath = SubPagePath)
+            Dim sbtm As ActionPage = dbt.ActionPages.FirstOrDefault(Function(d) d.AddPageProperty.MasterForm.ToLower = SubPagePath.ToLower)
             If sbtm IsNot Nothing Then
                 Dim controllercode As String = CodeActions("initdetailformcontrollerstatement")
                 controllercode = ReplacePseudoCode(controllercode, "pagename", FormatClassName(sbtm.Table.Name), False, False)

@@ -286,7 +286,7 @@ Partial Public Class FormHome
             Dim selectedTable As String() = PageCombobox.Text.Split("/"c)
             Dim firstVal As String = selectedTable.First()
             If Not firstVal = "Home" And Not firstVal = "Index" Then
-                Dim tableobj As DBTable = ActiveTables.FirstOrDefault(Function(f) f.TableName = selectedTable.First())
+                Dim tableobj As DBTable = ActiveTables.FirstOrDefault(Function(f) f.Name = selectedTable.First())
                 Dim AllTableFields As List(Of TableField) = tableobj.Fields
                 If Not AllTableFields Is Nothing Then
                     Me.ActiveDesignPageFieldValueList.Add("")
@@ -322,9 +322,9 @@ Partial Public Class FormHome
             Dim theComp As PageComponent = ActiveComp.Component
             ' The table is matched by theComp.Table, then the page inside it by FileName equal to
             ' theComp.SubPage.
-            Dim actTable As DBTable = ActiveTables.FirstOrDefault(Function(f) f.TableName = theComp.Table)
+            Dim actTable As DBTable = ActiveTables.FirstOrDefault(Function(f) f.Name.ToLower = theComp.TableName)
             If Not actTable Is Nothing Then
-                Dim actPage As ActionPage = actTable.ActionPages.FirstOrDefault(Function(f) f.FileName = theComp.SubPage)
+                Dim actPage As ActionPage = actTable.ActionPages.FirstOrDefault(Function(f) f.Name.ToLower = theComp.PageName)
                 If Not actPage Is Nothing Then
                     Dim thetype As String = actPage.Type.ToLower
                     ' The field list is cleared only when the page is found; otherwise it keeps

@@ -313,7 +313,7 @@ Partial Public Class FormHome
 
         Dim currenttab = ActiveTables.FirstOrDefault(Function(m) m.Name = tablename)
         If currenttab IsNot Nothing Then
-            Return currenttab.ActionPages.FirstOrDefault(Function(m) m.ComponentID = pagetype)
+            Return currenttab.ActionPages.FirstOrDefault(Function(m) m.Name.ToLower = pagetype.ToLower)
         Else
             Return Nothing
         End If

@@ -29,8 +29,8 @@ Partial Public Class FormHome
     Friend WithEvents DBTreeViewContextMenu As ContextMenuStrip
     Friend WithEvents SplitContainerPageControlProperties As SplitContainer
     Friend WithEvents Panel11 As Panel
-    Friend WithEvents TabPage2 As TabPage
-    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents SplitContainer6 As SplitContainer
     Friend WithEvents RichTextBox1 As RichTextBox
     Friend WithEvents Panel17 As Panel

@@ -28,7 +28,7 @@ Partial Class FormHome
     Friend WithEvents ToolStripButton19 As ToolStripButton
     Friend WithEvents ToolStripButton21 As ToolStripButton
     Friend WithEvents ToolStrip6 As ToolStrip
-    Friend WithEvents TabPage6 As TabPage
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
     Friend WithEvents SplitContainer7 As SplitContainer
     Friend WithEvents TreeViewProjectDirectory As TreeView
     Friend WithEvents ListViewDirectoryExplorer As ListView

@@ -13,9 +13,9 @@ Partial Public Class FormHome
     Friend WithEvents ActiveActionFieldsDataGridView As DataGridView
     Friend WithEvents PropertyGridFormTextbox As PropertyGrid
     Friend WithEvents TabControlPageControlProperties As TabControl
-    Friend WithEvents TabPageFormTag As TabPage
-    Friend WithEvents TabPageListTag As TabPage
-    Friend WithEvents TabPageViewTag As TabPage
+    Friend WithEvents TabPageFormTag As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageListTag As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageViewTag As System.Windows.Forms.TabPage
 
     ''' <summary>
     ''' Rebuilds the field grid for the current page type and switches to the matching property tab.

@@ -176,7 +176,7 @@ Partial Public Class FormHome
             SetBrowsableProperty(Of ActionPageTableListTemplate)("IncludeCheckbox", True)
             SetBrowsableProperty(Of ActionPageTableListTemplate)("ActionButtonDisplayStyle", True)
         End If
-        If ActActionPage.ListPageProperty.DisplayType = ActionPageDisplayType.TableView Then
+        If ActActionPage.ListPageProperty.DisplayType = ListPageDisplayStyle.TabularList Then
             SetBrowsableProperty(Of ActionPageTableListTemplate)("TableBorderStyle", True)
             SetBrowsableProperty(Of ActionPageTableListTemplate)("TableStriped", True)
             SetBrowsableProperty(Of ActionPageTableListTemplate)("TableDark", True)

@@ -186,7 +186,7 @@ Partial Public Class FormHome
                     ActiveTables.Remove(tble)
                     For Each ProjectMenu In ProjectMenuCollection
                         ' Entries for the table are removed from every menu, not only the first.
-                        ProjectMenu.MenuList.RemoveAll(Function(d) d.TableName = t)
+                        ProjectMenu.MenuList.RemoveAll(Function(d) d.path = SanitizeStringVariable(t, "_"))
                     Next
                 Next
                 ' Custom views are refreshed after table removal, so their field lists reflect the

@@ -258,7 +258,7 @@ Partial Public Class FormHome
 
             ' The multi-dashboard toolbar is enabled only when login is configured and a role
             ' permission type other than None is set.
-            If LoginRegistrationConfig.isConfigured And LoginRegistrationConfig.RolePermType <> ApplicationPermTypes.None Then
+            If LoginRegistrationConfig.isConfigured And LoginRegistrationConfig.RolePermType <> RolePermType.None Then
 
                 ToolStripDashboard.Enabled = True
                 LabelDashboardStatus.Text = "Role Base Multi Dashboards: "

@@ -101,7 +101,7 @@ Partial Public Class FormHome
 
                     For Each role As Role In ProjectUsersRoles
 
-                        If Not role.Permissions.Exists(Function(p) p.Tablename = tab.Name AndAlso p.PageName = page.Name) Then
+                        If Not role.Permissions.Exists(Function(p) p.PageName = tab.Name AndAlso p.PageAction = page.Name) Then
                             role.Permissions.Add(New TablePermissions(tab.Name, page.Name, True))
                         End If
                     Next

@@ -669,7 +669,7 @@ Partial Class FormProjectSettings
     Friend WithEvents TextBoxProjectName As TextBox
     Friend WithEvents Label2 As Label
     Friend WithEvents TabControl1 As TabControl
-    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox2 As GroupBox
     Friend WithEvents TextBoxKeywords As TextBox
     Friend WithEvents TextBoxDescription As TextBox
@@ -686,7 +686,7 @@ Partial Class FormProjectSettings
     Friend WithEvents PictureBoxLogo As PictureBox
     Friend WithEvents FolderBrowserDialog1 As FolderBrowserDialog
     Friend WithEvents OpenFileDialog1 As OpenFileDialog
-    Friend WithEvents TabPage3 As TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox5 As GroupBox
     Friend WithEvents GroupBox4 As GroupBox
     Friend WithEvents TextBoxSMTPHost As ComboBox

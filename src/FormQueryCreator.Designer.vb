@@ -536,11 +536,11 @@ Partial Class FormQueryCreator
     Friend WithEvents WhereGridView As DataGridView
     Friend WithEvents ContainerPanel As Panel
     Friend WithEvents TabControl1 As TabControl
-    Friend WithEvents TabPage1 As TabPage
-    Friend WithEvents TabPage3 As TabPage
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
     Private WithEvents sqleditor_fctb As FastColoredTextBoxNS.FastColoredTextBox
     Friend WithEvents ResultDataGridView As DataGridView
-    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
     Friend WithEvents Label7 As Label
     Friend WithEvents Button4 As Button
     Friend WithEvents ComboBox1 As ComboBox

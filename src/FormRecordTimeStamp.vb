@@ -131,7 +131,7 @@ Public Class FormRecordTimeStamp
         If changestable Then FormHome.StartDBSyncUpdate(AllTables)
 
         'hide created and update at fields
-        For Each tab In FormHome.ActiveTables
+        For Each tab As DBTable In FormHome.ActiveTables
             If tab.EnbleTimeStamp Then
                 If tab.TimeStampCreatedFieldName <> "" Then
                     Dim formsactionadd = tab.ActionPages.FindAll(Function(d) d.Type.ToLower = "add")

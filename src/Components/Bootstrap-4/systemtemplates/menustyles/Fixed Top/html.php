@@ -1,0 +1,11 @@
+<nav id="topbar" class="navbar navbar-expand-lg fixed-top navbar-__navbartextcolor bg-__navbarbgvariant">
+	<a class="navbar-brand" href="<?php echo SITE_ADDR; ?>"><?php echo Html::escape(SITE_NAME); ?></a>
+	<button class="navbar-toggler" type="button" data-toggle="collapse" data-target="#navbar-main" aria-controls="navbar-main" aria-expanded="false" aria-label="Menu">
+		<span class="navbar-toggler-icon"></span>
+	</button>
+	<div class="collapse navbar-collapse" id="navbar-main">
+		__menuincludestatementnavbartopleft
+		__headernavbarnotlogin
+		__menuincludestatementnavbartopright
+	</div>
+</nav>

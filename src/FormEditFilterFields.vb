@@ -1,0 +1,31 @@
+Public Class FormEditFilterFields
+
+    ''' <summary>
+    ''' The WHERE clause of the list page (ActionPageTableListTemplate.Filters), without the keyword.
+    ''' It works on the table's own columns.
+    ''' Set it before showing the dialog; it is replaced only on Okay.
+    ''' </summary>
+    Public Property SelecteFields As String = ""
+
+    Private Sub FormEditFilterFields_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        FieldsListBox.Items.Clear()
+        For Each fl As TableField In FormHome.ActTable.Fields
+            FieldsListBox.Items.Add(fl.FieldName)
+        Next
+        ClauseTextBox.Text = SelecteFields
+    End Sub
+
+    ''' <summary>
+    ''' Puts the chosen field name at the caret, replacing any selected text.
+    ''' </summary>
+    Private Sub InsertField() Handles ButtonInsertField.Click, FieldsListBox.DoubleClick
+        If FieldsListBox.SelectedItem Is Nothing Then Return
+        ClauseTextBox.SelectedText = FieldsListBox.SelectedItem.ToString
+        ClauseTextBox.Focus()
+    End Sub
+
+    Private Sub ButtonOk_Click(sender As Object, e As EventArgs) Handles ButtonOk.Click
+        SelecteFields = ClauseTextBox.Text.Trim
+        DialogResult = DialogResult.OK
+    End Sub
+End Class
