@@ -13,7 +13,8 @@ Partial Public Class FormHome
             ' rather than for one instance. An unknown property name ends in the message box, not
             ' in an exception to the caller.
             Dim oBrowseableAttribute = DirectCast(System.ComponentModel.TypeDescriptor.GetProperties(GetType(T))(strPropertyName).Attributes(GetType(System.ComponentModel.BrowsableAttribute)), System.ComponentModel.BrowsableAttribute)
-            Dim oBrowseableField = oBrowseableAttribute.GetType().GetField("Browsable", System.Reflection.BindingFlags.IgnoreCase Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
+            Dim oBrowseableField = If(oBrowseableAttribute.GetType().GetField("Browsable", System.Reflection.BindingFlags.IgnoreCase Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic),
+                                      oBrowseableAttribute.GetType().GetField("<Browsable>k__BackingField", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)) ' Mono keeps the value in the property's backing field
             oBrowseableField.SetValue(oBrowseableAttribute, bIsBrowsable)
         Catch ex As Exception
             MsgBox(ex.Message + " : Error Caused By SetBrowsableProperty")

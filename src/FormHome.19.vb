@@ -33,6 +33,7 @@ Partial Public Class FormHome
                 DbTreeviewSelectedTableType = Node.Parent.Name
                 If ActTable.GeneratePage Then
                     UpdateActionPageDatSource()
+                    SplitContainertableandfields.Panel2Collapsed = False
                 Else
                     SetActiveTableGridView()
                     SplitContainertableandfields.Panel1Collapsed = False

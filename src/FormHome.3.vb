@@ -70,7 +70,7 @@ Partial Public Class FormHome
                 If ActActionPage.Table.Type.ToLower() <> "customview" Then
 
                     ActiveActionFieldsDataGridView.Columns.Item("Searchable").Width = 40
-                    ActiveActionFieldsDataGridView.Columns.Item("GroupBY").Width = 40
+                    ActiveActionFieldsDataGridView.Columns.Item("GroupBy").Width = 40
                     ActiveActionFieldsDataGridView.Columns.Item("SearchOperator").Width = 90
                 End If
 

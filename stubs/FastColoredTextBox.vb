@@ -58,6 +58,13 @@ Namespace FastColoredTextBoxNS
     ''' </summary>
     Public Class FastColoredTextBox
         Inherits UserControl
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Private ReadOnly Box As New TextBox With {
             .Multiline = True,

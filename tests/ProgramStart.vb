@@ -2,35 +2,98 @@ Imports Microsoft.Win32
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>Starts the program's main window as its start does, answering the trial notice as a user would.</summary>
+''' <summary>
+''' Starts the program's main window as its start does, and answers its dialogs as a user would:
+''' a dialog's handler runs when the dialog shows; message boxes are answered with MessageAnswer
+''' and their texts kept in Messages.
+''' </summary>
 Public Module ProgramStart
 
-    ''' <summary>Clicks the named button of the first open form of type T as soon as that form shows.</summary>
-    Public Function AnswerWhenShown(Of T As Form)(buttonName As String) As Timer
-        Dim tm As New Timer With {.Interval = 100}
-        AddHandler tm.Tick, Sub()
-                                For Each f As Form In Application.OpenForms
-                                    If TypeOf f Is T AndAlso f.Visible Then
-                                        tm.Stop()
-                                        CType(f.Controls.Find(buttonName, True)(0), Button).PerformClick()
-                                        Exit For
-                                    End If
-                                Next
-                            End Sub
-        tm.Start()
-        Return tm
-    End Function
+    Public ReadOnly Messages As New List(Of String)
+    Public MessageAnswer As String = "Yes"
+    Private ReadOnly Handlers As New Dictionary(Of Type, Action(Of Form))
+    Private ReadOnly Answered As New HashSet(Of Form)
+    Private WithEvents Ticker As New Timer With {.Interval = 50}
+
+    Public Sub OnShown(Of T As Form)(act As Action(Of T))
+        Handlers(GetType(T)) = Sub(f) act(CType(f, T))
+        Ticker.Start()
+    End Sub
+
+    Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible OrElse Answered.Contains(f) Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                Answered.Add(f)
+                Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)
+                Messages.Add(CStr(text))
+                Dim buttons = f.Controls.OfType(Of Button)().ToList()
+                Dim pick = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = MessageAnswer)
+                If pick Is Nothing Then pick = buttons.First()
+                f.BeginInvoke(New Action(AddressOf pick.PerformClick))
+            ElseIf Handlers.ContainsKey(f.GetType()) Then
+                Answered.Add(f)
+                Dim act = Handlers(f.GetType())
+                Handlers.Remove(f.GetType())
+                f.BeginInvoke(act, f)
+            End If
+        Next
+        Answered.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
+    End Sub
+
+    ''' <summary>A mouse click on a control, raising its MouseClick as a user's click does.</summary>
+    Public Sub ClickOn(c As Control)
+        Dim m = GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        m.Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+    End Sub
 
     Public Function StartHome(Optional freshTrial As Boolean = False) As FormHome
         If freshTrial Then Registry.CurrentUser.DeleteSubKeyTree(FormHome.ProjectKeyName, False)
         Dim home As FormHome = EvvaNex.My.MyProject.Forms.FormHome
         If Not home.Visible Then
-            Using AnswerWhenShown(Of FormTrialExpired)("ButtonContinue")
-                home.Show()
-                Application.DoEvents()
-            End Using
+            Dim seen = If(Handlers.ContainsKey(GetType(FormTrialExpired)), Handlers(GetType(FormTrialExpired)), Sub(f As Form)
+                                                                                                                 End Sub)
+            OnShown(Of FormTrialExpired)(Sub(f)
+                                             seen(f)
+                                             f.ButtonContinue.PerformClick()
+                                         End Sub)
+            home.Show()
+            Application.DoEvents()
         End If
+        Messages.Clear()
         Return home
     End Function
 
+    Public Function NewFolder(name As String) As String
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "evvanex-tests", name)
+        If IO.Directory.Exists(dir) Then IO.Directory.Delete(dir, True)
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(dir))
+        Return dir
+    End Function
+
 End Module
+
+''' <summary>All tests share one running program; at the end its windows are closed while the display is still there.</summary>
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramFixture)
+End Class
+
+Public Class ProgramFixture
+    Implements IDisposable
+
+    Public Shared TrialNoticeShown As Boolean
+
+    Public Sub New()
+        OnShown(Of FormTrialExpired)(Sub(f) TrialNoticeShown = True)
+        StartHome(freshTrial:=True)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+    End Sub
+End Class

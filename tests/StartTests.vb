@@ -1,11 +1,14 @@
 Imports Microsoft.Win32
 
+<Collection("Program")>
 Public Class StartTests
 
     <Fact>
     Public Sub FirstStartShowsTrialNoticeThenMainWindow()
-        Dim home = StartHome(freshTrial:=True)
+        ' The program was started by the collection fixture with no trial recorded yet.
+        Dim home = StartHome()
 
+        Assert.True(ProgramFixture.TrialNoticeShown)
         Assert.False(FormHome.CloseApp)
         Assert.NotNull(Registry.GetValue("HKEY_CURRENT_USER\" & FormHome.ProjectKeyName, FormHome.ProjectKeyName, Nothing))
         Assert.True(home.IsHandleCreated)

@@ -8,7 +8,7 @@ RUN=$(mktemp -d /tmp/evvanex-test.XXXXXX)
 chmod 755 "$RUN"
 cleanup() {
   [ -n "${XVFB_PID:-}" ] && kill "$XVFB_PID" 2>/dev/null
-  mariadb-admin --socket="$RUN/mysqld.sock" shutdown 2>/dev/null
+  mariadb-admin --socket="$RUN/run/mysqld.sock" shutdown 2>/dev/null
   pg_ctlcluster 15 main stop 2>/dev/null
 }
 trap cleanup EXIT
@@ -24,21 +24,22 @@ export DISPLAY=:97
 if command -v mariadbd >/dev/null; then
   install -d -o mysql -g mysql "$RUN/mysql" "$RUN/run"
   mariadb-install-db --user=mysql --datadir="$RUN/mysql" >/dev/null 2>&1
-  mariadbd --user=mysql --datadir="$RUN/mysql" --socket="$RUN/mysqld.sock" --port=3306 --bind-address=127.0.0.1 \
+  mariadbd --user=mysql --datadir="$RUN/mysql" --socket="$RUN/run/mysqld.sock" --port=3306 --bind-address=127.0.0.1 \
     --pid-file="$RUN/run/m.pid" --log-error="$RUN/run/m.err" >/dev/null 2>&1 &
-  for i in $(seq 60); do mariadb-admin --socket="$RUN/mysqld.sock" ping >/dev/null 2>&1 && break; sleep 0.5; done
+  for i in $(seq 60); do mariadb-admin --socket="$RUN/run/mysqld.sock" ping >/dev/null 2>&1 && break; sleep 0.5; done
   chmod 755 "$RUN/run"
-  mariadb --socket="$RUN/mysqld.sock" -e "CREATE USER 'appuser'@'localhost' IDENTIFIED BY 'apppass'; CREATE USER 'appuser'@'127.0.0.1' IDENTIFIED BY 'apppass'; GRANT ALL ON *.* TO 'appuser'@'localhost'; GRANT ALL ON *.* TO 'appuser'@'127.0.0.1';"
+  mariadb --socket="$RUN/run/mysqld.sock" -e "CREATE USER 'appuser'@'localhost' IDENTIFIED BY 'apppass'; CREATE USER 'appuser'@'127.0.0.1' IDENTIFIED BY 'apppass'; GRANT ALL ON *.* TO 'appuser'@'localhost'; GRANT ALL ON *.* TO 'appuser'@'127.0.0.1';"
 fi
 # PostgreSQL on 127.0.0.1:5432, role appuser/apppass
 if command -v pg_ctlcluster >/dev/null; then
   pg_ctlcluster 15 main start 2>/dev/null
-  su postgres -c "psql -q -c \"DROP ROLE IF EXISTS appuser\" -c \"CREATE ROLE appuser LOGIN CREATEDB PASSWORD 'apppass'\"" >/dev/null 2>&1
+  su postgres -c "psql -tAc \"SELECT 1 FROM pg_roles WHERE rolname='appuser'\"" | grep -q 1 ||
+    su postgres -c "psql -q -c \"CREATE ROLE appuser LOGIN CREATEDB PASSWORD 'apppass'\"" >/dev/null
 fi
 
 BIN=tests/bin/Debug/net48
 export MONO_IOMAP=all
-mono "$BIN/xunit.console.exe" "$BIN/EvvaNex.Tests.dll" -noshadow -parallel none -xml "$RUN/results.xml"
+mono "$BIN/xunit.console.exe" "$BIN/EvvaNex.Tests.dll" -noshadow -noappdomain -parallel none -xml "$RUN/results.xml"
 RC=$?
 python3 - "$RUN/results.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET

@@ -1,0 +1,54 @@
+Imports MySql.Data.MySqlClient
+Imports Npgsql
+
+''' <summary>The test databases: a shop of two tables, customers and orders, on each engine that runs here.</summary>
+Public Module TestDatabases
+
+    Public Const MySqlServer As String = "Server=127.0.0.1;Port=3306;Uid=appuser;Pwd=apppass;SslMode=None"
+    Public Const PgServer As String = "Host=127.0.0.1;Port=5432;Username=appuser;Password=apppass"
+
+    Public Sub RunMySql(database As String, ParamArray sql() As String)
+        Using cn As New MySqlConnection(MySqlServer & If(database = "", "", ";Database=" & database))
+            cn.Open()
+            For Each s In sql
+                Using cmd As New MySqlCommand(s, cn) : cmd.ExecuteNonQuery() : End Using
+            Next
+        End Using
+    End Sub
+
+    Public Sub RunPg(database As String, ParamArray sql() As String)
+        Using cn As New NpgsqlConnection(PgServer & ";Database=" & If(database = "", "postgres", database))
+            cn.Open()
+            For Each s In sql
+                Using cmd As New NpgsqlCommand(s, cn) : cmd.ExecuteNonQuery() : End Using
+            Next
+        End Using
+    End Sub
+
+    Public Sub CreateMySqlShop(name As String)
+        RunMySql("", "DROP DATABASE IF EXISTS " & name, "CREATE DATABASE " & name)
+        RunMySql(name, "CREATE TABLE customers(id INT AUTO_INCREMENT PRIMARY KEY, name VARCHAR(100) NOT NULL, email VARCHAR(150), created_at DATETIME)",
+                 "CREATE TABLE orders(id INT AUTO_INCREMENT PRIMARY KEY, customer_id INT NOT NULL, amount DECIMAL(10,2), status VARCHAR(20))")
+    End Sub
+
+    Public Sub CreatePgShop(name As String)
+        NpgsqlConnection.ClearAllPools()
+        RunPg("", "DROP DATABASE IF EXISTS " & name, "CREATE DATABASE " & name)
+        RunPg(name, "CREATE TABLE customers(id SERIAL PRIMARY KEY, name VARCHAR(100) NOT NULL, email VARCHAR(150), created_at TIMESTAMP)",
+              "CREATE TABLE orders(id SERIAL PRIMARY KEY, customer_id INT NOT NULL, amount DECIMAL(10,2), status VARCHAR(20))")
+    End Sub
+
+    Public Function CreateSqliteShop(folder As String) As String
+        IO.Directory.CreateDirectory(folder)
+        Dim file = IO.Path.Combine(folder, "shop.sqlite")
+        Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & file)
+            cn.Open()
+            For Each s In {"CREATE TABLE customers(id INTEGER PRIMARY KEY AUTOINCREMENT, name VARCHAR(100) NOT NULL, email VARCHAR(150), created_at DATETIME)",
+                           "CREATE TABLE orders(id INTEGER PRIMARY KEY AUTOINCREMENT, customer_id INT NOT NULL, amount DECIMAL(10,2), status VARCHAR(20))"}
+                Using cmd As New System.Data.SQLite.SQLiteCommand(s, cn) : cmd.ExecuteNonQuery() : End Using
+            Next
+        End Using
+        Return file
+    End Function
+
+End Module
