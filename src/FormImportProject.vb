@@ -162,7 +162,7 @@ Public Class FormImportProject
                     ProjectObject.ProjectName = TxtProjectName.Text
                     ' Trailing slashes are stripped and one backslash is added, so
                     ' "C:\sites\myshop" gives "C:\sites\myshop\".
-                    ProjectObject.ProjectDir = TxtProjectLocation.Text.Trim("/").Trim("\") & "\"
+                    ProjectObject.ProjectDir = TxtProjectLocation.Text.TrimEnd("/"c).TrimEnd("\"c) & "\"
                     ProjectObject.SystemConfig.PromptOnDirectoryChange = False
                     ProjectObject.SystemConfig.SystemLocation = ProjectObject.ProjectDir
                     ProjectObject.SystemConfig.DatabaseFile = db
@@ -183,7 +183,7 @@ Public Class FormImportProject
                     ProjectObject.SystemConfig.DatabasePort = TxtPort.Text
                     ProjectObject.SystemConfig.DatabasePort = TxtPort.Text
                     ProjectObject.ProjectName = TxtProjectName.Text
-                    ProjectObject.ProjectDir = TxtProjectLocation.Text.Trim("/").Trim("\") & "\"
+                    ProjectObject.ProjectDir = TxtProjectLocation.Text.TrimEnd("/"c).TrimEnd("\"c) & "\"
                     ProjectObject.ProjectDatabaseConnectionString = FormHome.SystemConfig.ConnectionString
                     ProjectObject.SystemConfig.SiteAddr = TxtSiteAddr.Text
                     Me.DialogResult = vbOK

@@ -81,7 +81,7 @@ Public Class FormNewProject
                     FormHome.ProjectName = TxtProjectName.Text
                     ' Separators are trimmed from both ends and a single "\" is appended. For
                     ' example, "C:\xampp\htdocs\shop\" becomes "C:\xampp\htdocs\shop\".
-                    FormHome.ProjectDir = TxtProjectLocation.Text.Trim("/").Trim("\") + "\"
+                    FormHome.ProjectDir = TxtProjectLocation.Text.TrimEnd("/"c).TrimEnd("\"c) + "\"
                     FormHome.SystemConfig.PromptOnDirectoryChange = False
                     FormHome.SystemConfig.SystemLocation = FormHome.ProjectDir
                     FormHome.SystemConfig.DatabaseFile = fileok
@@ -106,7 +106,7 @@ Public Class FormNewProject
             If TxtDatabaseName.Text <> "" Then
                 If continueCreate Then
                     FormHome.ProjectName = TxtProjectName.Text
-                    FormHome.ProjectDir = TxtProjectLocation.Text.Trim("/").Trim("\") + "\"
+                    FormHome.ProjectDir = TxtProjectLocation.Text.TrimEnd("/"c).TrimEnd("\"c) + "\"
                     FormHome.SystemConfig.IconPack = SelectedIcon
                     FormHome.SystemConfig.Framework = SelectedFramework
                     FormHome.SystemConfig.SiteAddr = TxtSiteAddr.Text

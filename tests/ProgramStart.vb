@@ -11,30 +11,48 @@ Public Module ProgramStart
 
     Public ReadOnly Messages As New List(Of String)
     Public MessageAnswer As String = "Yes"
-    Private ReadOnly Handlers As New Dictionary(Of Type, Action(Of Form))
+    Public ReadOnly MessageAnswers As New Queue(Of String)
+    Public TrialNoticeShown As Boolean
+    Private ReadOnly Handlers As New Dictionary(Of String, Action(Of Form))
     Private ReadOnly Answered As New HashSet(Of Form)
     Private WithEvents Ticker As New Timer With {.Interval = 50}
+    Private Const Hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
 
     Public Sub OnShown(Of T As Form)(act As Action(Of T))
-        Handlers(GetType(T)) = Sub(f) act(CType(f, T))
+        Expect(GetType(T).FullName, Sub(f) act(CType(f, T)))
+    End Sub
+
+    ''' <summary>Answers a file dialog with a path, as a user types it and clicks Open or Save.</summary>
+    Public Sub AnswerFileDialog(dialog As FileDialog, path As String)
+        Expect(GetType(CommonDialog).FullName & "+DialogForm",
+            Sub(f)
+                CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dialog), ComboBox).Text = path
+                CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button).PerformClick()
+            End Sub)
+    End Sub
+
+    Private Sub Expect(typeName As String, act As Action(Of Form))
+        Handlers(typeName) = act
+        Answered.RemoveWhere(Function(f) f.GetType().FullName = typeName) ' a dialog shown again is a new showing
         Ticker.Start()
     End Sub
 
     Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Visible OrElse Answered.Contains(f) Then Continue For
+            Dim name = f.GetType().FullName
             If f.GetType().Name = "MessageBoxForm" Then
                 Answered.Add(f)
-                Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)
-                Messages.Add(CStr(text))
+                Messages.Add(CStr(f.GetType().GetField("msgbox_text", Hidden)?.GetValue(f)))
                 Dim buttons = f.Controls.OfType(Of Button)().ToList()
-                Dim pick = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = MessageAnswer)
+                Dim answer = If(MessageAnswers.Count > 0, MessageAnswers.Dequeue(), MessageAnswer)
+                Dim pick = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = answer)
                 If pick Is Nothing Then pick = buttons.First()
                 f.BeginInvoke(New Action(AddressOf pick.PerformClick))
-            ElseIf Handlers.ContainsKey(f.GetType()) Then
+            ElseIf Handlers.ContainsKey(name) Then
                 Answered.Add(f)
-                Dim act = Handlers(f.GetType())
-                Handlers.Remove(f.GetType())
+                Dim act = Handlers(name)
+                Handlers.Remove(name)
                 f.BeginInvoke(act, f)
             End If
         Next
@@ -43,18 +61,15 @@ Public Module ProgramStart
 
     ''' <summary>A mouse click on a control, raising its MouseClick as a user's click does.</summary>
     Public Sub ClickOn(c As Control)
-        Dim m = GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        m.Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        GetType(Control).GetMethod("OnMouseClick", Hidden).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
     End Sub
 
     Public Function StartHome(Optional freshTrial As Boolean = False) As FormHome
         If freshTrial Then Registry.CurrentUser.DeleteSubKeyTree(FormHome.ProjectKeyName, False)
         Dim home As FormHome = EvvaNex.My.MyProject.Forms.FormHome
         If Not home.Visible Then
-            Dim seen = If(Handlers.ContainsKey(GetType(FormTrialExpired)), Handlers(GetType(FormTrialExpired)), Sub(f As Form)
-                                                                                                                 End Sub)
             OnShown(Of FormTrialExpired)(Sub(f)
-                                             seen(f)
+                                             TrialNoticeShown = True
                                              f.ButtonContinue.PerformClick()
                                          End Sub)
             home.Show()
@@ -73,7 +88,7 @@ Public Module ProgramStart
 
 End Module
 
-''' <summary>All tests share one running program; at the end its windows are closed while the display is still there.</summary>
+''' <summary>All tests share one running program, started with no trial recorded yet; at the end its windows are closed while the display is still there.</summary>
 <CollectionDefinition("Program")>
 Public Class ProgramCollection
     Implements ICollectionFixture(Of ProgramFixture)
@@ -82,10 +97,7 @@ End Class
 Public Class ProgramFixture
     Implements IDisposable
 
-    Public Shared TrialNoticeShown As Boolean
-
     Public Sub New()
-        OnShown(Of FormTrialExpired)(Sub(f) TrialNoticeShown = True)
         StartHome(freshTrial:=True)
     End Sub
 

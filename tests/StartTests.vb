@@ -8,7 +8,7 @@ Public Class StartTests
         ' The program was started by the collection fixture with no trial recorded yet.
         Dim home = StartHome()
 
-        Assert.True(ProgramFixture.TrialNoticeShown)
+        Assert.True(TrialNoticeShown)
         Assert.False(FormHome.CloseApp)
         Assert.NotNull(Registry.GetValue("HKEY_CURRENT_USER\" & FormHome.ProjectKeyName, FormHome.ProjectKeyName, Nothing))
         Assert.True(home.IsHandleCreated)

@@ -38,6 +38,16 @@ Public Module TestDatabases
               "CREATE TABLE orders(id SERIAL PRIMARY KEY, customer_id INT NOT NULL, amount DECIMAL(10,2), status VARCHAR(20))")
     End Sub
 
+    Public Function CreateSqliteOther() As String
+        Dim file = IO.Path.Combine(NewFolder("other-db"), "other.sqlite")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(file))
+        Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & file)
+            cn.Open()
+            Using cmd As New System.Data.SQLite.SQLiteCommand("CREATE TABLE items(id INTEGER PRIMARY KEY, label TEXT)", cn) : cmd.ExecuteNonQuery() : End Using
+        End Using
+        Return file
+    End Function
+
     Public Function CreateSqliteShop(folder As String) As String
         IO.Directory.CreateDirectory(folder)
         Dim file = IO.Path.Combine(folder, "shop.sqlite")
