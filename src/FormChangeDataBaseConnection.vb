@@ -42,7 +42,7 @@ Public Class FormChangeDataBaseConnection
     ''' <summary>
     ''' Runs on mouse click, not focus. The list is fetched once per dialog; later clicks reuse it.
     ''' </summary>
-    Private Sub TxtDatabaseName_GotFocus(sender As Object, e As EventArgs) Handles TxtDatabaseName.MouseClick
+    Private Sub TxtDatabaseName_GotFocus(sender As Object, e As EventArgs) Handles TxtDatabaseName.MouseClick, TxtDatabaseName.DropDown
         Try
             If hasloadedDB = False And TxtDBServer.Text <> "" Then
                 TxtDatabaseName.Items.Clear()

@@ -98,7 +98,7 @@ Public Class FormImportProject
     ''' This runs on MouseClick. The list is fetched only once per dialog. If no rows come back,
     ''' hasloadedDB stays False so a later click tries again. Any exception is swallowed.
     ''' </summary>
-    Private Sub TxtDatabaseName_GotFocus(sender As Object, e As EventArgs) Handles TxtDatabaseName.MouseClick
+    Private Sub TxtDatabaseName_GotFocus(sender As Object, e As EventArgs) Handles TxtDatabaseName.MouseClick, TxtDatabaseName.DropDown
         Try
             If hasloadedDB = True Then
                 Exit Sub

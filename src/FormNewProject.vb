@@ -212,7 +212,7 @@ Public Class FormNewProject
     ''' through hasloadedDB, which is set only when rows come back, so an empty server is queried
     ''' again on every click. An empty server name skips the lookup, and any exception is discarded.
     ''' </summary>
-    Private Sub TxtDatabaseName_GotFocus(sender As Object, e As EventArgs) Handles TxtDatabaseName.MouseClick
+    Private Sub TxtDatabaseName_GotFocus(sender As Object, e As EventArgs) Handles TxtDatabaseName.MouseClick, TxtDatabaseName.DropDown
         Try
             If hasloadedDB = False And TxtDBServer.Text <> "" Then
                 TxtDatabaseName.Items.Clear()
