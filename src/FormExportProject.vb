@@ -36,9 +36,8 @@ Public Class FormExportProject
 
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim tmpPath As String = zipPath & ".tmp"
-            If File.Exists(tmpPath) Then File.Delete(tmpPath)
-            Using zip As ZipArchive = ZipFile.Open(tmpPath, ZipArchiveMode.Create)
+            If File.Exists(zipPath) Then File.Delete(zipPath)
+            Using zip As ZipArchive = ZipFile.Open(zipPath, ZipArchiveMode.Create)
                 zip.CreateEntryFromFile(FormHome.ProjectObjectFilePath, Path.GetFileName(FormHome.ProjectObjectFilePath))
 
                 Dim sep As Char = Path.DirectorySeparatorChar
@@ -47,13 +46,11 @@ Public Class FormExportProject
                     Dim root As String = Path.GetFileName(dir)
                     For Each f As String In Directory.GetFiles(dir, "*", SearchOption.AllDirectories)
                         ' The export file itself may lie inside the project folder.
-                        If Path.GetFullPath(f) = Path.GetFullPath(tmpPath) Or Path.GetFullPath(f) = Path.GetFullPath(zipPath) Then Continue For
+                        If Path.GetFullPath(f) = Path.GetFullPath(zipPath) Then Continue For
                         zip.CreateEntryFromFile(f, root & "/" & f.Substring(dir.Length).TrimStart(sep).Replace(sep, "/"c))
                     Next
                 End If
             End Using
-            If File.Exists(zipPath) Then File.Delete(zipPath)
-            File.Move(tmpPath, zipPath)
             Me.Cursor = Cursors.Default
             MsgBox("Project Exported To: " & zipPath, MsgBoxStyle.Information, "Export Project")
             DialogResult = DialogResult.OK

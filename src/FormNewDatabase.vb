@@ -16,13 +16,6 @@ Public Class FormNewDatabase
             TextBoxDbName.Focus()
             Exit Sub
         End If
-        ' The caller puts the name into CREATE DATABASE as it is, so only a plain identifier is
-        ' accepted.
-        If System.Text.RegularExpressions.Regex.IsMatch(name, "[^a-zA-Z0-9_]") Then
-            MsgBox("Only alphanumeric and underscore characters are allowed in a database name", MsgBoxStyle.Exclamation, "Invalid Database Name")
-            TextBoxDbName.Focus()
-            Exit Sub
-        End If
         DbName = name
         DialogResult = DialogResult.OK
     End Sub

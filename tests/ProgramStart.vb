@@ -38,8 +38,11 @@ Public Module ProgramStart
     End Sub
 
     Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Visible OrElse Answered.Contains(f) Then Continue For
+        Dim shown = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToList()
+        ' While a message box is open, only message boxes are answered: the dialog under it goes on after it.
+        Dim boxOpen = shown.Any(Function(f) f.GetType().Name = "MessageBoxForm")
+        For Each f As Form In shown
+            If Answered.Contains(f) OrElse (boxOpen AndAlso f.GetType().Name <> "MessageBoxForm") Then Continue For
             Dim name = f.GetType().FullName
             If f.GetType().Name = "MessageBoxForm" Then
                 Answered.Add(f)

@@ -98,6 +98,21 @@ Public Class ProjectJobTests
     End Sub
 
     <Fact>
+    Public Sub NewSqliteFileNamedInNewProjectIsCreated()
+        Dim home = StartHome()
+        Dim folder = NewFolder("fresh_lite")
+        Dim managerShown = False
+        OnShown(Of FormManageDb)(Sub(f)
+                                     managerShown = True
+                                     f.Close()
+                                 End Sub)
+        NewProject(home, "sqlite", "", "", "", folder, "fresh")
+        Assert.True(IO.File.Exists(IO.Path.Combine(folder, "fresh.sqlite")))
+        Assert.Contains("New Database created: [" & IO.Path.Combine(folder, "fresh.sqlite") & "]", Messages)
+        Assert.True(managerShown)
+    End Sub
+
+    <Fact>
     Public Sub SaveThenOpenProject()
         Dim home = StartHome()
         Dim folder = NewMySqlShop(home, "shop_save")
