@@ -9,11 +9,15 @@ Public Class FormEditFilterFields
 
     Private Sub FormEditFilterFields_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         FieldsListBox.Items.Clear()
-        For Each fl As TableField In FormHome.ActTable.Fields
-            FieldsListBox.Items.Add(fl.FieldName)
+        For Each name As String In ListedFields()
+            FieldsListBox.Items.Add(name)
         Next
         ClauseTextBox.Text = SelecteFields
     End Sub
+
+    Protected Overridable Function ListedFields() As IEnumerable(Of String)
+        Return FormHome.ActTable.Fields.Select(Function(fl) fl.FieldName)
+    End Function
 
     ''' <summary>
     ''' Puts the chosen field name at the caret, replacing any selected text.

@@ -1,31 +1,17 @@
+''' <summary>
+''' The HAVING clause of the list page (ActionPageTableListTemplate.Having), without the keyword.
+''' It may use the page's list fields, aggregate aliases included. The dialog is the WHERE one.
+''' </summary>
 Public Class FormEditHavingFields
+    Inherits FormEditFilterFields
 
-    ''' <summary>
-    ''' The HAVING clause of the list page (ActionPageTableListTemplate.Having), without the keyword.
-    ''' It may use the page's list fields, aggregate aliases included.
-    ''' Set it before showing the dialog; it is replaced only on Okay.
-    ''' </summary>
-    Public Property SelecteFields As String = ""
-
-    Private Sub FormEditHavingFields_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        FieldsListBox.Items.Clear()
-        For Each item As ActionListField In FormHome.ActActionPage.ListFields
-            FieldsListBox.Items.Add(item.FieldName)
-        Next
-        ClauseTextBox.Text = SelecteFields
+    Public Sub New()
+        MyBase.New()
+        LabelTitle.Text = "Sql Having statement of the list page, e.g. sum_of_product > 20 (double-click a field to insert it)"
+        Text = "Having"
     End Sub
 
-    ''' <summary>
-    ''' Puts the chosen field name at the caret, replacing any selected text.
-    ''' </summary>
-    Private Sub InsertField() Handles ButtonInsertField.Click, FieldsListBox.DoubleClick
-        If FieldsListBox.SelectedItem Is Nothing Then Return
-        ClauseTextBox.SelectedText = FieldsListBox.SelectedItem.ToString
-        ClauseTextBox.Focus()
-    End Sub
-
-    Private Sub ButtonOk_Click(sender As Object, e As EventArgs) Handles ButtonOk.Click
-        SelecteFields = ClauseTextBox.Text.Trim
-        DialogResult = DialogResult.OK
-    End Sub
+    Protected Overrides Function ListedFields() As IEnumerable(Of String)
+        Return FormHome.ActActionPage.ListFields.Select(Function(item) item.FieldName)
+    End Function
 End Class
