@@ -105,6 +105,12 @@ Public Class ProgramFixture
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' The program's dialogs are its default instances: dispose them, then the main window.
+        Dim forms = EvvaNex.My.MyProject.Forms
+        For Each fi In forms.GetType().GetFields(Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim f = TryCast(fi.GetValue(forms), Form)
+            If f IsNot Nothing AndAlso Not TypeOf f Is FormHome Then f.Dispose()
+        Next
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()
         Next

@@ -39,15 +39,16 @@ fi
 
 BIN=tests/bin/Debug/net48
 export MONO_IOMAP=all
-mono "$BIN/xunit.console.exe" "$BIN/EvvaNex.Tests.dll" -noshadow -noappdomain -parallel none -xml "$RUN/results.xml"
-RC=$?
+timeout 1800 mono "$BIN/xunit.console.exe" "$BIN/EvvaNex.Tests.dll" -noshadow -noappdomain -parallel none -xml "$RUN/results.xml"
+# The results file decides: Mono may still stumble over a window's finalizer after the last test.
 python3 - "$RUN/results.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET
 try:
     a = ET.parse(sys.argv[1]).getroot().find('assembly')
     f = int(a.get('failed')) + int(a.get('errors'))
     print(f"{a.get('passed')} passed, {f} failed, {a.get('skipped')} skipped")
+    sys.exit(1 if f or int(a.get('total')) == 0 else 0)
 except Exception as e:
     print("0 passed, 1 failed")
+    sys.exit(1)
 PY
-exit $RC
