@@ -38,26 +38,26 @@ Public Module TestDatabases
               "CREATE TABLE orders(id SERIAL PRIMARY KEY, customer_id INT NOT NULL, amount DECIMAL(10,2), status VARCHAR(20))")
     End Sub
 
-    Public Function CreateSqliteOther() As String
-        Dim file = IO.Path.Combine(NewFolder("other-db"), "other.sqlite")
+    Public Sub RunSqlite(file As String, ParamArray sql() As String)
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(file))
         Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & file)
             cn.Open()
-            Using cmd As New System.Data.SQLite.SQLiteCommand("CREATE TABLE items(id INTEGER PRIMARY KEY, label TEXT)", cn) : cmd.ExecuteNonQuery() : End Using
+            For Each s In sql
+                Using cmd As New System.Data.SQLite.SQLiteCommand(s, cn) : cmd.ExecuteNonQuery() : End Using
+            Next
         End Using
+    End Sub
+
+    Public Function CreateSqliteOther() As String
+        Dim file = IO.Path.Combine(NewFolder("other-db"), "other.sqlite")
+        RunSqlite(file, "CREATE TABLE items(id INTEGER PRIMARY KEY, label TEXT)")
         Return file
     End Function
 
     Public Function CreateSqliteShop(folder As String) As String
-        IO.Directory.CreateDirectory(folder)
         Dim file = IO.Path.Combine(folder, "shop.sqlite")
-        Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & file)
-            cn.Open()
-            For Each s In {"CREATE TABLE customers(id INTEGER PRIMARY KEY AUTOINCREMENT, name VARCHAR(100) NOT NULL, email VARCHAR(150), created_at DATETIME)",
-                           "CREATE TABLE orders(id INTEGER PRIMARY KEY AUTOINCREMENT, customer_id INT NOT NULL, amount DECIMAL(10,2), status VARCHAR(20))"}
-                Using cmd As New System.Data.SQLite.SQLiteCommand(s, cn) : cmd.ExecuteNonQuery() : End Using
-            Next
-        End Using
+        RunSqlite(file, "CREATE TABLE customers(id INTEGER PRIMARY KEY AUTOINCREMENT, name VARCHAR(100) NOT NULL, email VARCHAR(150), created_at DATETIME)",
+                  "CREATE TABLE orders(id INTEGER PRIMARY KEY AUTOINCREMENT, customer_id INT NOT NULL, amount DECIMAL(10,2), status VARCHAR(20))")
         Return file
     End Function
 
