@@ -186,7 +186,8 @@ Public Class SystemConfigurationSettings
             ' Keeps only the path relative to the project folder, with forward slashes. For
             ' example, with SystemLocation "C:\web\shop", the value "C:\web\shop\db\data.sqlite"
             ' becomes "db/data.sqlite". Setting this property always overwrites DatabaseName.
-            DatabaseName = dbfile.Replace(SystemLocation, "").Trim("/"c).Trim("\"c).Replace("\", "/")
+            ' Separators are compared as "/", since the file path may be written with the other one.
+            DatabaseName = dbfile.Replace("\", "/").Replace(SystemLocation.Replace("\", "/"), "").Trim("/"c)
         End Set
     End Property
     <Category("03. DataBase Connection")>

@@ -391,6 +391,8 @@ Partial Public Class FormHome
         HasRunPreviewFiles = True
 
 
+        ' The folder is given without its closing "\", which would escape the closing quote when the
+        ' command line is split into arguments (as Mono does).
         If SystemConfig.ServerType = "PHP Inbuilt Server" Then
             Dim selfaddr = SystemConfig.SiteAddr
             Dim uriselfaddr = New Uri(selfaddr)
@@ -406,13 +408,13 @@ Partial Public Class FormHome
                     If CmdProcess.HasExited Then
                         ' ShowWindow together with permanent makes RunCMD use /K, so the console
                         ' window stays open with the server running.
-                        RunCMD("cd """ & ProjectDir & """ & php -S localhost:" & port, True, False, True)
+                        RunCMD("cd """ & ProjectDir.TrimEnd("\"c) & """ & php -S localhost:" & port, True, False, True)
                     End If
                 Else
-                    RunCMD("cd """ & ProjectDir & """ & php -S localhost:" & port, True, False, True)
+                    RunCMD("cd """ & ProjectDir.TrimEnd("\"c) & """ & php -S localhost:" & port, True, False, True)
                 End If
             Catch ex As Exception
-                RunCMD("cd """ & ProjectDir & """ & php -S localhost:" & port, True, False, True)
+                RunCMD("cd """ & ProjectDir.TrimEnd("\"c) & """ & php -S localhost:" & port, True, False, True)
             End Try
         End If
 

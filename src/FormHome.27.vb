@@ -50,7 +50,8 @@ Partial Public Class FormHome
                     searchcond.Add(expr & " = ?")
                     searchparams.Add("$text")
                 Else
-                    searchcond.Add(expr & " LIKE ?")
+                    ' PostgreSQL has no LIKE on numbers or dates, and its LIKE is case-sensitive.
+                    searchcond.Add(If(SystemConfig.DatabaseType = DBType.POSTGRES, "CAST(" & expr & " AS TEXT) ILIKE ?", expr & " LIKE ?"))
                     searchparams.Add("""" & If(f.SearchOperator.StartsWith("%"), "%", "") & "{$text}" & If(f.SearchOperator.EndsWith("%"), "%", "") & """")
                 End If
             End If
@@ -175,7 +176,7 @@ Partial Public Class FormHome
         page.ViewCode = FillCode(CodeViews(If(custom, "viewpagecustomview", "viewpagetabularview")), "tableclass", tclass, "tableresponsive", If(vt.TableResponsive, "table-responsive", ""),
                                  "exportbuttons", export, "actionbuttons", ButtonGroup(page, "icons", buttons), "fieldrows", rows)
 
-        page.ControllerCode = FillCode(CodeActions("pageviewaction"), "functionname", PageFunctionName(page), "viewfile", PageViewFile(page), "tablename", FromSource(tb), "primarykey", tb.PrimaryKey, "recid", RecId(page),
+        page.ControllerCode = FillCode(CodeActions("pageviewaction"), "functionname", PageFunctionName(page), "viewfile", PageViewFile(page), "tablename", FromSource(tb), "tablealias", tb.Name, "primarykey", tb.PrimaryKey, "recid", RecId(page),
                                        "joins", JoinClause(vp.Join), "pagetitle", TrPhp(page.PageTitle), "recordmanagement", BuildUserRecordManagement(page), "mailaction", MailActionCode(vt.MailAction),
                                        "auditlogsuccess", AuditLogCode(page, False), "auditlogfailed", AuditLogCode(page, True), "actionbefore", vp.ActionBeforeView, "actionafter", vp.ActionAfterView, "selectfields", page.ModelCode)
     End Sub

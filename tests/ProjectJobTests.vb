@@ -17,7 +17,7 @@ Public Class ProjectJobTests
         Assert.Contains("orders", tree)
     End Sub
 
-    Private Shared Sub NewProject(home As FormHome, engine As String, server As String, port As String, database As String, folder As String, Optional sqliteFile As String = "")
+    Friend Shared Sub NewProject(home As FormHome, engine As String, server As String, port As String, database As String, folder As String, Optional sqliteFile As String = "", Optional phpServerAddr As String = "")
         OnShown(Of FormNewProject)(
             Sub(f)
                 f.TxtProjectName.Text = "Shop"
@@ -36,6 +36,10 @@ Public Class ProjectJobTests
                     f.TxtDbPaasword.Text = "apppass"
                     ClickOn(f.TxtDatabaseName)
                     f.TxtDatabaseName.SelectedItem = database
+                End If
+                If phpServerAddr <> "" Then
+                    f.RadioInternalServer.Checked = True
+                    f.TxtSiteAddr.Text = phpServerAddr
                 End If
                 f.ButtonCreateProject.PerformClick()
             End Sub)

@@ -1,5 +1,6 @@
 #!/bin/bash
-# Builds the program and its tests, starts what the tests need (Xvfb, MariaDB, PostgreSQL) and runs the tests.
+# Builds the program and its tests, starts what the tests need (Xvfb, MariaDB, PostgreSQL) and runs the tests;
+# the published sites are served by the PHP servers that the program starts.
 # Prints "N passed, N failed" at the end; exits non-zero when a test fails.
 set -u
 cd "$(dirname "$0")/.."
@@ -10,6 +11,7 @@ cleanup() {
   [ -n "${XVFB_PID:-}" ] && kill "$XVFB_PID" 2>/dev/null
   mariadb-admin --socket="$RUN/run/mysqld.sock" shutdown 2>/dev/null
   pg_ctlcluster 15 main stop 2>/dev/null
+  pkill -f "php -S localhost:" 2>/dev/null
 }
 trap cleanup EXIT
 
@@ -39,6 +41,8 @@ fi
 
 BIN=tests/bin/Debug/net48
 export MONO_IOMAP=all
+# The stand-ins for cmd.exe and the browsers, which the program starts by name
+export PATH="$ROOT/stubs/bin/tools:$PATH"
 timeout 1800 mono "$BIN/xunit.console.exe" "$BIN/EvvaNex.Tests.dll" -noshadow -noappdomain -parallel none -xml "$RUN/results.xml"
 # The results file decides: Mono may still stumble over a window's finalizer after the last test.
 python3 - "$RUN/results.xml" <<'PY'

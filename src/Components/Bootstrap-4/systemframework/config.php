@@ -3,7 +3,9 @@
 define('DEVELOPMENT_MODE', __developmentmode);
 error_reporting(DEVELOPMENT_MODE ? E_ALL : 0);
 ini_set('display_errors', DEVELOPMENT_MODE ? '1' : '0');
-date_default_timezone_set('__appdefaulttimezone');
+if ('__appdefaulttimezone' !== '') {
+	date_default_timezone_set('__appdefaulttimezone');
+}
 
 define('SITE_NAME', '__sitename');
 define('SITE_ADDR', ((empty($_SERVER['HTTPS']) || $_SERVER['HTTPS'] === 'off') ? 'http' : 'https') . '://'

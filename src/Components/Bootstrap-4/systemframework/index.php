@@ -22,7 +22,7 @@ function get_active_user($field = null) {
 	return isset($user[$field]) ? $user[$field] : null;
 }
 
-/* A phrase of the current language (languages/<language>.ini), or the key itself. */
+/* A phrase of the current language (languages/<language>.ini), or the key made readable. */
 function get_lang($key) {
 	static $phrases = null;
 	if ($phrases === null) {
@@ -30,11 +30,58 @@ function get_lang($key) {
 		$file = 'languages/' . basename($lang) . '.ini';
 		$phrases = is_file($file) ? parse_ini_file($file) : array();
 	}
-	return isset($phrases[$key]) ? $phrases[$key] : $key;
+	return isset($phrases[$key]) ? $phrases[$key] : ucfirst(str_replace('_', ' ', $key));
 }
 
 function print_lang($key) {
 	echo get_lang($key);
+}
+
+/* A request value (GET or POST), or $default when it is not given. */
+function get_value($name, $default = null) {
+	if (isset($_POST[$name])) {
+		return $_POST[$name];
+	}
+	return isset($_GET[$name]) ? $_GET[$name] : $default;
+}
+
+function is_post_request() {
+	return $_SERVER['REQUEST_METHOD'] === 'POST';
+}
+
+function is_ajax() {
+	return !empty($_SERVER['HTTP_X_REQUESTED_WITH']) && strtolower($_SERVER['HTTP_X_REQUESTED_WITH']) == 'xmlhttprequest';
+}
+
+/* Writes the address of a page of the app, e.g. print_link('orders/view/5'). */
+function print_link($path) {
+	echo Html::escape(preg_match('#^[a-z]+:#i', $path) ? $path : SITE_ADDR . ltrim($path, '/'));
+}
+
+function datetime_now() {
+	return date('Y-m-d H:i:s');
+}
+
+/* "3 days ago", "in 2 hours". */
+function relative_date($date) {
+	$time = strtotime((string)$date);
+	if ($time === false) {
+		return $date;
+	}
+	$diff = time() - $time;
+	$units = array('year' => 31536000, 'month' => 2592000, 'day' => 86400, 'hour' => 3600, 'minute' => 60);
+	foreach ($units as $unit => $seconds) {
+		$n = (int)floor(abs($diff) / $seconds);
+		if ($n >= 1) {
+			$text = $n . ' ' . $unit . ($n > 1 ? 's' : '');
+			return $diff >= 0 ? "$text ago" : "in $text";
+		}
+	}
+	return 'just now';
+}
+
+function user_login_status() {
+	return get_active_user() !== null;
 }
 
 $base = rtrim(str_replace('\\', '/', dirname($_SERVER['SCRIPT_NAME'])), '/');

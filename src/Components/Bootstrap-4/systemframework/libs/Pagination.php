@@ -16,14 +16,16 @@ class Pagination {
 		return ($this->page_no - 1) * $this->per_page;
 	}
 
-	public function render() {
+	/* The page links, with the record count when $show_count is set. */
+	public function render($show_count = false, $show_limit = false) {
 		$count = (int)ceil($this->total_records / $this->per_page);
+		$html = $show_count ? '<div class="record-count small text-muted">' . $this->total_records . ' records</div>' : '';
 		if ($count < 2) {
-			return '';
+			return $html;
 		}
 		$query = $_GET;
 		unset($query['url']);
-		$html = '<ul class="pagination pagination-sm">';
+		$html .= '<ul class="pagination pagination-sm">';
 		for ($i = 1; $i <= $count; $i++) {
 			$query['page_no'] = $i;
 			$html .= '<li class="page-item' . ($i == $this->page_no ? ' active' : '') . '"><a class="page-link" href="?' . htmlspecialchars(http_build_query($query)) . '">' . $i . '</a></li>';

@@ -8,6 +8,14 @@ __allfileuploadsettings
 	public $view_data = null;
 	public $page_view = '';
 	public $redirect_to = null;
+	public $page_title = '';
+	public $show_header = true;
+	/* Soft delete column and its "deleted" value; set by the table controllers that use it. */
+	public $soft_delete_field = '';
+	public $soft_delete_value = '';
+	/* Validation rules of the form being saved: field => 'required|valid_email|max_len,100'. */
+	public $rules = array();
+	public $page_errors = array();
 	private static $pdo = null;
 
 	function __construct() {
@@ -45,11 +53,140 @@ __allfileuploadsettings
 		return $stmt;
 	}
 
-	/* Shows app/views/partials/<view> inside app/views/layouts/<layout>. */
+	/* Shows app/views/partials/<view> inside app/views/layouts/<layout> (no layout: the view alone). */
 	public function render_view($view, $data = null, $layout = 'main_layout.php') {
 		$this->view_data = $data;
 		$this->page_view = 'app/views/partials/' . $view;
+		if ($layout === null) {
+			return $this->render_body();
+		}
 		include 'app/views/layouts/' . $layout;
+	}
+
+	public function set_page_error($msg) {
+		$this->page_errors[] = $msg;
+	}
+
+	/* Adds a condition written in SQL (a page's Where or Having setting) when it is not empty. */
+	public function add_filter(&$list, $sql) {
+		$sql = trim((string)$sql);
+		if ($sql !== '') {
+			$list[] = "($sql)";
+		}
+	}
+
+	/* Column names from a request (sort field, filter field) may only be plain names. */
+	public function is_column_name($name) {
+		return (bool)preg_match('/^[a-zA-Z_][a-zA-Z0-9_]*(\.[a-zA-Z_][a-zA-Z0-9_]*)?$/', $name);
+	}
+
+	/* The posted values of the form's fields; list fields (several choices) are joined with commas. */
+	public function form_data($fields, $arrayfields = array(), $source = null) {
+		$source = $source === null ? $_POST : $source;
+		$data = array();
+		foreach ($fields as $field) {
+			$value = isset($source[$field]) ? $source[$field] : null;
+			if (is_array($value) || in_array($field, $arrayfields)) {
+				$value = implode(',', (array)$value);
+			}
+			if (isset($_FILES[$field]) && is_array($_FILES[$field]['name'])) {
+				$value = Uploader::save($this, $field, $_FILES[$field], $value);
+			} elseif (isset($_FILES[$field]) && $_FILES[$field]['name'] !== '') {
+				$value = Uploader::save($this, $field, $_FILES[$field], $value);
+			} elseif (isset($source[$field . '_current']) && ($value === null || $value === '')) {
+				$value = $source[$field . '_current'];
+			}
+			$data[$field] = is_string($value) ? trim($value) : $value;
+		}
+		return $data;
+	}
+
+	/* Checks $data against $this->rules; each failure becomes a page error. Empty optional values are stored as NULL. */
+	public function validate_form(&$data) {
+		foreach ($this->rules as $field => $rules) {
+			$value = isset($data[$field]) ? $data[$field] : (isset($_POST[$field]) ? $_POST[$field] : '');
+			$label = ucwords(str_replace('_', ' ', $field));
+			foreach (array_filter(explode('|', $rules), 'strlen') as $rule) {
+				$parts = explode(',', $rule, 2);
+				$name = $parts[0];
+				$arg = isset($parts[1]) ? $parts[1] : '';
+				if ($name != 'required' && ($value === '' || $value === null)) {
+					continue;
+				}
+				$ok = true;
+				switch ($name) {
+					case 'required': $ok = $value !== '' && $value !== null; break;
+					case 'valid_email': $ok = filter_var($value, FILTER_VALIDATE_EMAIL) !== false; break;
+					case 'valid_url': $ok = filter_var($value, FILTER_VALIDATE_URL) !== false; break;
+					case 'numeric': $ok = is_numeric($value); break;
+					case 'integer': $ok = filter_var($value, FILTER_VALIDATE_INT) !== false; break;
+					case 'min_len': $ok = mb_strlen($value) >= (int)$arg; break;
+					case 'max_len': $ok = mb_strlen($value) <= (int)$arg; break;
+					case 'min_numeric': $ok = is_numeric($value) && $value >= $arg; break;
+					case 'max_numeric': $ok = is_numeric($value) && $value <= $arg; break;
+					case 'regex': $ok = (bool)preg_match($arg, $value); break;
+					case 'equalsfield': $ok = isset($_POST[$arg]) && $value === $_POST[$arg]; break;
+				}
+				if (!$ok) {
+					$this->set_page_error("$label: " . str_replace('_', ' ', $name) . ($arg !== '' && $name != 'regex' ? " $arg" : ''));
+					break;
+				}
+			}
+		}
+		foreach ($data as $field => $value) {
+			if ($value === '') {
+				$data[$field] = null;
+			}
+		}
+		return empty($this->page_errors);
+	}
+
+	/* Inserts a record and returns its new id. */
+	public function insert_record($table, $data) {
+		$cols = array_keys($data);
+		$this->query("INSERT INTO $table (" . implode(', ', $cols) . ") VALUES (" . implode(', ', array_fill(0, count($cols), '?')) . ")", array_values($data));
+		return $this->db()->lastInsertId();
+	}
+
+	public function update_record($table, $data, $where, $params) {
+		if (empty($data)) {
+			return;
+		}
+		$sets = array();
+		foreach (array_keys($data) as $col) {
+			$sets[] = "$col = ?";
+		}
+		$this->query("UPDATE $table SET " . implode(', ', $sets) . " WHERE " . implode(' AND ', $where), array_merge(array_values($data), $params));
+	}
+
+	/* Removes the uploaded files named in the file fields of the records about to be deleted. */
+	public function delete_files($table, $fields, $where, $params) {
+		if (empty($fields)) {
+			return;
+		}
+		foreach ($this->query("SELECT " . implode(', ', $fields) . " FROM $table WHERE " . implode(' AND ', $where), $params)->fetchAll() as $row) {
+			foreach ($row as $files) {
+				foreach (array_filter(explode(',', (string)$files), 'strlen') as $file) {
+					if (is_file($file)) {
+						unlink($file);
+					}
+				}
+			}
+		}
+	}
+
+	/* Sends the records as a CSV download. */
+	public function export_csv($records, $name) {
+		header('Content-Type: text/csv; charset=utf-8');
+		header('Content-Disposition: attachment; filename="' . $name . '.csv"');
+		$out = fopen('php://output', 'w');
+		if (!empty($records)) {
+			fputcsv($out, array_keys($records[0]));
+		}
+		foreach ($records as $row) {
+			fputcsv($out, $row);
+		}
+		fclose($out);
 	}
 
 	/* Called by the layout where the page goes; the view sees its data as $data. */
