@@ -203,15 +203,15 @@ Partial Public Class FormHome
             If Not destDir.Exists Then destDir.Create()
             For Each sourceFile In sourceDir.GetFiles
                 If Overwrite Then
-                    Dim destFile = Path.Combine(destDir.FullName.Trim("/"), sourceFile.Name.Trim("/"))
+                    Dim destFile = Path.Combine(destDir.FullName.TrimEnd("/"c), sourceFile.Name.Trim("/"))
                     ' An unlisted file is always overwritten. A listed file is copied only
                     ' when its Publish flag is set.
-                    Dim check = SystemConfig.PublishProjectFilesList.Find(Function(d) d.Path = destFile)
+                    Dim check = SystemConfig.PublishProjectFilesList.Find(Function(d) FilePublishMatch(d, New FileInfo(destFile)))
                     If IsNothing(check) Then
                         sourceFile.CopyTo(destFile, True)
                     ElseIf check.Publish Then
                         sourceFile.CopyTo(destFile, True)
-                        PublishCurrentFilePath.Text = destFile
+                        ShowPublishFilePath(destFile)
                     End If
                 Else
                     ' Without Overwrite, existing files are never replaced and only missing
@@ -236,16 +236,25 @@ Partial Public Class FormHome
         ' IndexOf returns -1 and the whole entry is returned.
         Return l.Substring(l.IndexOf("-") + 1)
     End Function
+    ''' <summary>
+    ''' The status bar shows the file being written. Publishing writes from the background worker's
+    ''' thread, so the label is set on the window's own thread.
+    ''' </summary>
+    Private Sub ShowPublishFilePath(fullpath As String)
+        BeginInvoke(Sub() PublishCurrentFilePath.Text = fullpath)
+    End Sub
+
     Public Sub WriteProjectFile(fullpath As String, txt As String)
         ' Files absent from the publish list are always written and any write error is
         ' swallowed. Listed files are written only when Publish is set, and their errors
         ' propagate to the caller.
-        Dim check = SystemConfig.PublishProjectFilesList.Find(Function(d) d.Path = fullpath)
+        ' The list holds paths relative to the project folder; fullpath is a whole path.
+        Dim check = SystemConfig.PublishProjectFilesList.Find(Function(d) FilePublishMatch(d, New FileInfo(fullpath)))
         If IsNothing(check) Then
             Try
                 ' False means the file is replaced rather than appended to.
                 My.Computer.FileSystem.WriteAllText(fullpath, txt, False, utf8withoutbom)
-                PublishCurrentFilePath.Text = fullpath
+                ShowPublishFilePath(fullpath)
             Catch ex As Exception
 
             End Try
@@ -253,7 +262,7 @@ Partial Public Class FormHome
         Else
             If check.Publish Then
                 My.Computer.FileSystem.WriteAllText(fullpath, txt, False, utf8withoutbom)
-                PublishCurrentFilePath.Text = fullpath
+                ShowPublishFilePath(fullpath)
             End If
         End If
 

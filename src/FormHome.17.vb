@@ -418,7 +418,8 @@ Partial Public Class FormHome
             End Try
         End If
 
-        SetPreviewUrl()
+        ' This runs in the background worker: the preview tab and browser are set on the window's thread.
+        Invoke(Sub() SetPreviewUrl())
 
         DeleteProjectFile(Path.Combine(ProjectDir, HelperDir & "new 1.cs"))
 

@@ -481,13 +481,13 @@ Partial Public Class FormHome
                         Me.Cursor = Cursors.Default
                         Return
                     End If
-                    ' Clearing Publish keeps later publishing from overwriting the manual edit.
-                    ' The file is written only after the user confirms.
-                    fp.Publish = False
                 End If
 
 
                 WriteProjectFile(Filepath, WinCodeEditor.EditorCode)
+                ' Clearing Publish keeps later publishing from overwriting the manual edit. It is
+                ' cleared after the write, which a cleared flag would skip.
+                If fp IsNot Nothing Then fp.Publish = False
                 Me.Cursor = Cursors.Default
             Else
                 Me.Cursor = Cursors.Default

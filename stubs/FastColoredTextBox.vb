@@ -53,7 +53,7 @@ Namespace FastColoredTextBoxNS
     End Class
 
     ''' <summary>
-    ''' Code editor: a docked multi-line TextBox. Text, WordWrap and ReadOnly are those of the inner box;
+    ''' Code editor: a docked multi-line TextBox. Text (once shown), WordWrap and ReadOnly are those of the inner box;
     ''' the other settings are kept as they are given.
     ''' </summary>
     Public Class FastColoredTextBox
@@ -78,9 +78,23 @@ Namespace FastColoredTextBoxNS
             .Dock = DockStyle.Fill
         }
 
+        ''' <summary>
+        ''' The text, kept apart from the inner box until the control is shown: a box that is never shown
+        ''' (the program's shared indenter) then works on plain strings, from any thread.
+        ''' </summary>
+        Private CurrentText As String = ""
+
         Public Sub New()
             Controls.Add(Box)
-            AddHandler Box.TextChanged, Sub(s, e) OnTextChanged(e)
+            AddHandler Box.TextChanged, Sub(s, e)
+                                            CurrentText = Box.Text
+                                            OnTextChanged(e)
+                                        End Sub
+        End Sub
+
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            If Box.Text <> CurrentText Then Box.Text = CurrentText
         End Sub
 
         Public Property AllowSeveralTextStyleDrawing As Boolean
@@ -113,10 +127,15 @@ Namespace FastColoredTextBoxNS
         <Browsable(True), DesignerSerializationVisibility(DesignerSerializationVisibility.Visible)>
         Public Overrides Property Text As String
             Get
-                Return Box.Text
+                Return CurrentText
             End Get
             Set(value As String)
-                Box.Text = value
+                If IsHandleCreated Then
+                    Box.Text = value
+                Else
+                    CurrentText = value
+                    OnTextChanged(EventArgs.Empty)
+                End If
             End Set
         End Property
 
@@ -140,11 +159,11 @@ Namespace FastColoredTextBoxNS
         End Property
 
         Public Sub SelectAll()
-            Box.SelectAll()
+            If IsHandleCreated Then Box.SelectAll()
         End Sub
 
         Public Sub AppendText(text As String)
-            Box.AppendText(text)
+            Me.Text &= text
         End Sub
 
         Private Shared ReadOnly VoidTags As String() = {"area", "base", "br", "col", "embed", "hr", "img", "input", "link", "meta", "param", "source", "track", "wbr"}
@@ -154,7 +173,7 @@ Namespace FastColoredTextBoxNS
         ''' self-closed or void opens a level, a closing tag ends one.
         ''' </summary>
         Public Sub DoAutoIndent()
-            Dim lines = Regex.Split(Box.Text, "\r?\n")
+            Dim lines = Regex.Split(Text, "\r?\n")
             Dim depth = 0
             Dim sb As New System.Text.StringBuilder()
             For i = 0 To lines.Length - 1
@@ -174,7 +193,7 @@ Namespace FastColoredTextBoxNS
                 If i < lines.Length - 1 Then sb.Append(vbCrLf)
                 depth = Math.Max(0, depth + opens - closes)
             Next
-            Box.Text = sb.ToString()
+            Text = sb.ToString()
         End Sub
 
         Protected Overrides Sub OnFontChanged(e As EventArgs)

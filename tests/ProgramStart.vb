@@ -69,6 +69,8 @@ Public Module ProgramStart
 
     Public Function StartHome(Optional freshTrial As Boolean = False) As FormHome
         If freshTrial Then Registry.CurrentUser.DeleteSubKeyTree(FormHome.ProjectKeyName, False)
+        ' The program's thread runs its window's messages: background work reports back to it, as under Application.Run.
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Dim home As FormHome = EvvaNex.My.MyProject.Forms.FormHome
         If Not home.Visible Then
             OnShown(Of FormTrialExpired)(Sub(f)
@@ -105,6 +107,7 @@ Public Class ProgramFixture
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        MessageAnswer = "No" ' closing asks whether to save an unsaved project
         ' The program's dialogs are its default instances: dispose them, then the main window.
         Dim forms = EvvaNex.My.MyProject.Forms
         For Each fi In forms.GetType().GetFields(Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)

@@ -40,6 +40,8 @@ Public Class ProjectJobTests
                 If phpServerAddr <> "" Then
                     f.RadioInternalServer.Checked = True
                     f.TxtSiteAddr.Text = phpServerAddr
+                Else
+                    f.RadioWebserver.Checked = True
                 End If
                 f.ButtonCreateProject.PerformClick()
             End Sub)

@@ -161,4 +161,105 @@ Public Class PublishTests
             StopPhpServer(port)
         End Try
     End Sub
+
+    ''' <summary>A MariaDB shop project on the PHP server, published once.</summary>
+    Private Shared Function PublishedShop(name As String, ByRef port As Integer) As FormHome
+        CreateMySqlShop(name)
+        ShopRows("mysql", "", name)
+        port = FreePort()
+        Dim home = StartHome()
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", name, NewFolder(name), "", "http://localhost:" & port & "/")
+        Publish(home)
+        Return home
+    End Function
+
+    <Fact>
+    Public Sub UntickedTableGetsNoPages()
+        CreateMySqlShop("shop_gen")
+        Dim home = StartHome()
+        Dim folder = NewFolder("shop_gen")
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_gen", folder)
+        Dim tables = home.DatabaseTreeView.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode))
+        tables.First(Function(n) n.Text = "orders").Checked = False
+        Publish(home)
+        Assert.True(IO.File.Exists(IO.Path.Combine(folder, "app/views/partials/customers/list.php")))
+        Assert.False(IO.Directory.Exists(IO.Path.Combine(folder, "app/views/partials/orders")))
+        Assert.DoesNotContain("function index", IO.File.ReadAllText(IO.Path.Combine(folder, "app/controllers/OrdersController.php")))
+    End Sub
+
+    <Fact>
+    Public Sub HandEditedViewCodeIsPublished()
+        CreateMySqlShop("shop_custom")
+        Dim home = StartHome()
+        Dim folder = NewFolder("shop_custom")
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_custom", folder)
+        Dim list = home.ActiveTables.First(Function(t) t.Name = "customers").ActionPages.First(Function(p) p.Name.ToLower = "list")
+        list.Custom = True
+        ' What the editor tab hands back (BindPageEditorCode): the generated code with a heading added.
+        list.CustomViewCode = "<h1>Our customers</h1>" & list.CustomViewCode
+        Publish(home)
+        Dim page = IO.File.ReadAllText(IO.Path.Combine(folder, "app/views/partials/customers/list.php"))
+        Assert.Contains("<h1>Our customers</h1>", page)
+        Assert.Contains("foreach ($records as $data)", page)
+    End Sub
+
+    <Fact>
+    Public Sub FileEditedInProjectFilesTabIsKeptByNextPublish()
+        Dim port As Integer
+        Dim home = PublishedShop("shop_files", port)
+        StopPhpServer(port)
+        home.TabControlWholePage.SelectedIndex = 3
+        Dim root = home.TreeViewProjectDirectory.Nodes(0)
+        GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(home.TreeViewProjectDirectory, {New TreeNodeMouseClickEventArgs(root, MouseButtons.Left, 1, 0, 0)})
+        Dim file = home.ListViewDirectoryExplorer.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "config.php").Tag.ToString()
+        ' The editor dialog is a web page that does not run here; its OK goes on as EditCodeInternal
+        ' does: the file is matched in the publish list, written, and left out of later publishes.
+        home.LoadPublishFiles()
+        Dim entry = home.SystemConfig.PublishProjectFilesList.First(Function(f) FormHome.FilePublishMatch(f, New IO.FileInfo(file)))
+        home.WriteProjectFile(file, IO.File.ReadAllText(file).Replace("define('SITE_NAME', 'Shop');", "define('SITE_NAME', 'Corner Shop');"))
+        entry.Publish = False
+        home.TabControlWholePage.SelectedIndex = 0
+        Publish(home)
+        Assert.Contains("Corner Shop", IO.File.ReadAllText(file))
+        StopPhpServer(port)
+    End Sub
+
+    <Fact>
+    Public Sub PreviewTabRepublishesWithoutCopyingTheFramework()
+        Dim port As Integer
+        Dim home = PublishedShop("shop_preview", port)
+        Try
+            Dim folder = home.SystemConfig.SystemLocation
+            IO.File.Delete(IO.Path.Combine(folder, ".htaccess"))
+            home.ActiveTables.First(Function(t) t.Name = "customers").ActionPages.First(Function(p) p.Name.ToLower = "list").ListPageProperty.EmptyRecordMessage = "Nobody yet"
+            home.TabControlWholePage.SelectedIndex = 0 ' the publish ends on the preview tab
+            home.TabControlWholePage.SelectedIndex = 2
+            WaitForPublish(home)
+            Assert.Contains("Nobody yet", IO.File.ReadAllText(IO.Path.Combine(folder, "app/views/partials/customers/list.php")))
+            Assert.False(IO.File.Exists(IO.Path.Combine(folder, ".htaccess")))
+            Assert.Equal("http://localhost:" & port & "/", home.TextBoxPreviewUrl.Text)
+        Finally
+            home.TabControlWholePage.SelectedIndex = 0
+            StopPhpServer(port)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChromeItemOpensTheSiteInTheBrowser()
+        Dim port As Integer
+        Dim home = PublishedShop("shop_browser", port)
+        Try
+            Dim tools = Environment.GetEnvironmentVariable("PATH").Split(IO.Path.PathSeparator).First(Function(d) IO.File.Exists(IO.Path.Combine(d, "chrome")))
+            Dim log = IO.Path.Combine(tools, "opened.txt")
+            IO.File.Delete(log)
+            home.ChromeToolStripMenuItem.PerformClick()
+            Dim until = Date.Now.AddSeconds(20)
+            Do Until IO.File.Exists(log) OrElse Date.Now > until
+                Threading.Thread.Sleep(100)
+            Loop
+            Assert.Equal("chrome http://localhost:" & port & "/", IO.File.ReadAllText(log).Trim())
+        Finally
+            StopPhpServer(port)
+        End Try
+    End Sub
 End Class
