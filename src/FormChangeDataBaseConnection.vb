@@ -37,6 +37,7 @@ Public Class FormChangeDataBaseConnection
         End If
         ' Runs on every confirm, even when nothing was changed.
         FormHome.SyncDataBase()
+        FormHome.ConnectedDatabaseLabel.Text = FormHome.SystemConfig.DatabaseName
     End Sub
 
     ''' <summary>

@@ -203,6 +203,7 @@ Public Class ProjectJobTests
                                                  End Sub)
         home.ToolStripButtonChangeDatabase.PerformClick()
         Assert.Equal("shop_b", home.SystemConfig.DatabaseName)
+        Assert.Equal("shop_b", home.ConnectedDatabaseLabel.Text)
         Assert.Contains("products", home.ActiveTables.Select(Function(t) t.Name))
     End Sub
 

@@ -130,6 +130,10 @@ Public Class PublishTests
         Try
             Assert.True(IO.File.Exists(IO.Path.Combine(folder, "app/controllers/CustomersController.php")))
             Assert.Contains(If(engine = "sqlite", "db/shop.sqlite", database), IO.File.ReadAllText(IO.Path.Combine(folder, "config.php")))
+            ' No snippet placeholder is left in what was written (PHP's own __construct and __DIR__ aside).
+            For Each f In IO.Directory.GetFiles(folder, "*.*", IO.SearchOption.AllDirectories).Where(Function(p) {".php", ".js", ".css"}.Contains(IO.Path.GetExtension(p)))
+                Assert.DoesNotMatch("__(?!construct|DIR__)[a-zA-Z0-9]", IO.File.ReadAllText(f))
+            Next
             Using v As New Visitor("http://localhost:" & port & "/")
                 Dim list = v.GetPage("customers")
                 Assert.Contains("Ada Lovelace", list)
