@@ -84,6 +84,13 @@ function user_login_status() {
 	return get_active_user() !== null;
 }
 
+/* The signed-in user's id, name, role, photo and e-mail, for the pages of an app with sign-in. */
+foreach (array('USER_ID', 'USER_NAME', 'USER_ROLE', 'USER_PHOTO', 'USER_EMAIL') as $name) {
+	if (defined($name . '_FIELD') && !defined($name)) {
+		define($name, get_active_user(constant($name . '_FIELD')));
+	}
+}
+
 $base = rtrim(str_replace('\\', '/', dirname($_SERVER['SCRIPT_NAME'])), '/');
 $url = isset($_GET['url']) ? $_GET['url'] : substr(parse_url($_SERVER['REQUEST_URI'], PHP_URL_PATH), strlen($base));
 $parts = array_values(array_filter(explode('/', trim($url, '/')), 'strlen'));
@@ -91,8 +98,13 @@ if (empty($parts)) {
 	$parts = array(DEFAULT_PAGE);
 }
 define('PAGE_NAME', strtolower($parts[0]));
-define('PAGE_ACTION', isset($parts[1]) ? strtolower($parts[1]) : 'index');
+$action = isset($parts[1]) ? strtolower($parts[1]) : 'index';
 $controller = ucfirst(PAGE_NAME) . 'Controller';
+/* A table's list page is its index action; menus and filters also reach it as <table>/list. */
+if ($action == 'list' && class_exists($controller) && !method_exists($controller, 'list')) {
+	$action = 'index';
+}
+define('PAGE_ACTION', $action);
 if (!preg_match('/^[a-z0-9_]+$/', PAGE_NAME . PAGE_ACTION) || !class_exists($controller) || !method_exists($controller, PAGE_ACTION)) {
 	http_response_code(404);
 	exit('Page not found');
