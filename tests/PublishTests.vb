@@ -167,22 +167,27 @@ Public Class PublishTests
     End Sub
 
     ''' <summary>A MariaDB shop project on the PHP server, published once.</summary>
-    Private Shared Function PublishedShop(name As String, ByRef port As Integer) As FormHome
+    ''' <summary>New Project on a new MariaDB shop database, in a new folder; served by the PHP server when a port is given.</summary>
+    Private Shared Function NewShop(name As String, ByRef folder As String, Optional port As Integer = 0) As FormHome
         CreateMySqlShop(name)
         ShopRows("mysql", "", name)
-        port = FreePort()
+        folder = NewFolder(name)
         Dim home = StartHome()
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", name, NewFolder(name), "", "http://localhost:" & port & "/")
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", name, folder, "", If(port > 0, "http://localhost:" & port & "/", ""))
+        Return home
+    End Function
+
+    Private Shared Function PublishedShop(name As String, ByRef port As Integer) As FormHome
+        port = FreePort()
+        Dim home = NewShop(name, "", port)
         Publish(home)
         Return home
     End Function
 
     <Fact>
     Public Sub UntickedTableGetsNoPages()
-        CreateMySqlShop("shop_gen")
-        Dim home = StartHome()
-        Dim folder = NewFolder("shop_gen")
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_gen", folder)
+        Dim folder As String = ""
+        Dim home = NewShop("shop_gen", folder)
         Dim tables = home.DatabaseTreeView.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode))
         tables.First(Function(n) n.Text = "orders").Checked = False
         Publish(home)
@@ -193,10 +198,8 @@ Public Class PublishTests
 
     <Fact>
     Public Sub HandEditedViewCodeIsPublished()
-        CreateMySqlShop("shop_custom")
-        Dim home = StartHome()
-        Dim folder = NewFolder("shop_custom")
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_custom", folder)
+        Dim folder As String = ""
+        Dim home = NewShop("shop_custom", folder)
         Dim list = home.ActiveTables.First(Function(t) t.Name = "customers").ActionPages.First(Function(p) p.Name.ToLower = "list")
         list.Custom = True
         ' What the editor tab hands back (BindPageEditorCode): the generated code with a heading added.
