@@ -92,7 +92,7 @@ Partial Public Class FormHome
 
                             Else
                                 'first find in which table its stored 
-                                Dim OldDataf = ActiveTb.Fields.FirstOrDefault(Function(g) g.FieldName = DataF.FieldName)
+                                Dim OldDataf = ActiveTb.Fields.FirstOrDefault(Function(g) g.FieldName = DataF.OldFieldName) ' a renamed field is found under its old name
                                 If OldDataf IsNot Nothing Then
                                     AllRenameFieldCommand &= RenameDBTableField(DataF)
                                 End If
@@ -106,7 +106,7 @@ Partial Public Class FormHome
                         ' A live column is kept when the design table or the field rename list has
                         ' a field of that name. Otherwise it is dropped.
                         Dim ii As Boolean = UNT.Fields.Exists(Function(g) g.FieldName = cdf.FieldName)
-                        Dim imre As Boolean = Renamefieldlist.Exists(Function(g) g.FieldName = cdf.FieldName)
+                        Dim imre As Boolean = Renamefieldlist.Exists(Function(g) g.OldFieldName = cdf.FieldName)
                         If ii = False And imre = False Then
                             AllDropTableFieldCommand &= DropDBTableFIeld(cdf)
                         End If
@@ -260,7 +260,7 @@ Partial Public Class FormHome
 
                             Else
                                 'first find in which table its stored 
-                                Dim OldDataf = ActiveTb.Fields.FirstOrDefault(Function(g) g.FieldName = DataF.FieldName)
+                                Dim OldDataf = ActiveTb.Fields.FirstOrDefault(Function(g) g.FieldName = DataF.OldFieldName) ' a renamed field is found under its old name
                                 If OldDataf IsNot Nothing Then
                                     AllRenameFieldCommand &= RenameDBTableFIeldPostgre(DataF)
                                 End If
@@ -272,7 +272,7 @@ Partial Public Class FormHome
                     'check fields to drop from table 
                     For Each cdf In ActiveTb.Fields
                         Dim ii As Boolean = UNT.Fields.Exists(Function(g) g.FieldName = cdf.FieldName)
-                        Dim imre As Boolean = Renamefieldlist.Exists(Function(g) g.FieldName = cdf.FieldName)
+                        Dim imre As Boolean = Renamefieldlist.Exists(Function(g) g.OldFieldName = cdf.FieldName)
                         If ii = False And imre = False Then
                             AllDropTableFieldCommand &= DropDBTableFIeldPostgre(cdf)
                         End If
@@ -394,7 +394,7 @@ Partial Public Class FormHome
 
                             Else
                                 'first find in which table its stored 
-                                Dim OldDataf = ActiveTb.Fields.FirstOrDefault(Function(g) g.FieldName = DataF.FieldName)
+                                Dim OldDataf = ActiveTb.Fields.FirstOrDefault(Function(g) g.FieldName = DataF.OldFieldName) ' a renamed field is found under its old name
                                 If OldDataf IsNot Nothing Then
                                     AreRecreating = True
                                     Exit For
@@ -409,7 +409,7 @@ Partial Public Class FormHome
                     'check fields to drop from table 
                     For Each cdf In ActiveTb.Fields
                         Dim ii As Boolean = UNT.Fields.Exists(Function(g) g.FieldName = cdf.FieldName)
-                        Dim imre As Boolean = Renamefieldlist.Exists(Function(g) g.FieldName = cdf.FieldName)
+                        Dim imre As Boolean = Renamefieldlist.Exists(Function(g) g.OldFieldName = cdf.FieldName)
                         If ii = False And imre = False Then
                             AreRecreating = True
                             Exit For
@@ -430,20 +430,22 @@ Partial Public Class FormHome
                     Dim recreatecommand = CreateDbTableSqlite(UNT)
                     Dim insertallcommand = ""
                     Dim FieldstoCopy = ""
-                    ' Data is copied by matching column name, using the columns the live table has
-                    ' now. Fields with blank names are left out.
-                    For Each dfm In ActiveTb.Fields
-                        If dfm.FieldName <> "" Then
+                    Dim FieldsToRead = ""
+                    ' The data is copied into the fields of the new design, from each one's old
+                    ' column: its old name when renamed; fields that are new or dropped are left out.
+                    For Each dfm In DatafieldsList
+                        Dim oldname = If(Renamefieldlist.Contains(dfm), dfm.OldFieldName, dfm.FieldName)
+                        If ActiveTb.Fields.Exists(Function(g) g.FieldName = oldname) Then
                             FieldstoCopy &= dfm.FieldName & ", "
+                            FieldsToRead &= oldname & ", "
                         End If
                     Next
-                    ' Removes the trailing separator, e.g. "id, name, " becomes "id, name".
                     FieldstoCopy = FieldstoCopy.Trim().Trim(","c)
                     ' When the live table has no named columns, no rebuild is queued, even if one
                     ' was flagged.
                     If FieldstoCopy <> "" Then
 
-                        insertallcommand = "INSERT INTO " + UNT.Name + "(" + FieldstoCopy + ") SELECT " + FieldstoCopy + " FROM old_" + UNT.Name + ";"
+                        insertallcommand = "INSERT INTO " + UNT.Name + "(" + FieldstoCopy + ") SELECT " + FieldsToRead.Trim().Trim(","c) + " FROM old_" + UNT.Name + ";"
                         Dim deleteDumy = "DROP TABLE IF EXISTS old_" + UNT.Name + ";"
                         Dim AllowForeignkey = "PRAGMA foreign_keys=on;"
                         'execute alteration if required, all in sequence

@@ -95,6 +95,8 @@ Public Class FormManageDb
                 'Active Fields View
                 ActiveFieldsDataGridView.AutoGenerateColumns = False
                 ActiveFieldsDataGridView.AutoSize = True
+                ' A cell still in edit is ended while its column exists (Mono's grid fails otherwise).
+                ActiveFieldsDataGridView.CurrentCell = Nothing
                 ActiveFieldsDataGridView.Columns.Clear()
                 DBnameTextbox.Text = Acttable.Name
                 ' A table with no fields starts with an INT id, size 11, auto-increment primary

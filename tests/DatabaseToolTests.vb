@@ -1,0 +1,154 @@
+''' <summary>The database tools, from the main window as a user runs them: manage tables, database views, custom views, keys.</summary>
+<Collection("Program")>
+Public Class DatabaseToolTests
+
+    Private Shared Function TableNode(home As FormHome, root As String, name As String) As TreeNode
+        Return home.DatabaseTreeView.Nodes(root).Nodes.Cast(Of TreeNode).FirstOrDefault(Function(n) n.Text = name)
+    End Function
+
+    ''' <summary>The field names of a table, as the database reports them.</summary>
+    Private Shared Function Columns(engine As String, database As String, file As String, table As String) As List(Of String)
+        Dim names As New List(Of String)
+        If engine = "mysql" Then
+            Using cn As New MySql.Data.MySqlClient.MySqlConnection("Server=127.0.0.1;Port=3306;Uid=appuser;Pwd=apppass;Database=" & database)
+                cn.Open()
+                Using r = New MySql.Data.MySqlClient.MySqlCommand("SHOW COLUMNS FROM " & table, cn).ExecuteReader()
+                    While r.Read() : names.Add(r.GetString(0)) : End While
+                End Using
+            End Using
+        Else
+            Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & file)
+                cn.Open()
+                Using r = New System.Data.SQLite.SQLiteCommand("PRAGMA table_info(" & table & ")", cn).ExecuteReader()
+                    While r.Read() : names.Add(r.GetString(1)) : End While
+                End Using
+            End Using
+        End If
+        Return names
+    End Function
+
+    Private Shared Function NewShopProject(home As FormHome, engine As String, name As String, ByRef file As String) As String
+        Dim folder = NewFolder(name)
+        If engine = "mysql" Then
+            CreateMySqlShop(name)
+            ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", name, folder)
+        Else
+            CreateSqliteShop(folder)
+            ProjectJobTests.NewProject(home, "sqlite", "", "", "", folder, IO.Path.Combine(folder, "shop.sqlite"))
+            file = IO.Path.Combine(folder, "shop.sqlite")
+        End If
+        Return folder
+    End Function
+
+    <Theory>
+    <InlineData("mysql")>
+    <InlineData("sqlite")>
+    Public Sub ManageDatabaseAltersTablesAndSyncsTheProject(engine As String)
+        Dim home = StartHome()
+        Dim file = ""
+        NewShopProject(home, engine, "shop_dbm_" & engine, file)
+        Dim database = "shop_dbm_" & engine
+
+        ' Add phone to customers and a table products(id, name).
+        OnShown(Of FormManageDb)(
+            Sub(f)
+                Dim customers = f.TreeViewComponents.Nodes("Tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "customers")
+                GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.TreeViewComponents, {New TreeNodeMouseClickEventArgs(customers, MouseButtons.Left, 1, 0, 0)})
+                f.ToolStripButton3.PerformClick()
+                Dim phone = f.Acttable.Fields.Last()
+                phone.FieldName = "phone" : phone.FieldType = "VARCHAR" : phone.Size = "30" : phone.Null = True
+                f.ToolStripButton1.PerformClick()
+                f.DBnameTextbox.Text = "products"
+                GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.DBnameTextbox.Control, {EventArgs.Empty}) ' the table name box loses the focus
+                Dim name = f.Acttable.Fields(1)
+                name.FieldName = "name" : name.FieldType = "VARCHAR" : name.Size = "100"
+                f.Button2.PerformClick()
+            End Sub)
+        home.BtnManageDB.PerformClick()
+        Assert.Contains("phone", Columns(engine, database, file, "customers"))
+        Assert.Equal({"id", "name"}, Columns(engine, database, file, "products"))
+        Assert.NotNull(TableNode(home, "tables", "products"))
+        Assert.Contains("phone", home.ActiveTables.First(Function(t) t.Name = "customers").Fields.Select(Function(x) x.FieldName))
+
+        ' Rename phone to mobile and drop email (customers, the first table, opens selected).
+        OnShown(Of FormManageDb)(
+            Sub(f)
+                Assert.Equal("customers", f.Acttable.Name)
+                f.Acttable.Fields.First(Function(x) x.FieldName = "phone").FieldName = "mobile"
+                Dim email = f.Acttable.Fields.FindIndex(Function(x) x.FieldName = "email")
+                f.ActiveFieldsDataGridView.ClearSelection()
+                f.ActiveFieldsDataGridView.Rows(email).Selected = True
+                f.ToolStripButton4.PerformClick()
+                f.Button2.PerformClick()
+            End Sub)
+        home.BtnManageDB.PerformClick()
+        Dim errors = String.Join(vbLf, Messages.Where(Function(m) m.StartsWith("Error Executing Query")))
+        Assert.True(errors = "", errors)
+        Dim cols = Columns(engine, database, file, "customers")
+        Assert.Contains("mobile", cols)
+        Assert.DoesNotContain("phone", cols)
+        Assert.DoesNotContain("email", cols)
+    End Sub
+
+    <Fact>
+    Public Sub ManageDatabaseIsRefusedForPostgreSql()
+        CreatePgShop("shop_dbm_pg")
+        Dim home = StartHome()
+        ProjectJobTests.NewProject(home, "postgres", "127.0.0.1", "5432", "shop_dbm_pg", NewFolder("shop_dbm_pg"))
+        Messages.Clear()
+        home.BtnManageDB.PerformClick()
+        Assert.Contains(Messages, Function(m) m.Contains("does not support management of POSTGRE database"))
+    End Sub
+
+    <Fact>
+    Public Sub DatabaseViewIsCreatedKeyedRenamedAndDropped()
+        Dim home = StartHome()
+        Dim file = ""
+        NewShopProject(home, "mysql", "shop_views", file)
+        ' An empty name is refused, then the view is made.
+        home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("views")
+        OnShown(Of FormAddView)(
+            Sub(f)
+                f.ButtonCreate.PerformClick()
+                f.TextBoxViewName.Text = "v_orders"
+                f.FormSqlEditor1.sqleditor_fctb.Text = "SELECT o.id, c.name, o.amount FROM orders o JOIN customers c ON c.id = o.customer_id"
+                f.ButtonCreate.PerformClick()
+            End Sub)
+        home.CreateDatabaseViewToolStripMenuItem.PerformClick()
+        Assert.Contains("View Name Cannot Be Empty", Messages)
+        Assert.Equal(1, CountOf("shop_views", "SELECT COUNT(*) FROM information_schema.VIEWS WHERE TABLE_SCHEMA = 'shop_views' AND TABLE_NAME = 'v_orders'"))
+        Dim node = TableNode(home, "views", "v_orders")
+        Assert.NotNull(node)
+
+        ' Its id is set as the key.
+        home.DatabaseTreeView.SelectedNode = node
+        Dim idnode = node.Nodes.Cast(Of TreeNode).First(Function(n) n.Text.StartsWith("id"))
+        GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(home.DatabaseTreeView, {New TreeNodeMouseClickEventArgs(idnode, MouseButtons.Right, 1, 0, 0)})
+        home.SetAsPrimaryKeyToolStripMenuItem.PerformClick()
+        Dim view = home.ActiveTables.First(Function(t) t.Name = "v_orders")
+        Assert.True(view.HasPrimaryKey)
+        Assert.Equal("id", view.PrimaryKey)
+
+        ' Renamed, then dropped.
+        home.DatabaseTreeView.SelectedNode = TableNode(home, "views", "v_orders")
+        OnShown(Of FormUpdateView)(Sub(f)
+                                       f.TextBox1.Text = "v_order_list"
+                                       f.Button1.PerformClick()
+                                   End Sub)
+        home.UpdateDatabaseView.PerformClick()
+        Assert.Equal(1, CountOf("shop_views", "SELECT COUNT(*) FROM information_schema.VIEWS WHERE TABLE_SCHEMA = 'shop_views'"))
+        Assert.NotNull(TableNode(home, "views", "v_order_list"))
+        Assert.Null(TableNode(home, "views", "v_orders"))
+        home.DatabaseTreeView.SelectedNode = TableNode(home, "views", "v_order_list")
+        home.DropDatabaseView.PerformClick()
+        Assert.Equal(0, CountOf("shop_views", "SELECT COUNT(*) FROM information_schema.VIEWS WHERE TABLE_SCHEMA = 'shop_views'"))
+        Assert.Null(TableNode(home, "views", "v_order_list"))
+    End Sub
+
+    Private Shared Function CountOf(database As String, sql As String) As Integer
+        Using cn As New MySql.Data.MySqlClient.MySqlConnection("Server=127.0.0.1;Port=3306;Uid=appuser;Pwd=apppass;Database=" & database)
+            cn.Open()
+            Return CInt(New MySql.Data.MySqlClient.MySqlCommand(sql, cn).ExecuteScalar())
+        End Using
+    End Function
+End Class
