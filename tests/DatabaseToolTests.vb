@@ -151,4 +151,73 @@ Public Class DatabaseToolTests
             Return CInt(New MySql.Data.MySqlClient.MySqlCommand(sql, cn).ExecuteScalar())
         End Using
     End Function
+
+    <Fact>
+    Public Sub CustomViewListsItsQueryRowsWhenPublished()
+        Dim home = StartHome()
+        Dim file = ""
+        Dim folder = NewShopProject(home, "mysql", "shop_cview", file)
+        RunMySql("shop_cview", "INSERT INTO customers(name) VALUES ('Ada'), ('Alan')",
+                 "INSERT INTO orders(customer_id, amount, status) VALUES (1, 10, 'new'), (1, 5, 'new'), (2, 7, 'paid')")
+        OnShown(Of FormAddView)(
+            Sub(f)
+                f.TextBoxViewName.Text = "sales_by_customer"
+                f.FormSqlEditor1.sqleditor_fctb.Text = "SELECT c.name, SUM(o.amount) AS total FROM orders o JOIN customers c ON c.id = o.customer_id GROUP BY c.name"
+                f.ButtonCreate.PerformClick()
+            End Sub)
+        home.CreateCustomView.PerformClick()
+        Assert.NotNull(TableNode(home, "customviews", "sales_by_customer"))
+        Assert.Equal({"name", "total"}, home.ActiveTables.First(Function(t) t.Name = "sales_by_customer").Fields.Select(Function(x) x.FieldName).ToArray())
+
+        Dim port = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        port.Start()
+        Dim siteport = CType(port.LocalEndpoint, Net.IPEndPoint).Port
+        port.Stop()
+        home.SystemConfig.ServerType = "PHP Inbuilt Server"
+        home.SystemConfig.SiteAddr = "http://localhost:" & siteport & "/"
+        PublishTests.Publish(home)
+        Try
+            Dim page = ""
+            Dim until = Date.Now.AddSeconds(20)
+            Do
+                Try
+                    page = New Net.WebClient().DownloadString("http://localhost:" & siteport & "/sales_by_customer")
+                    Exit Do
+                Catch ex As Net.WebException When Date.Now < until AndAlso ex.Response Is Nothing
+                    Threading.Thread.Sleep(200)
+                End Try
+            Loop
+            Assert.DoesNotContain("Warning:", page)
+            Assert.Matches("Ada[\s\S]*15", page)
+            Assert.Matches("Alan[\s\S]*7", page)
+        Finally
+            Process.Start("pkill", "-f ""php -S localhost:" & siteport & """").WaitForExit()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SqliteDatabaseViewIsCreatedAndDropped()
+        Dim home = StartHome()
+        Dim file = ""
+        NewShopProject(home, "sqlite", "shop_lite_views", file)
+        home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("views")
+        OnShown(Of FormAddView)(
+            Sub(f)
+                f.TextBoxViewName.Text = "v_orders"
+                f.FormSqlEditor1.sqleditor_fctb.Text = "SELECT o.id, c.name, o.amount FROM orders o JOIN customers c ON c.id = o.customer_id"
+                f.ButtonCreate.PerformClick()
+            End Sub)
+        home.CreateDatabaseViewToolStripMenuItem.PerformClick()
+        Dim views = Function() As Integer
+                        Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & file)
+                            cn.Open()
+                            Return CInt(New System.Data.SQLite.SQLiteCommand("SELECT COUNT(*) FROM sqlite_master WHERE type = 'view' AND name = 'v_orders'", cn).ExecuteScalar())
+                        End Using
+                    End Function
+        Assert.Equal(1, views())
+        home.DatabaseTreeView.SelectedNode = TableNode(home, "views", "v_orders")
+        home.DropDatabaseView.PerformClick()
+        Assert.Equal(0, views())
+        Assert.Null(TableNode(home, "views", "v_orders"))
+    End Sub
 End Class
