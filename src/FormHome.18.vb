@@ -131,8 +131,8 @@ Partial Public Class FormHome
         End If
     End Sub
 
-    Private Sub ButtonCreateViewPage_Click_2(sender As Object, e As EventArgs)
-        FormCreateDataView.ShowDialog()
+    Private Sub ButtonCreateViewPage_Click_2(sender As Object, e As EventArgs) Handles ButtonCreateViewPage.Click
+        FormCreateActionView.ShowDialog() ' the data view pages dialog
     End Sub
 
     ''' <summary>

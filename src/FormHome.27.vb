@@ -21,6 +21,7 @@ Partial Public Class FormHome
                 Case "view" : GenerateViewPageCode(page)
                 Case "add", "edit" : GenerateFormPageCode(page)
                 Case "delete" : GenerateDeletePageCode(page)
+                Case "custom" : GenerateCustomPageCode(page)
             End Select
             page.ControllerCode = regReplacePseudoCode.Replace(page.ControllerCode, "")
             page.ViewCode = ReplacePagePseudoIcons(regReplacePseudoCode.Replace(page.ViewCode, ""))
@@ -272,6 +273,16 @@ Partial Public Class FormHome
                                        "autologin", PhpBool(LoginRegistrationConfig.AutoLoginRegistration), "emailverification", PhpBool(LoginRegistrationConfig.EnableEmailVerification), "adminapprove", PhpBool(LoginRegistrationConfig.AdminApproveAccount),
                                        "auditlogsuccess", AuditLogCode(page, False), "auditlogfailed", AuditLogCode(page, True),
                                        "actionbefore", If(isadd, ap.ActionBeforeAdd, ep.ActionBeforeUpdate), "actionafter", If(isadd, ap.ActionAfterAdd, ep.ActionAfterUpdate), "modelfields", page.ModelCode)
+    End Sub
+
+    ''' <summary>
+    ''' A data view ("custom") page lists the rows of its own query (CustomSqlText), with the
+    ''' columns the query names.
+    ''' </summary>
+    Private Sub GenerateCustomPageCode(page As ActionPage)
+        page.ViewCode = CodeViews("listpagecustomview")
+        page.ControllerCode = FillCode(CodeActions("pagecustomaction"), "functionname", PageFunctionName(page), "viewfile", PageViewFile(page), "pagetitle", TrPhp(page.PageTitle),
+                                       "recordlimit", CStr(page.ListPageProperty.RecordLimit), "customsql", page.CustomSqlText.Trim.TrimEnd(";"c))
     End Sub
 
     Private Sub GenerateDeletePageCode(page As ActionPage)

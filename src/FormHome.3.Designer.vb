@@ -15,6 +15,7 @@ Partial Class FormHome
     Friend WithEvents ButtonDuplicateActionPage As ToolStripButton
     Friend WithEvents ToolStripSeparator15 As ToolStripSeparator
     Friend WithEvents ButtonRemoveDataView As ToolStripButton
+    Friend WithEvents ButtonCreateViewPage As ToolStripButton
     Friend WithEvents ToolStrip8 As ToolStrip
     Friend WithEvents ToolStripButton12 As ToolStripButton
     Friend WithEvents ToolStripSeparator17 As ToolStripSeparator

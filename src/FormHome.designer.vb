@@ -115,6 +115,7 @@ Partial Class FormHome
         Me.ButtonDuplicateActionPage = New ToolStripButton()
         Me.ToolStripSeparator15 = New ToolStripSeparator()
         Me.ButtonRemoveDataView = New ToolStripButton()
+        Me.ButtonCreateViewPage = New ToolStripButton()
         Me.ToolStrip8 = New ToolStrip()
         Me.ToolStripButton12 = New ToolStripButton()
         Me.ToolStripSeparator17 = New ToolStripSeparator()
@@ -479,10 +480,11 @@ Partial Class FormHome
         Me.CheckBoxToggleActions.AutoSize = True
         Me.CheckBoxToggleActions.Dock = DockStyle.Right
         Me.CheckBoxToggleActions.Text = "Generate All"
-        Me.ToolStrip7.Items.AddRange(New ToolStripItem() {Me.ButtonCreateActionPage, Me.ToolStripSeparator4, Me.ButtonDuplicateActionPage, Me.ToolStripSeparator15, Me.ButtonRemoveDataView})
+        Me.ToolStrip7.Items.AddRange(New ToolStripItem() {Me.ButtonCreateActionPage, Me.ToolStripSeparator4, Me.ButtonDuplicateActionPage, Me.ToolStripSeparator15, Me.ButtonRemoveDataView, Me.ButtonCreateViewPage})
         Me.ButtonCreateActionPage.Text = "New Page"
         Me.ButtonDuplicateActionPage.Text = "Duplicate Page"
         Me.ButtonRemoveDataView.Text = "Remove Page"
+        Me.ButtonCreateViewPage.Text = "Data View Pages"
         Me.DataGridViewActionPages.AllowUserToAddRows = False
         Me.DataGridViewActionPages.AllowUserToDeleteRows = False
         Me.DataGridViewActionPages.Dock = DockStyle.Fill

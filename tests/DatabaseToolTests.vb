@@ -220,4 +220,43 @@ Public Class DatabaseToolTests
         Assert.Equal(0, views())
         Assert.Null(TableNode(home, "views", "v_orders"))
     End Sub
+
+    <Fact>
+    Public Sub DataViewPageRunsItsQueryAndIsPublished()
+        Dim home = StartHome()
+        Dim file = ""
+        Dim folder = NewShopProject(home, "mysql", "shop_dataview", file)
+        RunMySql("shop_dataview", "INSERT INTO customers(name) VALUES ('Ada'), ('Alan')", "INSERT INTO orders(customer_id, amount, status) VALUES (2, 9, 'paid')")
+        home.DatabaseTreeView.SelectedNode = TableNode(home, "tables", "customers")
+        Dim rows = 0
+        OnShown(Of FormCreateActionView)(
+            Sub(f)
+                OnShown(Of FormAddActionPage)(Sub(a)
+                                                  a.TextBoxPageName.Text = "buyers"
+                                                  a.ComboBoxPageType.SelectedItem = "custom"
+                                                  a.ButtonOK.PerformClick()
+                                              End Sub)
+                f.ToolStripDropDownButton1.PerformClick()
+                f.LoadActionPage()
+                f.DataGridViewViews.Rows(0).Selected = True
+                f.SetActionSqlText()
+                f.Controls.Find("sqleditor_fctb", True)(0).Text = "SELECT c.name, o.amount FROM customers c JOIN orders o ON o.customer_id = c.id"
+                f.ToolStripButton3.PerformClick()
+                rows = CType(f.DataGridView1.DataSource, DataTable).Rows.Count
+                f.Button1.PerformClick()
+            End Sub)
+        home.ButtonCreateViewPage.PerformClick()
+        Assert.Equal(1, rows)
+        Dim page = home.ActiveTables.First(Function(t) t.Name = "customers").ActionPages.First(Function(p) p.Name = "buyers")
+        Assert.Equal("custom", page.Type)
+        Publish(home)
+        Dim view = IO.File.ReadAllText(IO.Path.Combine(folder, "app/controllers/CustomersController.php"))
+        Assert.Contains("function buyers()", view)
+        Assert.Contains("JOIN orders o ON o.customer_id = c.id", view)
+        Assert.True(IO.File.Exists(IO.Path.Combine(folder, "app/views/partials/customers/buyers.php")))
+    End Sub
+
+    Private Shared Sub Publish(home As FormHome)
+        PublishTests.Publish(home)
+    End Sub
 End Class
