@@ -259,4 +259,39 @@ Public Class DatabaseToolTests
     Private Shared Sub Publish(home As FormHome)
         PublishTests.Publish(home)
     End Sub
+
+    <Fact>
+    Public Sub QueryBuilderJoinsTablesIntoTheDataViewQuery()
+        Dim home = StartHome()
+        Dim file = ""
+        NewShopProject(home, "mysql", "shop_builder", file)
+        RunMySql("shop_builder", "INSERT INTO customers(name) VALUES ('Ada')", "INSERT INTO orders(customer_id, amount, status) VALUES (1, 4, 'new')")
+        home.DatabaseTreeView.SelectedNode = TableNode(home, "tables", "customers")
+        Dim sql = "", results = 0
+        OnShown(Of FormCreateActionView)(
+            Sub(f)
+                OnShown(Of FormQueryCreator)(
+                    Sub(q)
+                        For Each t In {"customers", "orders"}
+                            q.ComboBox1.Text = t
+                            q.Button4.PerformClick()
+                        Next
+                        Dim customers = q.Builder.Tables(0), orders = q.Builder.Tables(1)
+                        q.JoinTable(customers.Fields.First(Function(x) x.FieldName = "id"), orders.Fields.First(Function(x) x.FieldName = "customer_id"))
+                        For Each field In customers.Fields.Concat(orders.Fields)
+                            If field.FieldName <> "name" And field.FieldName <> "amount" Then field.Selected = False
+                        Next
+                        q.TabControl1.SelectedIndex = 1
+                        q.TabControl1.SelectedIndex = 2
+                        results = q.ResultDataGridView.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+                        q.ButtonOkay.PerformClick()
+                    End Sub)
+                f.ToolStripButton2.PerformClick()
+                sql = f.Controls.Find("sqleditor_fctb", True)(0).Text
+                f.Button1.PerformClick()
+            End Sub)
+        home.ButtonCreateViewPage.PerformClick()
+        Assert.Matches("(?is)select.*name.*amount.*from.*customers.*join.*orders", sql)
+        Assert.Equal(1, results)
+    End Sub
 End Class
