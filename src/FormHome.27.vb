@@ -371,7 +371,12 @@ Partial Public Class FormHome
         If multirow Then name = "row<?php echo $row ?>[" & f.FieldName & "]"
         If isarray Then name &= "[]"
         Dim value As String = "$data['" & f.FieldName & "']"
-        If isadd Then value = If(multirow, PhpValue(f.DefaultValue), "get_value('" & f.FieldName & "', " & PhpValue(f.DefaultValue) & ")")
+        If isadd Then
+            Dim defaultvalue As String = PhpValue(f.DefaultValue)
+            ' A default value chosen "From Database" is the value its query returns, read through SharedController.
+            If IsSqlQuery(f.DefaultValue) Then defaultvalue = "(new SharedController())->" & AddComponentModelSqlQueryValueFunction(TableRoute(page.Table) & "_" & f.FieldName & "_default", f.DefaultValue) & "()"
+            value = If(multirow, defaultvalue, "get_value('" & f.FieldName & "', " & defaultvalue & ")")
+        End If
         Return FillCode(res, "controlname", name, "controlid", "ctrl-" & f.FieldName, "fieldname", f.FieldName, "fieldvalue", value, "required", If(f.Required, "required", ""),
                         "readonly", If(f.Read_Only, "readonly", ""), "disabled", If(f.Disabled, "disabled", ""), "inputicon", f.InputIcon, "minlength", f.MinLength, "maxlength", f.MaxLength,
                         "minvalue", f.MinValue, "maxvalue", f.MaxValue, "valuestep", f.ValueStep, "pattern", f.RegExp, "valueexistfunction", existfunction,

@@ -128,6 +128,10 @@ Public Class DatabaseToolTests
         Dim view = home.ActiveTables.First(Function(t) t.Name = "v_orders")
         Assert.True(view.HasPrimaryKey)
         Assert.Equal("id", view.PrimaryKey)
+        idnode = TableNode(home, "views", "v_orders").Nodes.Cast(Of TreeNode).First(Function(n) n.Text.StartsWith("id"))
+        GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(home.DatabaseTreeView, {New TreeNodeMouseClickEventArgs(idnode, MouseButtons.Right, 1, 0, 0)})
+        home.RemovePrimaryKeyToolStripMenuItem.PerformClick()
+        Assert.False(view.HasPrimaryKey)
 
         ' Renamed, then dropped.
         home.DatabaseTreeView.SelectedNode = TableNode(home, "views", "v_orders")
@@ -294,4 +298,48 @@ Public Class DatabaseToolTests
         Assert.Matches("(?is)select.*name.*amount.*from.*customers.*join.*orders", sql)
         Assert.Equal(1, results)
     End Sub
+
+    <Fact>
+    Public Sub DefaultValueFromDatabaseIsWrittenInTheSqlEditorAndPublished()
+        Dim home = StartHome()
+        Dim file = ""
+        Dim folder = NewShopProject(home, "mysql", "shop_sqleditor", file)
+        home.DatabaseTreeView.SelectedNode = TableNode(home, "tables", "orders")
+        Dim add = home.ActTable.ActionPages.First(Function(p) p.Type.ToLower = "add")
+        Dim status = add.FormFields.First(Function(x) x.FieldName = "status")
+        FormHome.ActActionFieldName = "status"
+        home.ActActionFormField = status
+        home.SetFieldTagProperties()
+        ' The user picks "[Select From Database]" for the field's default value in its property grid.
+        Dim grid = home.PropertyGridFormTextbox
+        Dim item = EnumerateItems(grid.SelectedGridItem.Parent).First(Function(i) i.PropertyDescriptor IsNot Nothing AndAlso i.PropertyDescriptor.Name = "DefaultValue")
+        Dim old = item.Value
+        item.PropertyDescriptor.SetValue(grid.SelectedObject, "[Select From Database]")
+        Dim editorShown = False
+        OnShown(Of FormQueryEditor)(Sub(f)
+                                        editorShown = True
+                                        f.FormSqlEditor1.sqleditor_fctb.Text = "SELECT 'waiting'"
+                                        f.Button2.PerformClick()
+                                    End Sub)
+        GetType(PropertyGrid).GetMethod("OnPropertyValueChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New PropertyValueChangedEventArgs(EnumerateItems(grid.SelectedGridItem.Parent).First(Function(i) i.PropertyDescriptor IsNot Nothing AndAlso i.PropertyDescriptor.Name = "DefaultValue"), old)})
+        Assert.True(editorShown)
+        Assert.Equal("""SELECT 'waiting'""", status.DefaultValue)
+        Publish(home)
+        Assert.Contains("_default()", IO.File.ReadAllText(IO.Path.Combine(folder, "app/views/partials/orders/add.php")))
+        Assert.Contains("SELECT 'waiting'", IO.File.ReadAllText(IO.Path.Combine(folder, "app/controllers/SharedController.php")))
+    End Sub
+
+    Private Shared Iterator Function EnumerateItems(item As GridItem) As IEnumerable(Of GridItem)
+        Do While item.Parent IsNot Nothing
+            item = item.Parent
+        Loop
+        Dim stack As New Stack(Of GridItem)({item})
+        Do While stack.Count > 0
+            Dim i = stack.Pop()
+            Yield i
+            For Each c As GridItem In i.GridItems
+                stack.Push(c)
+            Next
+        Loop
+    End Function
 End Class
