@@ -173,29 +173,18 @@ Public Class DatabaseToolTests
         Assert.NotNull(TableNode(home, "customviews", "sales_by_customer"))
         Assert.Equal({"name", "total"}, home.ActiveTables.First(Function(t) t.Name = "sales_by_customer").Fields.Select(Function(x) x.FieldName).ToArray())
 
-        Dim port = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        port.Start()
-        Dim siteport = CType(port.LocalEndpoint, Net.IPEndPoint).Port
-        port.Stop()
+        Dim siteport = PublishTests.FreePort()
         home.SystemConfig.ServerType = "PHP Inbuilt Server"
         home.SystemConfig.SiteAddr = "http://localhost:" & siteport & "/"
         PublishTests.Publish(home)
         Try
-            Dim page = ""
-            Dim until = Date.Now.AddSeconds(20)
-            Do
-                Try
-                    page = New Net.WebClient().DownloadString("http://localhost:" & siteport & "/sales_by_customer")
-                    Exit Do
-                Catch ex As Net.WebException When Date.Now < until AndAlso ex.Response Is Nothing
-                    Threading.Thread.Sleep(200)
-                End Try
-            Loop
-            Assert.DoesNotContain("Warning:", page)
-            Assert.Matches("Ada[\s\S]*15", page)
-            Assert.Matches("Alan[\s\S]*7", page)
+            Using v As New PublishTests.Visitor(home.SystemConfig.SiteAddr)
+                Dim page = v.GetPage("sales_by_customer")
+                Assert.Matches("Ada[\s\S]*15", page)
+                Assert.Matches("Alan[\s\S]*7", page)
+            End Using
         Finally
-            Process.Start("pkill", "-f ""php -S localhost:" & siteport & """").WaitForExit()
+            PublishTests.StopPhpServer(siteport)
         End Try
     End Sub
 

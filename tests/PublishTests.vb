@@ -6,7 +6,7 @@ Imports System.Text.RegularExpressions
 <Collection("Program")>
 Public Class PublishTests
 
-    Private Shared Function FreePort() As Integer
+    Friend Shared Function FreePort() As Integer
         Dim l As New Sockets.TcpListener(IPAddress.Loopback, 0)
         l.Start()
         Dim port = CType(l.LocalEndpoint, IPEndPoint).Port
@@ -31,7 +31,7 @@ Public Class PublishTests
     End Sub
 
     ''' <summary>A visitor of the published site: keeps its session cookie and reads the form token of a page.</summary>
-    Private Class Visitor
+    Friend Class Visitor
         Implements IDisposable
         ReadOnly Client As HttpClient
         Public ReadOnly Site As String
@@ -73,7 +73,7 @@ Public Class PublishTests
         End Sub
     End Class
 
-    Private Shared Sub StopPhpServer(port As Integer)
+    Friend Shared Sub StopPhpServer(port As Integer)
         Process.Start("pkill", "-f ""php -S localhost:" & port & """").WaitForExit()
     End Sub
 
