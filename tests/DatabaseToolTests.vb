@@ -8,19 +8,24 @@ Public Class DatabaseToolTests
 
     ''' <summary>The field names of a table, as the database reports them.</summary>
     Private Shared Function Columns(engine As String, database As String, file As String, table As String) As List(Of String)
-        Dim names As New List(Of String)
+        Return ColumnTypes(engine, database, file, table).Keys.ToList()
+    End Function
+
+    ''' <summary>The field names of a table with their types, as the database reports them.</summary>
+    Private Shared Function ColumnTypes(engine As String, database As String, file As String, table As String) As Dictionary(Of String, String)
+        Dim names As New Dictionary(Of String, String)
         If engine = "mysql" Then
             Using cn As New MySql.Data.MySqlClient.MySqlConnection("Server=127.0.0.1;Port=3306;Uid=appuser;Pwd=apppass;Database=" & database)
                 cn.Open()
                 Using r = New MySql.Data.MySqlClient.MySqlCommand("SHOW COLUMNS FROM " & table, cn).ExecuteReader()
-                    While r.Read() : names.Add(r.GetString(0)) : End While
+                    While r.Read() : names.Add(r.GetString(0), r.GetString(1).ToLower()) : End While
                 End Using
             End Using
         Else
             Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & file)
                 cn.Open()
                 Using r = New System.Data.SQLite.SQLiteCommand("PRAGMA table_info(" & table & ")", cn).ExecuteReader()
-                    While r.Read() : names.Add(r.GetString(1)) : End While
+                    While r.Read() : names.Add(r.GetString(1), r.GetString(2).ToLower()) : End While
                 End Using
             End Using
         End If
@@ -75,6 +80,7 @@ Public Class DatabaseToolTests
             Sub(f)
                 Assert.Equal("customers", f.Acttable.Name)
                 f.Acttable.Fields.First(Function(x) x.FieldName = "phone").FieldName = "mobile"
+                f.Acttable.Fields.First(Function(x) x.FieldName = "name").FieldType = "TEXT"
                 Dim email = f.Acttable.Fields.FindIndex(Function(x) x.FieldName = "email")
                 f.ActiveFieldsDataGridView.ClearSelection()
                 f.ActiveFieldsDataGridView.Rows(email).Selected = True
@@ -88,6 +94,7 @@ Public Class DatabaseToolTests
         Assert.Contains("mobile", cols)
         Assert.DoesNotContain("phone", cols)
         Assert.DoesNotContain("email", cols)
+        Assert.Equal("text", ColumnTypes(engine, database, file, "customers")("name"))
     End Sub
 
     <Fact>
