@@ -1,0 +1,81 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>Page and field settings, made in the main window and its dialogs, as the published pages show them.</summary>
+<Collection("Program")>
+Public Class PageSettingTests
+
+    <Fact>
+    Public Sub ListPageSettingsReachThePublishedPage()
+        CreateMySqlShop("shop_pages")
+        RunMySql("shop_pages", "INSERT INTO customers(name) VALUES ('Ada')",
+                 "INSERT INTO orders(customer_id, amount, status) VALUES (1, 1, 'new'), (1, 20, 'new'), (1, 30, 'paid'), (1, 40, 'new'), (1, 50, 'paid'), (1, 60, 'new'), (1, 70, 'paid'), (1, 80, 'new')")
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_pages", NewFolder("shop_pages"), "", "http://localhost:" & port & "/")
+        home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "orders")
+        Dim list = home.ActTable.ActionPages.First(Function(p) p.Type.ToLower = "list")
+        Assert.Same(list, home.ActActionPage)
+        ' The list page's properties, as its property grid sets them.
+        list.ListPageProperty.RecordLimit = 5
+        list.ListPageProperty.Filters = "orders.amount > 1"
+        list.ListPageProperty.OrderField = "orders.amount DESC"
+        list.ListFields.First(Function(f) f.FieldName = "status").Output = False
+        ' A computed column, through the Add Field dialog of the page's fields.
+        OnShown(Of FormCustomFieldExpression)(Sub(f)
+                                                  f.TextBoxFieldName.Text = "gross"
+                                                  f.TextBoxExpression.Text = "orders.amount * 2"
+                                                  f.ButtonOK.PerformClick()
+                                              End Sub)
+        home.ButtonAddActionField.PerformClick()
+        PublishTests.Publish(home)
+        Try
+            Using v As New PublishTests.Visitor("http://localhost:" & port & "/")
+                Dim page = v.GetPage("orders")
+                Dim amounts = Regex.Matches(page, "data-rec-id=""\d+"">.*?td-amount[^>]*>(?:<[^>]+>)*([0-9.]+)", RegexOptions.Singleline).Cast(Of Match).Select(Function(m) CDec(m.Groups(1).Value)).ToList()
+                Assert.Equal({80D, 70D, 60D, 50D, 40D}, amounts)
+                Assert.Contains("page_no=2", page)
+                Assert.Contains("160", page) ' gross of the first row
+                Assert.DoesNotContain("td-status", page)
+                Dim second = v.GetPage("orders?page_no=2")
+                Assert.Contains(">30", second)
+                Assert.DoesNotContain("data-rec-id=""1""", second) ' the filter leaves out amount 1
+            End Using
+        Finally
+            PublishTests.StopPhpServer(port)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FormFieldControlsReachThePublishedForm()
+        CreateMySqlShop("shop_fields")
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        Dim folder = NewFolder("shop_fields")
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_fields", folder, "", "http://localhost:" & port & "/")
+        Dim tables = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode)
+        ' customers.email becomes an e-mail box and orders.status a select of pending and paid, as the field grids set them.
+        home.DatabaseTreeView.SelectedNode = tables.First(Function(n) n.Text = "customers")
+        Dim email = home.ActTable.ActionPages.First(Function(p) p.Type.ToLower = "add").FormFields.First(Function(f) f.FieldName = "email")
+        email.TextboxType = "Email"
+        home.DatabaseTreeView.SelectedNode = tables.First(Function(n) n.Text = "orders")
+        Dim status = home.ActTable.ActionPages.First(Function(p) p.Type.ToLower = "add").FormFields.First(Function(f) f.FieldName = "status")
+        status.FormTag = "Select"
+        status.DataSource = "[""pending"",""paid""]"
+        ' A new page needs a name: the dialog refuses an empty one.
+        OnShown(Of FormAddActionPage)(Sub(f)
+                                          f.ButtonOK.PerformClick()
+                                          f.Close()
+                                      End Sub)
+        home.ButtonCreateActionPage.PerformClick()
+        Assert.Contains("Please Enter The New Page Name", Messages)
+        PublishTests.Publish(home)
+        Try
+            Using v As New PublishTests.Visitor("http://localhost:" & port & "/")
+                Assert.Matches("<input id=""ctrl-email""[^>]*type=""email""", v.GetPage("customers/add"))
+                Assert.Matches("<select id=""ctrl-status""[\s\S]*<option value=""pending""[\s\S]*<option value=""paid""[\s\S]*</select>", v.GetPage("orders/add"))
+            End Using
+        Finally
+            PublishTests.StopPhpServer(port)
+        End Try
+    End Sub
+End Class
