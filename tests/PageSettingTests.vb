@@ -78,4 +78,38 @@ Public Class PageSettingTests
             PublishTests.StopPhpServer(port)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub JoinedTableAddsItsColumnToTheList()
+        CreateMySqlShop("shop_join")
+        RunMySql("shop_join", "INSERT INTO customers(name) VALUES ('Ada')", "INSERT INTO orders(customer_id, amount, status) VALUES (1, 12, 'new')")
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_join", NewFolder("shop_join"), "", "http://localhost:" & port & "/")
+        home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "orders")
+        Dim list = home.ActActionPage
+        ' What the Join Tables editor of the list page's property grid does: the join dialog on the page's joins.
+        Dim joins = If(list.ListPageProperty.Join, New List(Of JoinTableModel))
+        Using dialog As New FormJoinTableModel With {.JoinList = joins}
+            OnShown(Of FormJoinTableModel)(Sub(f)
+                                               f.AllTableList.SelectedItem = "customers"
+                                               f.ButtonAdd.PerformClick()
+                                               f.JoinList(0).JoinType = "LEFT JOIN"
+                                               f.JoinList(0).LeftField = "orders.customer_id"
+                                               f.JoinList(0).RightField = "customers.id"
+                                               f.Button1.PerformClick()
+                                           End Sub)
+            Assert.Equal(DialogResult.OK, dialog.ShowDialog())
+            list.ListPageProperty.Join = dialog.JoinList
+        End Using
+        Assert.Contains("customers_name", list.ListFields.Select(Function(f) f.FieldName))
+        PublishTests.Publish(home)
+        Try
+            Using v As New PublishTests.Visitor("http://localhost:" & port & "/")
+                Assert.Matches("td-customers_name[^>]*>(<[^>]+>)*Ada", v.GetPage("orders"))
+            End Using
+        Finally
+            PublishTests.StopPhpServer(port)
+        End Try
+    End Sub
 End Class
