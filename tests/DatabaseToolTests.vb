@@ -184,15 +184,12 @@ Public Class DatabaseToolTests
         home.SystemConfig.ServerType = "PHP Inbuilt Server"
         home.SystemConfig.SiteAddr = "http://localhost:" & siteport & "/"
         PublishTests.Publish(home)
-        Try
-            Using v As New PublishTests.Visitor(home.SystemConfig.SiteAddr)
+        PublishTests.Visit(home.SystemConfig.SiteAddr, siteport,
+            Sub(v)
                 Dim page = v.GetPage("sales_by_customer")
                 Assert.Matches("Ada[\s\S]*15", page)
                 Assert.Matches("Alan[\s\S]*7", page)
-            End Using
-        Finally
-            PublishTests.StopPhpServer(siteport)
-        End Try
+            End Sub)
     End Sub
 
     <Fact>

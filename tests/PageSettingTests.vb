@@ -28,8 +28,8 @@ Public Class PageSettingTests
                                               End Sub)
         home.ButtonAddActionField.PerformClick()
         PublishTests.Publish(home)
-        Try
-            Using v As New PublishTests.Visitor("http://localhost:" & port & "/")
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
                 Dim page = v.GetPage("orders")
                 Dim amounts = Regex.Matches(page, "data-rec-id=""\d+"">.*?td-amount[^>]*>(?:<[^>]+>)*([0-9.]+)", RegexOptions.Singleline).Cast(Of Match).Select(Function(m) CDec(m.Groups(1).Value)).ToList()
                 Assert.Equal({80D, 70D, 60D, 50D, 40D}, amounts)
@@ -39,10 +39,7 @@ Public Class PageSettingTests
                 Dim second = v.GetPage("orders?page_no=2")
                 Assert.Contains(">30", second)
                 Assert.DoesNotContain("data-rec-id=""1""", second) ' the filter leaves out amount 1
-            End Using
-        Finally
-            PublishTests.StopPhpServer(port)
-        End Try
+            End Sub)
     End Sub
 
     <Fact>
@@ -69,14 +66,11 @@ Public Class PageSettingTests
         home.ButtonCreateActionPage.PerformClick()
         Assert.Contains("Please Enter The New Page Name", Messages)
         PublishTests.Publish(home)
-        Try
-            Using v As New PublishTests.Visitor("http://localhost:" & port & "/")
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
                 Assert.Matches("<input id=""ctrl-email""[^>]*type=""email""", v.GetPage("customers/add"))
                 Assert.Matches("<select id=""ctrl-status""[\s\S]*<option value=""pending""[\s\S]*<option value=""paid""[\s\S]*</select>", v.GetPage("orders/add"))
-            End Using
-        Finally
-            PublishTests.StopPhpServer(port)
-        End Try
+            End Sub)
     End Sub
 
     <Fact>
@@ -104,12 +98,9 @@ Public Class PageSettingTests
         End Using
         Assert.Contains("customers_name", list.ListFields.Select(Function(f) f.FieldName))
         PublishTests.Publish(home)
-        Try
-            Using v As New PublishTests.Visitor("http://localhost:" & port & "/")
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
                 Assert.Matches("td-customers_name[^>]*>(<[^>]+>)*Ada", v.GetPage("orders"))
-            End Using
-        Finally
-            PublishTests.StopPhpServer(port)
-        End Try
+            End Sub)
     End Sub
 End Class

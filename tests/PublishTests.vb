@@ -73,6 +73,17 @@ Public Class PublishTests
         End Sub
     End Class
 
+    ''' <summary>A visit of the site the program serves on the port; its PHP server is stopped afterwards.</summary>
+    Friend Shared Sub Visit(site As String, port As Integer, act As Action(Of Visitor))
+        Try
+            Using v As New Visitor(site)
+                act(v)
+            End Using
+        Finally
+            StopPhpServer(port)
+        End Try
+    End Sub
+
     Friend Shared Sub StopPhpServer(port As Integer)
         Process.Start("pkill", "-f ""php -S localhost:" & port & """").WaitForExit()
     End Sub
