@@ -103,4 +103,26 @@ Public Class PageSettingTests
                 Assert.Matches("td-customers_name[^>]*>(<[^>]+>)*Ada", v.GetPage("orders"))
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub DuplicatedPageIsPublishedWithItsMenuEntry()
+        CreateMySqlShop("shop_dup")
+        RunMySql("shop_dup", "INSERT INTO customers(name) VALUES ('Ada')")
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        Dim folder = NewFolder("shop_dup")
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_dup", folder, "", "http://localhost:" & port & "/")
+        home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "customers")
+        ' The page name is asked with an input box (a plain form).
+        OnShown(Of Form)(Sub(f)
+                             f.Controls.OfType(Of TextBox)().First().Text = "vip"
+                             CType(f.AcceptButton, Button).PerformClick()
+                         End Sub)
+        home.ButtonDuplicateActionPage.PerformClick()
+        Assert.Contains("vip", home.ActTable.ActionPages.Select(Function(p) p.Name))
+        PublishTests.Publish(home)
+        Assert.True(IO.File.Exists(IO.Path.Combine(folder, "app/views/partials/customers/vip.php")))
+        Assert.Contains("customers/vip", IO.File.ReadAllText(IO.Path.Combine(folder, "helpers/Menu.php")))
+        PublishTests.Visit("http://localhost:" & port & "/", port, Sub(v) Assert.Contains("Ada", v.GetPage("customers/vip")))
+    End Sub
 End Class
