@@ -125,4 +125,21 @@ Public Class PageSettingTests
         Assert.Contains("customers/vip", IO.File.ReadAllText(IO.Path.Combine(folder, "helpers/Menu.php")))
         PublishTests.Visit("http://localhost:" & port & "/", port, Sub(v) Assert.Contains("Ada", v.GetPage("customers/vip")))
     End Sub
+
+    <Fact>
+    Public Sub AddedDashboardGetsItsPage()
+        CreateMySqlShop("shop_dash")
+        Dim home = StartHome()
+        Dim folder = NewFolder("shop_dash")
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_dash", folder)
+        OnShown(Of FormManageDashboards)(Sub(f)
+                                             f.TextBoxName.Text = "manager"
+                                             f.ButtonOK.PerformClick()
+                                         End Sub)
+        home.BtnAddDashboard.PerformClick()
+        Assert.Contains("manager", home.DashboardPages.Select(Function(d) d.Name))
+        Assert.Equal("manager", home.PageCombobox.Text)
+        PublishTests.Publish(home)
+        Assert.True(IO.File.Exists(IO.Path.Combine(folder, "app/views/partials/home/manager.php")))
+    End Sub
 End Class
