@@ -142,4 +142,37 @@ Public Class PageSettingTests
         PublishTests.Publish(home)
         Assert.True(IO.File.Exists(IO.Path.Combine(folder, "app/views/partials/home/manager.php")))
     End Sub
+
+    <Fact>
+    Public Sub BarChartOnHomeShowsItsData()
+        CreateMySqlShop("shop_chart")
+        RunMySql("shop_chart", "INSERT INTO customers(name) VALUES ('Ada')",
+                 "INSERT INTO orders(customer_id, amount, status) VALUES (1, 1, 'pending'), (1, 2, 'pending'), (1, 3, 'paid')")
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_chart", NewFolder("shop_chart"), "", "http://localhost:" & port & "/")
+        ' The page designer on Home: a double click on the palette's bar chart adds one.
+        home.TabControlWholePage.SelectedIndex = 1
+        home.PageCombobox.SelectedItem = home.PageCombobox.Items.Cast(Of Object).First(Function(i) i.ToString().ToLower() = "home")
+        Dim bar = home.TreeViewComponents.Nodes("charts").Nodes.Cast(Of TreeNode).First(Function(n) n.Text.ToLower().StartsWith("bar"))
+        home.TreeViewComponents.SelectedNode = bar
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(home.TreeViewComponents, {EventArgs.Empty})
+        Dim chart = home.DashboardPages.First(Function(d) d.Name.ToLower() = "home").PageSection.SelectMany(Function(sc) sc.Components).SelectMany(Function(c) c.Components).
+            Select(Function(c) c.Component).OfType(Of ChartComponent)().Single()
+        ' Its data set, as the chart's data set editor sets it.
+        Dim data As New ChartDataset("Orders")
+        data.SqlQuery = "SELECT status, COUNT(*) AS total FROM orders GROUP BY status"
+        data.LabelField = "status"
+        data.ValueField = "total"
+        chart.DataSet.Add(data)
+        home.TabControlWholePage.SelectedIndex = 0
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim page = v.GetPage("home")
+                Assert.Contains("<canvas", page)
+                Assert.Contains("""labels"":[""paid"",""pending""]", page)
+                Assert.Contains("[1,2]", page) ' one paid order, two pending
+            End Sub)
+    End Sub
 End Class
