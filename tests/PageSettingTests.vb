@@ -175,4 +175,31 @@ Public Class PageSettingTests
                 Assert.Contains("[1,2]", page) ' one paid order, two pending
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub DesignerSearchBoxAndButtonShowOnTheListPage()
+        CreateMySqlShop("shop_design")
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_design", NewFolder("shop_design"), "", "http://localhost:" & port & "/")
+        home.TabControlWholePage.SelectedIndex = 1
+        home.PageCombobox.SelectedItem = home.PageCombobox.Items.Cast(Of Object).First(Function(i) i.ToString().ToLower() = "orders/list")
+        Dim list = home.ActiveTables.First(Function(t) t.Name = "orders").ActionPages.First(Function(p) p.Type.ToLower = "list")
+        Dim count = Function(type As String) list.ViewComponents.SelectMany(Function(sc) sc.Components).SelectMany(Function(c) c.Components).Count(Function(c) c.CompType = type)
+        Dim searches = count("SearchField"), buttons = count("Button")
+        For Each tag In {"SearchField", "Button"}
+            home.TreeViewComponents.SelectedNode = home.TreeViewComponents.Nodes("pagecomponent").Nodes.Cast(Of TreeNode).First(Function(n) CStr(n.Tag) = tag)
+            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(home.TreeViewComponents, {EventArgs.Empty})
+        Next
+        Assert.Equal(searches + 1, count("SearchField"))
+        Assert.Equal(buttons + 1, count("Button"))
+        home.TabControlWholePage.SelectedIndex = 0
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim page = v.GetPage("orders")
+                Assert.Equal(2, Regex.Matches(page, "class=""search-form").Count) ' the page's own search and the added one
+                Assert.Equal(2, Regex.Matches(page, "data-page-link").Count) ' the add button and the added one
+            End Sub)
+    End Sub
 End Class
