@@ -440,6 +440,7 @@ Partial Public Class FormHome
                             FieldsToRead &= oldname & ", "
                         End If
                     Next
+                    ' Removes the trailing separator, e.g. "id, name, " becomes "id, name".
                     FieldstoCopy = FieldstoCopy.Trim().Trim(","c)
                     ' When the live table has no named columns, no rebuild is queued, even if one
                     ' was flagged.
