@@ -58,7 +58,7 @@ Public Class DatabaseToolTests
         OnShown(Of FormManageDb)(
             Sub(f)
                 Dim customers = f.TreeViewComponents.Nodes("Tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "customers")
-                GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.TreeViewComponents, {New TreeNodeMouseClickEventArgs(customers, MouseButtons.Left, 1, 0, 0)})
+                ClickNode(customers)
                 f.ToolStripButton3.PerformClick()
                 Dim phone = f.Acttable.Fields.Last()
                 phone.FieldName = "phone" : phone.FieldType = "VARCHAR" : phone.Size = "30" : phone.Null = True
@@ -123,20 +123,20 @@ Public Class DatabaseToolTests
             End Sub)
         home.CreateDatabaseViewToolStripMenuItem.PerformClick()
         Assert.Contains("View Name Cannot Be Empty", Messages)
-        Assert.Equal(1, CountOf("shop_views", "SELECT COUNT(*) FROM information_schema.VIEWS WHERE TABLE_SCHEMA = 'shop_views' AND TABLE_NAME = 'v_orders'"))
+        Assert.Equal(1, CountRows("mysql", "shop_views", "", "SELECT COUNT(*) FROM information_schema.VIEWS WHERE TABLE_SCHEMA = 'shop_views' AND TABLE_NAME = 'v_orders'"))
         Dim node = TableNode(home, "views", "v_orders")
         Assert.NotNull(node)
 
         ' Its id is set as the key.
         home.DatabaseTreeView.SelectedNode = node
         Dim idnode = node.Nodes.Cast(Of TreeNode).First(Function(n) n.Text.StartsWith("id"))
-        GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(home.DatabaseTreeView, {New TreeNodeMouseClickEventArgs(idnode, MouseButtons.Right, 1, 0, 0)})
+        ClickNode(idnode, MouseButtons.Right)
         home.SetAsPrimaryKeyToolStripMenuItem.PerformClick()
         Dim view = home.ActiveTables.First(Function(t) t.Name = "v_orders")
         Assert.True(view.HasPrimaryKey)
         Assert.Equal("id", view.PrimaryKey)
         idnode = TableNode(home, "views", "v_orders").Nodes.Cast(Of TreeNode).First(Function(n) n.Text.StartsWith("id"))
-        GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(home.DatabaseTreeView, {New TreeNodeMouseClickEventArgs(idnode, MouseButtons.Right, 1, 0, 0)})
+        ClickNode(idnode, MouseButtons.Right)
         home.RemovePrimaryKeyToolStripMenuItem.PerformClick()
         Assert.False(view.HasPrimaryKey)
 
@@ -147,21 +147,14 @@ Public Class DatabaseToolTests
                                        f.Button1.PerformClick()
                                    End Sub)
         home.UpdateDatabaseView.PerformClick()
-        Assert.Equal(1, CountOf("shop_views", "SELECT COUNT(*) FROM information_schema.VIEWS WHERE TABLE_SCHEMA = 'shop_views'"))
+        Assert.Equal(1, CountRows("mysql", "shop_views", "", "SELECT COUNT(*) FROM information_schema.VIEWS WHERE TABLE_SCHEMA = 'shop_views'"))
         Assert.NotNull(TableNode(home, "views", "v_order_list"))
         Assert.Null(TableNode(home, "views", "v_orders"))
         home.DatabaseTreeView.SelectedNode = TableNode(home, "views", "v_order_list")
         home.DropDatabaseView.PerformClick()
-        Assert.Equal(0, CountOf("shop_views", "SELECT COUNT(*) FROM information_schema.VIEWS WHERE TABLE_SCHEMA = 'shop_views'"))
+        Assert.Equal(0, CountRows("mysql", "shop_views", "", "SELECT COUNT(*) FROM information_schema.VIEWS WHERE TABLE_SCHEMA = 'shop_views'"))
         Assert.Null(TableNode(home, "views", "v_order_list"))
     End Sub
-
-    Private Shared Function CountOf(database As String, sql As String) As Integer
-        Using cn As New MySql.Data.MySqlClient.MySqlConnection("Server=127.0.0.1;Port=3306;Uid=appuser;Pwd=apppass;Database=" & database)
-            cn.Open()
-            Return CInt(New MySql.Data.MySqlClient.MySqlCommand(sql, cn).ExecuteScalar())
-        End Using
-    End Function
 
     <Fact>
     Public Sub CustomViewListsItsQueryRowsWhenPublished()
@@ -205,12 +198,7 @@ Public Class DatabaseToolTests
                 f.ButtonCreate.PerformClick()
             End Sub)
         home.CreateDatabaseViewToolStripMenuItem.PerformClick()
-        Dim views = Function() As Integer
-                        Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & file)
-                            cn.Open()
-                            Return CInt(New System.Data.SQLite.SQLiteCommand("SELECT COUNT(*) FROM sqlite_master WHERE type = 'view' AND name = 'v_orders'", cn).ExecuteScalar())
-                        End Using
-                    End Function
+        Dim views = Function() CountRows("sqlite", "", file, "SELECT COUNT(*) FROM sqlite_master WHERE type = 'view' AND name = 'v_orders'")
         Assert.Equal(1, views())
         home.DatabaseTreeView.SelectedNode = TableNode(home, "views", "v_orders")
         home.DropDatabaseView.PerformClick()

@@ -156,7 +156,7 @@ Public Class PageSettingTests
         home.PageCombobox.SelectedItem = home.PageCombobox.Items.Cast(Of Object).First(Function(i) i.ToString().ToLower() = "home")
         Dim bar = home.TreeViewComponents.Nodes("charts").Nodes.Cast(Of TreeNode).First(Function(n) n.Text.ToLower().StartsWith("bar"))
         home.TreeViewComponents.SelectedNode = bar
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(home.TreeViewComponents, {EventArgs.Empty})
+        DoubleClickOn(home.TreeViewComponents)
         Dim chart = home.DashboardPages.First(Function(d) d.Name.ToLower() = "home").PageSection.SelectMany(Function(sc) sc.Components).SelectMany(Function(c) c.Components).
             Select(Function(c) c.Component).OfType(Of ChartComponent)().Single()
         ' Its data set, as the chart's data set editor sets it.
@@ -189,7 +189,7 @@ Public Class PageSettingTests
         Dim searches = count("SearchField"), buttons = count("Button")
         For Each tag In {"SearchField", "Button"}
             home.TreeViewComponents.SelectedNode = home.TreeViewComponents.Nodes("pagecomponent").Nodes.Cast(Of TreeNode).First(Function(n) CStr(n.Tag) = tag)
-            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(home.TreeViewComponents, {EventArgs.Empty})
+            DoubleClickOn(home.TreeViewComponents)
         Next
         Assert.Equal(searches + 1, count("SearchField"))
         Assert.Equal(buttons + 1, count("Button"))

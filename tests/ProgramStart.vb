@@ -67,6 +67,16 @@ Public Module ProgramStart
         GetType(Control).GetMethod("OnMouseClick", Hidden).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
     End Sub
 
+    ''' <summary>A mouse click on a tree node, raising its tree's NodeMouseClick.</summary>
+    Public Sub ClickNode(node As TreeNode, Optional button As MouseButtons = MouseButtons.Left)
+        GetType(TreeView).GetMethod("OnNodeMouseClick", Hidden).Invoke(node.TreeView, {New TreeNodeMouseClickEventArgs(node, button, 1, 0, 0)})
+    End Sub
+
+    ''' <summary>A double click on a control, raising its DoubleClick.</summary>
+    Public Sub DoubleClickOn(c As Control)
+        GetType(Control).GetMethod("OnDoubleClick", Hidden).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     Public Function StartHome(Optional freshTrial As Boolean = False) As FormHome
         If freshTrial Then Registry.CurrentUser.DeleteSubKeyTree(FormHome.ProjectKeyName, False)
         ' The program's thread runs its window's messages: background work reports back to it, as under Application.Run.

@@ -100,26 +100,6 @@ Public Class PublishTests
         Return name
     End Function
 
-    Private Shared Function CountRows(engine As String, database As String, sqliteFile As String, sql As String) As Integer
-        Select Case engine
-            Case "mysql"
-                Using cn As New MySql.Data.MySqlClient.MySqlConnection("Server=127.0.0.1;Port=3306;Uid=appuser;Pwd=apppass;Database=" & database)
-                    cn.Open()
-                    Return CInt(New MySql.Data.MySqlClient.MySqlCommand(sql, cn).ExecuteScalar())
-                End Using
-            Case "postgres"
-                Using cn As New Npgsql.NpgsqlConnection("Host=127.0.0.1;Port=5432;Username=appuser;Password=apppass;Database=" & database)
-                    cn.Open()
-                    Return CInt(New Npgsql.NpgsqlCommand(sql, cn).ExecuteScalar())
-                End Using
-            Case Else
-                Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & sqliteFile)
-                    cn.Open()
-                    Return CInt(New System.Data.SQLite.SQLiteCommand(sql, cn).ExecuteScalar())
-                End Using
-        End Select
-    End Function
-
     <Theory>
     <InlineData("mysql")>
     <InlineData("postgres")>
@@ -228,7 +208,7 @@ Public Class PublishTests
         StopPhpServer(port)
         home.TabControlWholePage.SelectedIndex = 3
         Dim root = home.TreeViewProjectDirectory.Nodes(0)
-        GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(home.TreeViewProjectDirectory, {New TreeNodeMouseClickEventArgs(root, MouseButtons.Left, 1, 0, 0)})
+        ClickNode(root)
         Dim file = home.ListViewDirectoryExplorer.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "config.php").Tag.ToString()
         ' The editor dialog is a web page that does not run here; its OK goes on as EditCodeInternal
         ' does: the file is matched in the publish list, written, and left out of later publishes.

@@ -61,4 +61,25 @@ Public Module TestDatabases
         Return file
     End Function
 
+
+    ''' <summary>The one value a query gives on an engine's database (or SQLite file).</summary>
+    Public Function CountRows(engine As String, database As String, sqliteFile As String, sql As String) As Integer
+        Select Case engine
+            Case "mysql"
+                Using cn As New MySqlConnection(MySqlServer & ";Database=" & database)
+                    cn.Open()
+                    Return CInt(New MySqlCommand(sql, cn).ExecuteScalar())
+                End Using
+            Case "postgres"
+                Using cn As New NpgsqlConnection(PgServer & ";Database=" & database)
+                    cn.Open()
+                    Return CInt(New NpgsqlCommand(sql, cn).ExecuteScalar())
+                End Using
+            Case Else
+                Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & sqliteFile)
+                    cn.Open()
+                    Return CInt(New System.Data.SQLite.SQLiteCommand(sql, cn).ExecuteScalar())
+                End Using
+        End Select
+    End Function
 End Module
