@@ -202,4 +202,37 @@ Public Class PageSettingTests
                 Assert.Equal(2, Regex.Matches(page, "data-page-link").Count) ' the add button and the added one
             End Sub)
     End Sub
+    <Fact>
+    Public Sub ViewPageShowsTheCustomersOrdersThroughMasterDetail()
+        CreateMySqlShop("shop_md")
+        RunMySql("shop_md", "INSERT INTO customers(name) VALUES ('Ada'), ('Bob')",
+                 "INSERT INTO orders(customer_id, amount, status) VALUES (1, 12, 'paid'), (2, 34, 'pending')")
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_md", NewFolder("shop_md"), "", "http://localhost:" & port & "/")
+        home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "customers")
+        ' The view page, then its id field, as picked in the pages and fields grids.
+        home.DataGridViewActionPages.Rows(home.ActTable.ActionPages.FindIndex(Function(p) p.Type.ToLower = "view")).Selected = True
+        Assert.Equal("view", home.ActActionPage.Type.ToLower)
+        Assert.Equal("id", home.ActActionViewField.FieldName)
+        OnShown(Of FormMasterDetail)(Sub(f)
+                                         f.TxtDetailTable.SelectedItem = "orders"
+                                         f.TxtDetailTableField.SelectedItem = "customer_id"
+                                         ' The orders list as the detail page, ticked in the pages grid.
+                                         Dim pages = f.ActiveActionPagesDataGridView
+                                         pages.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("PageName").Value = "List").Cells("Include").Value = True
+                                         f.Button1.PerformClick()
+                                     End Sub)
+        home.ToolStripButton17.PerformClick()
+        Assert.Equal("List,View", home.ActActionViewField.ViewTagProperty.PlainTextProperties.RecordDetailRelation.ToString())
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim link = Regex.Match(v.GetPage("customers/view/1"), "class=""master-detail-link[^""]*""[^>]*href=""[^""]*?(masterdetail/[^""]+)""").Groups(1).Value
+                Assert.NotEqual("", link)
+                Dim detail = v.GetPage(link)
+                Assert.Contains(">12.00<", detail)
+                Assert.DoesNotContain(">34.00<", detail) ' another customer's order
+            End Sub)
+    End Sub
 End Class
