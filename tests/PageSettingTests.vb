@@ -235,4 +235,39 @@ Public Class PageSettingTests
                 Assert.DoesNotContain(">34.00<", detail) ' another customer's order
             End Sub)
     End Sub
+    <Fact>
+    Public Sub AddPageSendsItsMailThroughTheSmtpServer()
+        CreateMySqlShop("shop_mail")
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_mail", NewFolder("shop_mail"), "", "http://localhost:" & port & "/")
+        ' The project's e-mail settings point at the SMTP server that tests/run.sh starts.
+        With home.SystemConfig.EmailSettings
+            .SMTPHost = "127.0.0.1"
+            .SMTPPort = "2525"
+            .SMTPUsername = "shop"
+            .SMTPPassword = "secret"
+            .Email = "shop@example.com"
+        End With
+        home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "orders")
+        Dim add = home.ActTable.ActionPages.First(Function(p) p.Type.ToLower = "add")
+        ' What the add page's Mail Action editor does.
+        Dim subject = "New order " & port
+        Using dialog As New FormMailSendAction With {.MailSettings = add.AddPageProperty.MailAction}
+            OnShown(Of FormMailSendAction)(Sub(f)
+                                               f.CheckSendMail.Checked = True
+                                               f.TxtMailTitle.Text = subject
+                                               f.TxtMailBody.Text = "<p>An order was placed.</p>"
+                                               f.ButtonOk.PerformClick()
+                                           End Sub)
+            Assert.Equal(DialogResult.OK, dialog.ShowDialog())
+        End Using
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v) v.PostForm("orders/add", New Dictionary(Of String, String) From {{"customer_id", "1"}, {"amount", "5"}, {"status", "new"}}))
+        Dim mail = IO.Directory.GetFiles(IO.Path.Combine(MailBox, "new")).Select(Function(f) IO.File.ReadAllText(f)).FirstOrDefault(Function(m) m.Contains("Subject: " & subject))
+        Assert.NotNull(mail)
+        Assert.Contains("To: shop@example.com", mail)
+        Assert.Contains("An order was placed.", Text.Encoding.UTF8.GetString(Convert.FromBase64String(mail.Substring(mail.IndexOf(vbLf & vbLf) + 2).Replace(vbLf, ""))))
+    End Sub
 End Class

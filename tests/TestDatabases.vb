@@ -6,6 +6,8 @@ Public Module TestDatabases
 
     Public Const MySqlServer As String = "Server=127.0.0.1;Port=3306;Uid=appuser;Pwd=apppass;SslMode=None"
     Public Const PgServer As String = "Host=127.0.0.1;Port=5432;Username=appuser;Password=apppass"
+    ''' <summary>The mail folder (Maildir) of the SMTP server on 127.0.0.1:2525 that tests/run.sh starts.</summary>
+    Public Const MailBox As String = "/tmp/evvanex-tests/mail"
 
     Public Sub RunMySql(database As String, ParamArray sql() As String)
         Using cn As New MySqlConnection(MySqlServer & If(database = "", "", ";Database=" & database))

@@ -9,6 +9,7 @@ RUN=$(mktemp -d /tmp/evvanex-test.XXXXXX)
 chmod 755 "$RUN"
 cleanup() {
   [ -n "${XVFB_PID:-}" ] && kill "$XVFB_PID" 2>/dev/null
+  [ -n "${SMTP_PID:-}" ] && kill "$SMTP_PID" 2>/dev/null
   mariadb-admin --socket="$RUN/run/mysqld.sock" shutdown 2>/dev/null
   pg_ctlcluster 15 main stop 2>/dev/null
   pkill -f "php -S localhost:" 2>/dev/null
@@ -38,6 +39,11 @@ if command -v pg_ctlcluster >/dev/null; then
   su postgres -c "psql -tAc \"SELECT 1 FROM pg_roles WHERE rolname='appuser'\"" | grep -q 1 ||
     su postgres -c "psql -q -c \"CREATE ROLE appuser LOGIN CREATEDB PASSWORD 'apppass'\"" >/dev/null
 fi
+
+# SMTP server on 127.0.0.1:2525 (aiosmtpd), keeping each message in the Maildir /tmp/evvanex-tests/mail
+rm -rf /tmp/evvanex-tests/mail; mkdir -p /tmp/evvanex-tests
+/usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:2525 -c aiosmtpd.handlers.Mailbox /tmp/evvanex-tests/mail >/dev/null 2>&1 &
+SMTP_PID=$!
 
 BIN=tests/bin/Debug/net48
 export MONO_IOMAP=all

@@ -58,9 +58,10 @@ class Mailer {
 				if (!stream_socket_enable_crypto($socket, true, STREAM_CRYPTO_METHOD_TLS_CLIENT)) {
 					throw new Exception('TLS could not be started');
 				}
-				self::command($socket, 'EHLO ' . $host, array(250));
+				$features = self::command($socket, 'EHLO ' . $host, array(250));
 			}
-			if (SMTP_USERNAME !== '') {
+			/* A server that offers no AUTH (before STARTTLS, or a local relay) takes the mail without it. */
+			if (SMTP_USERNAME !== '' && preg_match('/^250[ -]AUTH/mi', $features)) {
 				self::command($socket, 'AUTH LOGIN', array(334));
 				self::command($socket, base64_encode(SMTP_USERNAME), array(334));
 				self::command($socket, base64_encode(SMTP_PASSWORD), array(235));
