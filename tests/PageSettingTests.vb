@@ -203,7 +203,7 @@ Public Class PageSettingTests
             End Sub)
     End Sub
     <Fact>
-    Public Sub ViewPageShowsTheCustomersOrdersThroughMasterDetail()
+    Public Sub ViewPageShowsTheCustomersOrdersThroughMasterDetailWithAPickedIcon()
         CreateMySqlShop("shop_md")
         RunMySql("shop_md", "INSERT INTO customers(name) VALUES ('Ada'), ('Bob')",
                  "INSERT INTO orders(customer_id, amount, status) VALUES (1, 12, 'paid'), (2, 34, 'pending')")
@@ -221,6 +221,12 @@ Public Class PageSettingTests
                                          ' The orders list as the detail page, ticked in the pages grid.
                                          Dim pages = f.ActiveActionPagesDataGridView
                                          pages.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("PageName").Value = "List").Cells("Include").Value = True
+                                         ' The link's icon, typed into the icon picker.
+                                         OnShown(Of FormPickIcon)(Sub(p)
+                                                                      p.TextBoxIconId.Text = "list"
+                                                                      p.ButtonOK.PerformClick()
+                                                                  End Sub)
+                                         f.Button2.PerformClick()
                                          f.Button1.PerformClick()
                                      End Sub)
         home.ToolStripButton17.PerformClick()
@@ -228,7 +234,7 @@ Public Class PageSettingTests
         PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,
             Sub(v)
-                Dim link = Regex.Match(v.GetPage("customers/view/1"), "class=""master-detail-link[^""]*""[^>]*href=""[^""]*?(masterdetail/[^""]+)""").Groups(1).Value
+                Dim link = Regex.Match(v.GetPage("customers/view/1"), "class=""master-detail-link[^""]*""[^>]*href=""[^""]*?(masterdetail/[^""]+)""><i class=.fa fa-list.>").Groups(1).Value
                 Assert.NotEqual("", link)
                 Dim detail = v.GetPage(link)
                 Assert.Contains(">12.00<", detail)
