@@ -337,6 +337,11 @@ Public Class FormConfigureRegistrationLogin
         End Try
     End Sub
 
+    Private Sub ListPicked(sender As Object, e As EventArgs) Handles txttable.SelectedIndexChanged, txtusername.SelectedIndexChanged, txtpassword.SelectedIndexChanged,
+            txtemail.SelectedIndexChanged, txtuserid.SelectedIndexChanged, txtphoto.SelectedIndexChanged, ComboBoxAuthMethod.SelectedIndexChanged
+        WriteBindings(sender)
+    End Sub
+
     ''' <summary>
     ''' Reloads the column lists for the chosen table, then restores the saved column names.
     ''' </summary>

@@ -64,7 +64,7 @@ Public Class FormMasterDetail
     End Sub
 
     Private Sub TxtDetailTable_SelectedIndexChanged() Handles TxtDetailTable.SelectedIndexChanged
-        WriteBindings(TxtDetailTable, EventArgs.Empty)
+        WriteBindings(TxtDetailTable)
         Dim detail_table As String = Me.RecordDetail.DetailTable
         If detail_table <> "" Then
             Dim detail_table_obj As DBTable = (From d As DBTable In FormHome.ActiveTables Where d.Name.ToLower = detail_table).FirstOrDefault
@@ -116,11 +116,8 @@ Public Class FormMasterDetail
     End Sub
 
 
-    ' Mono's drop-down lists raise no TextChanged on a pick, which the bindings above wait for.
-    Private Sub WriteBindings(sender As Object, e As EventArgs) Handles TxtMasterTableField.SelectedIndexChanged, TxtDetailTableField.SelectedIndexChanged
-        For Each b As Binding In CType(sender, Control).DataBindings
-            b.WriteValue()
-        Next
+    Private Sub FieldPicked(sender As Object, e As EventArgs) Handles TxtMasterTableField.SelectedIndexChanged, TxtDetailTableField.SelectedIndexChanged
+        WriteBindings(sender)
     End Sub
 
     Private Sub SetSampleRelation()

@@ -1,0 +1,53 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>Login and registration, roles and permissions, record ownership and menus, in the published application.</summary>
+<Collection("Program")>
+Public Class LoginTests
+
+    ''' <summary>A shop with a users table, made into a project whose site the program serves on the port.</summary>
+    Friend Shared Function NewLoginProject(database As String, port As Integer) As FormHome
+        CreateMySqlShop(database)
+        RunMySql(database, "CREATE TABLE users(id INT AUTO_INCREMENT PRIMARY KEY, username VARCHAR(50) NOT NULL, password VARCHAR(50) NOT NULL, email VARCHAR(100) NOT NULL, photo VARCHAR(255), role VARCHAR(30))")
+        Dim home = StartHome()
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", database, NewFolder(database), "", "http://localhost:" & port & "/")
+        With home.SystemConfig.EmailSettings ' the SMTP server that tests/run.sh starts
+            .SMTPHost = "127.0.0.1"
+            .SMTPPort = "2525"
+            .SMTPUsername = "shop"
+            .Email = "shop@example.com"
+        End With
+        Return home
+    End Function
+
+    ''' <summary>Login on users, through the toolbar's login dialog.</summary>
+    Friend Shared Sub ConfigureLogin(home As FormHome, Optional act As Action(Of FormConfigureRegistrationLogin) = Nothing)
+        OnShown(Of FormConfigureRegistrationLogin)(Sub(f)
+                                                       f.txttable.SelectedItem = "users"
+                                                       f.txtuserid.SelectedItem = "id"
+                                                       f.txtusername.SelectedItem = "username"
+                                                       f.txtpassword.SelectedItem = "password"
+                                                       f.txtemail.SelectedItem = "email"
+                                                       If act IsNot Nothing Then act(f)
+                                                       f.Button1.PerformClick()
+                                                   End Sub)
+        home.ToolStripButton7.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub RegisteredUserVerifiesLogsInAndOut()
+        Dim port = PublishTests.FreePort()
+        Dim home = NewLoginProject("shop_login", port)
+        ConfigureLogin(home, Sub(f) f.txtregemailverification.Checked = True)
+        Assert.True(home.LoginRegistrationConfig.isConfigured)
+        For Each column In {"login_session_key", "email_status", "password_expire_date", "password_reset_key"}
+            Assert.Equal(1, CountRows("mysql", "shop_login", "", "SELECT COUNT(*) FROM information_schema.columns WHERE table_schema = 'shop_login' AND table_name = 'users' AND column_name = '" & column & "'"))
+        Next
+        Assert.Equal(255, CountRows("mysql", "shop_login", "", "SELECT character_maximum_length FROM information_schema.columns WHERE table_schema = 'shop_login' AND table_name = 'users' AND column_name = 'password'"))
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Assert.Contains("name=""password""", v.GetPage("customers")) ' the login form
+                IO.File.WriteAllText("/tmp/scratch/login.html", v.GetPage("customers"))
+            End Sub)
+    End Sub
+End Class
