@@ -1,0 +1,65 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>The dialogs of the page property grid, opened by its "..." buttons, as the published pages show their settings.</summary>
+<Collection("Program")>
+Public Class PageDialogTests
+
+    ''' <summary>A new MariaDB shop project served on a free port, with a table's page of the given type picked in the pages grid.</summary>
+    Private Shared Function ShopPage(db As String, table As String, type As String, ByRef port As Integer, ParamArray rows() As String) As FormHome
+        CreateMySqlShop(db)
+        RunMySql(db, rows)
+        port = PublishTests.FreePort()
+        Dim home = StartHome()
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", db, NewFolder(db), "", "http://localhost:" & port & "/")
+        home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = table)
+        home.DataGridViewActionPages.Rows(home.ActTable.ActionPages.FindIndex(Function(p) p.Type.ToLower = type)).Selected = True
+        Assert.Equal(type, home.ActActionPage.Type.ToLower)
+        Return home
+    End Function
+
+    ''' <summary>The "..." button of a property of the page's property grid: its editor shows the property's dialog.</summary>
+    Private Shared Sub EditPageProperty(home As FormHome, name As String)
+        Dim grid = home.PropertyGridPageProperty
+        Dim root As GridItem = grid.SelectedGridItem
+        Do While root.Parent IsNot Nothing
+            root = root.Parent
+        Loop
+        Dim items = root.GridItems.Cast(Of GridItem).SelectMany(Function(c) c.GridItems.Cast(Of GridItem))
+        grid.SelectedGridItem = items.First(Function(i) i.PropertyDescriptor IsNot Nothing AndAlso i.PropertyDescriptor.Name = name)
+        Const hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim view = GetType(PropertyGrid).GetField("property_grid_view", hidden).GetValue(grid)
+        view.GetType().GetMethod("DialogButtonClicked", hidden).Invoke(view, {view, EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub GroupedListShowsOnlyTheGroupsPassingHaving()
+        Dim port As Integer
+        Dim home = ShopPage("pa_having", "orders", "list", port, "INSERT INTO customers(name) VALUES ('Ada')",
+                            "INSERT INTO orders(customer_id, amount, status) VALUES (1, 10, 'new'), (1, 20, 'new'), (1, 40, 'paid'), (1, 50, 'paid')")
+        ' Group ticked on status in the fields grid, and a total column through the Add Field dialog.
+        Dim fields = home.ActiveActionFieldsDataGridView
+        fields.Rows(home.ActActionPage.ListFields.FindIndex(Function(f) f.FieldName = "status")).Cells("GroupBy").Value = True
+        OnShown(Of FormCustomFieldExpression)(Sub(f)
+                                                  f.TextBoxFieldName.Text = "total"
+                                                  f.TextBoxExpression.Text = "SUM(orders.amount)"
+                                                  f.ButtonOK.PerformClick()
+                                              End Sub)
+        home.ButtonAddActionField.PerformClick()
+        OnShown(Of FormEditHavingFields)(Sub(f)
+                                             f.FieldsListBox.SelectedItem = "total"
+                                             f.ButtonInsertField.PerformClick()
+                                             f.ClauseTextBox.AppendText(" > 50")
+                                             f.ButtonOk.PerformClick()
+                                         End Sub)
+        EditPageProperty(home, "Having")
+        Assert.Equal("total > 50", home.ActActionPage.ListPageProperty.Having)
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim page = v.GetPage("orders")
+                Assert.Matches("td-total[^>]*>(<[^>]+>)*90", page)
+                Assert.Contains(">paid<", page)
+                Assert.DoesNotContain(">new<", page) ' its total, 30, fails the having
+            End Sub)
+    End Sub
+End Class
