@@ -89,4 +89,24 @@ Public Class PageDialogTests
                 Assert.Contains("34.00", csv(2))
             End Sub)
     End Sub
+    <Fact>
+    Public Sub CsvImportOfTheListAddsTheRows()
+        Dim port As Integer
+        Dim home = ShopPage("pa_import", "orders", "list", port)
+        OnShown(Of FormImportDataSettings)(Sub(f)
+                                               f.ImportDataSetting.Enabled = True
+                                               f.ImportDataSetting.SeparatorChar = ";"
+                                               f.Button1.PerformClick()
+                                           End Sub)
+        EditPageProperty(home, "ImportCSVData")
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim action = Regex.Match(v.GetPage("orders"), "class=""[^""]*import-form""[^>]*action=""([^""]+)""").Groups(1).Value
+                Dim page = v.PostFile("orders", action, "file", "orders.csv", "customer_id;amount;status" & vbLf & "1;12.50;new" & vbLf & "2;7;paid" & vbLf)
+                Assert.Contains("2 records imported", page)
+                Assert.Equal(1, CountRows("mysql", "pa_import", "", "SELECT COUNT(*) FROM orders WHERE customer_id = 2 AND amount = 7 AND status = 'paid'"))
+                Assert.Equal(2, CountRows("mysql", "pa_import", "", "SELECT COUNT(*) FROM orders"))
+            End Sub)
+    End Sub
 End Class

@@ -68,6 +68,18 @@ Public Class PublishTests
             Return body
         End Function
 
+        ''' <summary>Posts one file to a form's action, with the form token of the page the form is on.</summary>
+        Public Function PostFile(page As String, action As String, field As String, fileName As String, content As String) As String
+            Using form As New MultipartFormDataContent
+                form.Add(New StringContent(Regex.Match(GetPage(page), "name=""csrf_token"" value=""([^""]+)""").Groups(1).Value), "csrf_token")
+                form.Add(New StringContent(content), field, fileName)
+                Dim r = Client.PostAsync(action, form).Result
+                Dim body = r.Content.ReadAsStringAsync().Result
+                Assert.True(r.IsSuccessStatusCode, action & ": " & body)
+                Return body
+            End Using
+        End Function
+
         Public Sub Dispose() Implements IDisposable.Dispose
             Client.Dispose()
         End Sub
