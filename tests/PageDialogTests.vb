@@ -109,4 +109,25 @@ Public Class PageDialogTests
                 Assert.Equal(2, CountRows("mysql", "pa_import", "", "SELECT COUNT(*) FROM orders"))
             End Sub)
     End Sub
+    <Fact>
+    Public Sub StatementsBeforeAndAfterTheInsertRunOnTheAddPage()
+        Dim port As Integer
+        Dim home = ShopPage("pa_statement", "orders", "add", port)
+        For Each act In {"ActionBeforeAdd|$modeldata['status'] = strtoupper($modeldata['status']);",
+                         "ActionAfterAdd|$this->query(""UPDATE orders SET amount = amount * 2 WHERE id = ?"", array($rec_id));"}
+            Dim parts = act.Split("|"c)
+            OnShown(Of FormEditModelActionStatement)(Sub(f)
+                                                         f.sqleditor_fctb.Text = parts(1)
+                                                         f.Button1.PerformClick()
+                                                     End Sub)
+            EditPageProperty(home, parts(0))
+        Next
+        Assert.Contains("strtoupper", home.ActActionPage.AddPageProperty.ActionBeforeAdd)
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                v.PostForm("orders/add", New Dictionary(Of String, String) From {{"customer_id", "1"}, {"amount", "5"}, {"status", "paid"}})
+                Assert.Equal(1, CountRows("mysql", "pa_statement", "", "SELECT COUNT(*) FROM orders WHERE status = 'PAID' AND amount = 10"))
+            End Sub)
+    End Sub
 End Class
