@@ -130,4 +130,29 @@ Public Class PageDialogTests
                 Assert.Equal(1, CountRows("mysql", "pa_statement", "", "SELECT COUNT(*) FROM orders WHERE status = 'PAID' AND amount = 10"))
             End Sub)
     End Sub
+    <Fact>
+    Public Sub PaginationSettingsShapeThePublishedPager()
+        Dim port As Integer
+        Dim home = ShopPage("pa_pager", "orders", "list", port, "INSERT INTO customers(name) VALUES ('Ada')",
+                            "INSERT INTO orders(customer_id, amount, status) VALUES (1, 1, 'new'), (1, 2, 'new'), (1, 3, 'new'), (1, 4, 'new'), (1, 5, 'new')")
+        home.ActActionPage.ListPageProperty.RecordLimit = 2
+        ' Previous and next links only, with the jump list, but no record count nor records-per-page choice.
+        OnShown(Of FormSetPagination)(Sub(f)
+                                          f.prevnextonly.Checked = True
+                                          f.recordcount.Checked = False
+                                          f.pagelimit.Checked = False
+                                          f.Button1.PerformClick()
+                                      End Sub)
+        EditPageProperty(home, "PaginationSettings")
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim pager = Regex.Match(v.GetPage("orders?page_no=2"), "<div class=""list-pagination[\s\S]*?</ul>").Value
+                Assert.Contains("data-style=""prevnext""", pager)
+                Assert.Equal({"1", "3"}, Regex.Matches(pager, "page_no=(\d)""").Cast(Of Match).Select(Function(m) m.Groups(1).Value))
+                Assert.Matches("<select name=""page_no""[^>]*>(<option[^>]*>\d</option>){3}</select>", pager)
+                Assert.DoesNotContain("records", pager)
+                Assert.DoesNotContain("name=""limit""", pager)
+            End Sub)
+    End Sub
 End Class
