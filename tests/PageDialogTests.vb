@@ -1,0 +1,158 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>The dialogs of the page property grid, opened by its "..." buttons, as the published pages show their settings.</summary>
+<Collection("Program")>
+Public Class PageDialogTests
+
+    ''' <summary>A new MariaDB shop project served on a free port, with a table's page of the given type picked in the pages grid.</summary>
+    Private Shared Function ShopPage(db As String, table As String, type As String, ByRef port As Integer, ParamArray rows() As String) As FormHome
+        CreateMySqlShop(db)
+        RunMySql(db, rows)
+        port = PublishTests.FreePort()
+        Dim home = StartHome()
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", db, NewFolder(db), "", "http://localhost:" & port & "/")
+        home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = table)
+        home.DataGridViewActionPages.Rows(home.ActTable.ActionPages.FindIndex(Function(p) p.Type.ToLower = type)).Selected = True
+        Assert.Equal(type, home.ActActionPage.Type.ToLower)
+        Return home
+    End Function
+
+    ''' <summary>The "..." button of a property of the page's property grid: its editor shows the property's dialog.</summary>
+    Private Shared Sub EditPageProperty(home As FormHome, name As String)
+        Dim grid = home.PropertyGridPageProperty
+        Dim root As GridItem = grid.SelectedGridItem
+        Do While root.Parent IsNot Nothing
+            root = root.Parent
+        Loop
+        Dim items = root.GridItems.Cast(Of GridItem).SelectMany(Function(c) c.GridItems.Cast(Of GridItem))
+        grid.SelectedGridItem = items.First(Function(i) i.PropertyDescriptor IsNot Nothing AndAlso i.PropertyDescriptor.Name = name)
+        Const hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim view = GetType(PropertyGrid).GetField("property_grid_view", hidden).GetValue(grid)
+        view.GetType().GetMethod("DialogButtonClicked", hidden).Invoke(view, {view, EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub GroupedListShowsOnlyTheGroupsPassingHaving()
+        Dim port As Integer
+        Dim home = ShopPage("pa_having", "orders", "list", port, "INSERT INTO customers(name) VALUES ('Ada')",
+                            "INSERT INTO orders(customer_id, amount, status) VALUES (1, 10, 'new'), (1, 20, 'new'), (1, 40, 'paid'), (1, 50, 'paid')")
+        ' Group ticked on status in the fields grid, and a total column through the Add Field dialog.
+        Dim fields = home.ActiveActionFieldsDataGridView
+        fields.Rows(home.ActActionPage.ListFields.FindIndex(Function(f) f.FieldName = "status")).Cells("GroupBy").Value = True
+        OnShown(Of FormCustomFieldExpression)(Sub(f)
+                                                  f.TextBoxFieldName.Text = "total"
+                                                  f.TextBoxExpression.Text = "SUM(orders.amount)"
+                                                  f.ButtonOK.PerformClick()
+                                              End Sub)
+        home.ButtonAddActionField.PerformClick()
+        OnShown(Of FormEditHavingFields)(Sub(f)
+                                             f.FieldsListBox.SelectedItem = "total"
+                                             f.ButtonInsertField.PerformClick()
+                                             f.ClauseTextBox.AppendText(" > 50")
+                                             f.ButtonOk.PerformClick()
+                                         End Sub)
+        EditPageProperty(home, "Having")
+        Assert.Equal("total > 50", home.ActActionPage.ListPageProperty.Having)
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim page = v.GetPage("orders")
+                Assert.Matches("td-total[^>]*>(<[^>]+>)*90", page)
+                Assert.Contains(">paid<", page)
+                Assert.DoesNotContain(">new<", page) ' its total, 30, fails the having
+            End Sub)
+    End Sub
+    <Fact>
+    Public Sub ExportButtonsOfferTheChosenFormatsAndTheCsvHoldsTheRows()
+        Dim port As Integer
+        Dim home = ShopPage("pa_export", "orders", "list", port, "INSERT INTO customers(name) VALUES ('Ada')",
+                            "INSERT INTO orders(customer_id, amount, status) VALUES (1, 12, 'new'), (1, 34, 'paid')")
+        home.ActActionPage.ListPageProperty.ExportButton = True
+        ' Only CSV and Word kept in the export settings' grid.
+        OnShown(Of FormExportSettings)(Sub(f)
+                                           f.Settings.PRINT = False
+                                           f.Settings.PDF = False
+                                           f.Settings.EXCEL = False
+                                           f.Button1.PerformClick()
+                                       End Sub)
+        EditPageProperty(home, "ExportSetting")
+        Assert.Equal("WORD, CSV", home.ActActionPage.ListPageProperty.ExportSetting.ToString())
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim page = v.GetPage("orders")
+                Dim links = Regex.Matches(page, "href=""\?export=(\w+)""").Cast(Of Match).Select(Function(m) m.Groups(1).Value)
+                Assert.Equal({"word", "csv"}, links)
+                Assert.Matches("data-title=""[^""$]+"" data-filename=""\d{4}-\d\d-\d\d-", page) ' the report title and file name, worked out in PHP
+                Dim csv = v.GetPage("orders?export=csv").Trim().Split({vbLf}, StringSplitOptions.None)
+                Assert.Equal(3, csv.Length)
+                Assert.Contains("34.00", csv(2))
+            End Sub)
+    End Sub
+    <Fact>
+    Public Sub CsvImportOfTheListAddsTheRows()
+        Dim port As Integer
+        Dim home = ShopPage("pa_import", "orders", "list", port)
+        OnShown(Of FormImportDataSettings)(Sub(f)
+                                               f.ImportDataSetting.Enabled = True
+                                               f.ImportDataSetting.SeparatorChar = ";"
+                                               f.Button1.PerformClick()
+                                           End Sub)
+        EditPageProperty(home, "ImportCSVData")
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim action = Regex.Match(v.GetPage("orders"), "class=""[^""]*import-form""[^>]*action=""([^""]+)""").Groups(1).Value
+                Dim page = v.PostFile("orders", action, "file", "orders.csv", "customer_id;amount;status" & vbLf & "1;12.50;new" & vbLf & "2;7;paid" & vbLf)
+                Assert.Contains("2 records imported", page)
+                Assert.Equal(1, CountRows("mysql", "pa_import", "", "SELECT COUNT(*) FROM orders WHERE customer_id = 2 AND amount = 7 AND status = 'paid'"))
+                Assert.Equal(2, CountRows("mysql", "pa_import", "", "SELECT COUNT(*) FROM orders"))
+            End Sub)
+    End Sub
+    <Fact>
+    Public Sub StatementsBeforeAndAfterTheInsertRunOnTheAddPage()
+        Dim port As Integer
+        Dim home = ShopPage("pa_statement", "orders", "add", port)
+        For Each act In {"ActionBeforeAdd|$modeldata['status'] = strtoupper($modeldata['status']);",
+                         "ActionAfterAdd|$this->query(""UPDATE orders SET amount = amount * 2 WHERE id = ?"", array($rec_id));"}
+            Dim parts = act.Split("|"c)
+            OnShown(Of FormEditModelActionStatement)(Sub(f)
+                                                         f.sqleditor_fctb.Text = parts(1)
+                                                         f.Button1.PerformClick()
+                                                     End Sub)
+            EditPageProperty(home, parts(0))
+        Next
+        Assert.Contains("strtoupper", home.ActActionPage.AddPageProperty.ActionBeforeAdd)
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                v.PostForm("orders/add", New Dictionary(Of String, String) From {{"customer_id", "1"}, {"amount", "5"}, {"status", "paid"}})
+                Assert.Equal(1, CountRows("mysql", "pa_statement", "", "SELECT COUNT(*) FROM orders WHERE status = 'PAID' AND amount = 10"))
+            End Sub)
+    End Sub
+    <Fact>
+    Public Sub PaginationSettingsShapeThePublishedPager()
+        Dim port As Integer
+        Dim home = ShopPage("pa_pager", "orders", "list", port, "INSERT INTO customers(name) VALUES ('Ada')",
+                            "INSERT INTO orders(customer_id, amount, status) VALUES (1, 1, 'new'), (1, 2, 'new'), (1, 3, 'new'), (1, 4, 'new'), (1, 5, 'new')")
+        home.ActActionPage.ListPageProperty.RecordLimit = 2
+        ' Previous and next links only, with the jump list, but no record count nor records-per-page choice.
+        OnShown(Of FormSetPagination)(Sub(f)
+                                          f.prevnextonly.Checked = True
+                                          f.recordcount.Checked = False
+                                          f.pagelimit.Checked = False
+                                          f.Button1.PerformClick()
+                                      End Sub)
+        EditPageProperty(home, "PaginationSettings")
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim pager = Regex.Match(v.GetPage("orders?page_no=2"), "<div class=""list-pagination[\s\S]*?</ul>").Value
+                Assert.Contains("data-style=""prevnext""", pager)
+                Assert.Equal({"1", "3"}, Regex.Matches(pager, "page_no=(\d)""").Cast(Of Match).Select(Function(m) m.Groups(1).Value))
+                Assert.Matches("<select name=""page_no""[^>]*>(<option[^>]*>\d</option>){3}</select>", pager)
+                Assert.DoesNotContain("records", pager)
+                Assert.DoesNotContain("name=""limit""", pager)
+            End Sub)
+    End Sub
+End Class
