@@ -43,11 +43,27 @@ Public Class LoginTests
             Assert.Equal(1, CountRows("mysql", "shop_login", "", "SELECT COUNT(*) FROM information_schema.columns WHERE table_schema = 'shop_login' AND table_name = 'users' AND column_name = '" & column & "'"))
         Next
         Assert.Equal(255, CountRows("mysql", "shop_login", "", "SELECT character_maximum_length FROM information_schema.columns WHERE table_schema = 'shop_login' AND table_name = 'users' AND column_name = 'password'"))
+        ' Photo and role are left to the administrator: not required on the register page.
+        Dim register = home.ActiveTables.First(Function(t) t.Name = "users").ActionPages.First(Function(p) p.Name = "UserRegister")
+        register.FormFields.Where(Function(f) f.FieldName = "photo" OrElse f.FieldName = "role").ToList().ForEach(Sub(f) f.Required = False)
         PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,
             Sub(v)
-                Assert.Contains("name=""password""", v.GetPage("customers")) ' the login form
-                IO.File.WriteAllText("/tmp/scratch/login.html", v.GetPage("customers"))
+                Assert.Contains("name=""password""", v.GetPage("customers")) ' the login page instead of the list
+                Dim user = "ada" & port
+                v.PostForm("index/register", New Dictionary(Of String, String) From {{"username", user}, {"password", "secret1"}, {"password_confirm", "secret1"}, {"email", user & "@example.com"}})
+                Assert.Equal(1, CountRows("mysql", "shop_login", "", "SELECT COUNT(*) FROM users WHERE username = '" & user & "'"))
+                ' The verification mail, read from the SMTP server's folder, and its link.
+                Dim mail = IO.Directory.GetFiles(IO.Path.Combine(MailBox, "new")).Select(Function(f) IO.File.ReadAllText(f)).First(Function(m) m.Contains("To: " & user & "@"))
+                Dim body = Text.Encoding.UTF8.GetString(Convert.FromBase64String(mail.Substring(mail.IndexOf(vbLf & vbLf) + 2).Replace(vbLf, "")))
+                Dim link = Regex.Match(body, "href=""http://localhost:\d+/([^""]+)""").Groups(1).Value
+                v.GetPage(link)
+                Assert.Contains("Username or password not correct", v.PostForm("index/login", New Dictionary(Of String, String) From {{"username", user}, {"password", "wrong1"}}))
+                Dim account = v.PostForm("index/login", New Dictionary(Of String, String) From {{"username", user}, {"password", "secret1"}})
+                Assert.Contains(user & "@example.com", v.GetPage("account"))
+                Assert.Contains("data-page-type=""list""", v.GetPage("customers"))
+                v.GetPage("index/logout")
+                Assert.Contains("name=""password""", v.GetPage("customers"))
             End Sub)
     End Sub
 End Class
