@@ -4,19 +4,29 @@ Imports System.Text.RegularExpressions
 <Collection("Program")>
 Public Class LoginTests
 
-    ''' <summary>A shop with a users table, made into a project whose site the program serves on the port.</summary>
-    Friend Shared Function NewLoginProject(database As String, port As Integer) As FormHome
-        CreateMySqlShop(database)
-        RunMySql(database, "CREATE TABLE users(id INT AUTO_INCREMENT PRIMARY KEY, username VARCHAR(50) NOT NULL, password VARCHAR(50) NOT NULL, email VARCHAR(100) NOT NULL, photo VARCHAR(255), role VARCHAR(30))")
-        Dim home = StartHome()
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", database, NewFolder(database), "", "http://localhost:" & port & "/")
+    Const UsersTable As String = "CREATE TABLE users(id INTEGER PRIMARY KEY AUTO_INCREMENT, username VARCHAR(50) NOT NULL, password VARCHAR(50) NOT NULL, email VARCHAR(100) NOT NULL, photo VARCHAR(255), role VARCHAR(30))"
+
+    ''' <summary>
+    ''' A shop with a users table on the engine, made into a project whose site the program serves on the port;
+    ''' gives the SQLite file the project works on (New Project copies it into the project).
+    ''' </summary>
+    Friend Shared Function NewLoginProject(home As FormHome, engine As String, database As String, folder As String, port As Integer) As String
+        Dim file = ""
+        If engine = "sqlite" Then
+            file = CreateSqliteShop(NewFolder("db_" & database))
+            RunSqlite(file, UsersTable.Replace("AUTO_INCREMENT", "AUTOINCREMENT"))
+        Else
+            CreateMySqlShop(database)
+            RunMySql(database, UsersTable)
+        End If
+        ProjectJobTests.NewProject(home, engine, "127.0.0.1", "3306", database, folder, file, "http://localhost:" & port & "/")
         With home.SystemConfig.EmailSettings ' the SMTP server that tests/run.sh starts
             .SMTPHost = "127.0.0.1"
             .SMTPPort = "2525"
             .SMTPUsername = "shop"
             .Email = "shop@example.com"
         End With
-        Return home
+        Return If(file = "", "", IO.Path.Combine(folder, "db", "shop.sqlite"))
     End Function
 
     ''' <summary>Login on users, through the toolbar's login dialog.</summary>
@@ -33,16 +43,22 @@ Public Class LoginTests
         home.ToolStripButton7.PerformClick()
     End Sub
 
-    <Fact>
-    Public Sub RegisteredUserVerifiesLogsInAndOut()
+    <Theory>
+    <InlineData("mysql")>
+    <InlineData("sqlite")>
+    Public Sub RegisteredUserVerifiesLogsInAndOut(engine As String)
         Dim port = PublishTests.FreePort()
-        Dim home = NewLoginProject("shop_login", port)
+        Dim home = StartHome()
+        Dim folder = NewFolder("shop_login")
+        Dim file = NewLoginProject(home, engine, "shop_login", folder, port)
+        Dim count = Function(sql As String) CountRows(engine, "shop_login", file, sql)
         ConfigureLogin(home, Sub(f) f.txtregemailverification.Checked = True)
         Assert.True(home.LoginRegistrationConfig.isConfigured)
         For Each column In {"login_session_key", "email_status", "password_expire_date", "password_reset_key"}
-            Assert.Equal(1, CountRows("mysql", "shop_login", "", "SELECT COUNT(*) FROM information_schema.columns WHERE table_schema = 'shop_login' AND table_name = 'users' AND column_name = '" & column & "'"))
+            Assert.Equal(1, count(If(engine = "sqlite", "SELECT COUNT(*) FROM pragma_table_info('users') WHERE name = '" & column & "'",
+                                     "SELECT COUNT(*) FROM information_schema.columns WHERE table_schema = 'shop_login' AND table_name = 'users' AND column_name = '" & column & "'")))
         Next
-        Assert.Equal(255, CountRows("mysql", "shop_login", "", "SELECT character_maximum_length FROM information_schema.columns WHERE table_schema = 'shop_login' AND table_name = 'users' AND column_name = 'password'"))
+        If engine = "mysql" Then Assert.Equal(255, count("SELECT character_maximum_length FROM information_schema.columns WHERE table_schema = 'shop_login' AND table_name = 'users' AND column_name = 'password'"))
         ' Photo and role are left to the administrator: not required on the register page.
         Dim register = home.ActiveTables.First(Function(t) t.Name = "users").ActionPages.First(Function(p) p.Name = "UserRegister")
         register.FormFields.Where(Function(f) f.FieldName = "photo" OrElse f.FieldName = "role").ToList().ForEach(Sub(f) f.Required = False)
@@ -52,7 +68,7 @@ Public Class LoginTests
                 Assert.Contains("name=""password""", v.GetPage("customers")) ' the login page instead of the list
                 Dim user = "ada" & port
                 v.PostForm("index/register", New Dictionary(Of String, String) From {{"username", user}, {"password", "secret1"}, {"password_confirm", "secret1"}, {"email", user & "@example.com"}})
-                Assert.Equal(1, CountRows("mysql", "shop_login", "", "SELECT COUNT(*) FROM users WHERE username = '" & user & "'"))
+                Assert.Equal(1, count("SELECT COUNT(*) FROM users WHERE username = '" & user & "'"))
                 ' The verification mail, read from the SMTP server's folder, and its link.
                 Dim mail = IO.Directory.GetFiles(IO.Path.Combine(MailBox, "new")).Select(Function(f) IO.File.ReadAllText(f)).First(Function(m) m.Contains("To: " & user & "@"))
                 Dim body = Text.Encoding.UTF8.GetString(Convert.FromBase64String(mail.Substring(mail.IndexOf(vbLf & vbLf) + 2).Replace(vbLf, "")))
