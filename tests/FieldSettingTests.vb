@@ -1,0 +1,66 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>The fields of a page, set in the main window's field grid, property grids and field dialogs, as the published pages show them.</summary>
+<Collection("Program")>
+Public Class FieldSettingTests
+
+    ''' <summary>A new MariaDB shop project with a customer and an order, served on a free port.</summary>
+    Private Shared Function Shop(name As String, ByRef port As Integer) As FormHome
+        CreateMySqlShop(name)
+        RunMySql(name, "INSERT INTO customers(name, email, created_at) VALUES ('Ada', 'ada@example.com', NOW() - INTERVAL 2 DAY), ('Bob', 'bob@example.com', NOW())",
+                 "INSERT INTO orders(customer_id, amount, status) VALUES (1, 40, 'paid'), (2, 20, 'new')")
+        port = PublishTests.FreePort()
+        Dim home = StartHome()
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", name, NewFolder(name), "", "http://localhost:" & port & "/")
+        Return home
+    End Function
+
+    ''' <summary>The table node, the page row and the field row picked as a user clicks them.</summary>
+    Private Shared Sub PickField(home As FormHome, table As String, pageType As String, field As String)
+        home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = table)
+        home.DataGridViewActionPages.Rows(home.ActTable.ActionPages.FindIndex(Function(p) p.Type.ToLower = pageType)).Selected = True
+        Dim grid = home.ActiveActionFieldsDataGridView
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("FieldName").Value) = field).Index
+        grid.CurrentCell = grid.Rows(row).Cells("FieldName")
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, row)})
+        Assert.Equal(field, home.ActActionFieldName)
+    End Sub
+
+    <Fact>
+    Public Sub DisplayStylesShowTheRecordsValues()
+        Dim port As Integer
+        Dim home = Shop("pb_display", port)
+        ' Each style is picked in the field's property grid, which then shows that style's settings.
+        PickField(home, "orders", "list", "amount")
+        home.PropertyGridListTagProperty.SelectedObject.DisplayType = FieldDisplayStyle.ProgressBar
+        home.PropertyGridListTagProperty.SelectedObject.MaxValue = "80"
+        PickField(home, "orders", "list", "customer_id")
+        home.PropertyGridListTagProperty.SelectedObject.DisplayType = FieldDisplayStyle.StarRating
+        home.PropertyGridListTagProperty.SelectedObject.NumberOfStars = "3"
+        PickField(home, "orders", "list", "status")
+        home.PropertyGridListTagProperty.SelectedObject.DisplayType = FieldDisplayStyle.CheckButton
+        home.PropertyGridListTagProperty.SelectedObject.CheckValue = "paid"
+        PickField(home, "customers", "list", "created_at")
+        home.PropertyGridListTagProperty.SelectedObject.DisplayType = FieldDisplayStyle.RelativeDate
+        PickField(home, "customers", "list", "name")
+        home.PropertyGridListTagProperty.SelectedObject.PageLink = "--CurrentFieldValueSearch--"
+        PickField(home, "customers", "view", "name")
+        home.PropertyGridViewTagProperty.SelectedObject.DisplayType = FieldDisplayStyle.Image
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim orders = v.GetPage("orders")
+                Assert.Contains("style=""width:50%"">40.00</div>", orders) ' 40 of 80
+                Assert.Contains("&#9733;&#9734;&#9734;</span>", orders) ' customer 1 of 3 stars
+                Assert.Matches("(?s)data-rec-id=""1"">.*?<input type=""checkbox"" disabled checked>", orders)
+                Assert.Matches("(?s)data-rec-id=""2"">.*?<input type=""checkbox"" disabled >", orders)
+                Dim customers = v.GetPage("customers")
+                Assert.Contains(">2 days ago</span>", customers)
+                Assert.Contains("href=""http://localhost:" & port & "/customers/index?search=Ada"">", customers)
+                Assert.Contains("href=""mailto:ada@example.com"">", customers)
+                Assert.Contains("<img class=""img-thumbnail"" src=""http://localhost:" & port & "/Ada""", v.GetPage("customers/view/1"))
+                Assert.Contains("style=""width:40%"">40.00</div>", v.GetPage("orders/view/1")) ' the list's style is the view's too, of its own 100
+            End Sub)
+    End Sub
+
+End Class
