@@ -69,7 +69,8 @@ Partial Public Class FormHome
 
             Dim fe As RecordFooterExpression = tag.FieldFooterExpressions
             If fe IsNot Nothing AndAlso fe.Expression <> "" Then
-                If fe.VariableName <> "" Then footinit &= "$" & fe.VariableName.TrimStart("$"c) & " = 0;" & vbCrLf
+                ' The footer dialog's choices write the whole statement ("$sum_of_amount = 0;"), a typed name is set to 0.
+                If fe.VariableName <> "" Then footinit &= If(fe.VariableName.Contains("="), fe.VariableName.Trim, "$" & fe.VariableName.TrimStart("$"c) & " = 0;") & vbCrLf
                 footexpr &= fe.Expression.Trim.TrimEnd(";"c) & ";" & vbCrLf
             End If
             footcells &= If(fe Is Nothing, "<th></th>", fe.DisplayOutput)

@@ -63,4 +63,39 @@ Public Class FieldSettingTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub FooterShowsTheSumAndAverage()
+        Dim port As Integer
+        Dim home = Shop("pb_footer", port)
+        ' The footer expression's editor in the field's property grid: a sum of amount, an average of customer_id.
+        For Each pick In {New With {.Field = "amount", .Index = 1}, New With {.Field = "customer_id", .Index = 2}}
+            PickField(home, "orders", "list", pick.Field)
+            Dim index = pick.Index
+            OnShown(Of FormFooterExpression)(Sub(f)
+                                                 f.ComboBox1.SelectedIndex = index
+                                                 f.Button1.PerformClick()
+                                             End Sub)
+            EditInGrid(home.PropertyGridListTagProperty, "FieldFooterExpression")
+        Next
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim footer = Regex.Match(v.GetPage("orders"), "<tfoot>.*</tfoot>", RegexOptions.Singleline).Value
+                Assert.Contains("Total Amount = 60", footer)
+                Assert.Contains("Avg Customer Id = 1.5", footer)
+            End Sub)
+    End Sub
+
+    ''' <summary>The "..." button of a property in a property grid, which opens the property's editor dialog.</summary>
+    Private Shared Sub EditInGrid(grid As PropertyGrid, name As String)
+        Dim root = grid.SelectedGridItem
+        Do While root.Parent IsNot Nothing
+            root = root.Parent
+        Loop
+        Dim items = root.GridItems.Cast(Of GridItem).SelectMany(Function(c) c.GridItems.Cast(Of GridItem)).ToList()
+        grid.SelectedGridItem = items.First(Function(i) i.PropertyDescriptor IsNot Nothing AndAlso i.PropertyDescriptor.Name = name)
+        Dim view = GetType(PropertyGrid).GetField("property_grid_view", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(grid)
+        view.GetType().GetMethod("DialogButtonClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(view, {Nothing, EventArgs.Empty})
+    End Sub
+
 End Class
