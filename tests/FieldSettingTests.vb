@@ -98,4 +98,38 @@ Public Class FieldSettingTests
         view.GetType().GetMethod("DialogButtonClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(view, {Nothing, EventArgs.Empty})
     End Sub
 
+    <Fact>
+    Public Sub OptionListsFromATableAndFromSqlShowOnTheAddPage()
+        Dim port As Integer
+        Dim home = Shop("pb_options", port)
+        ' customer_id becomes a select of the customers' names, looked up in the customers table.
+        PickField(home, "orders", "add", "customer_id")
+        home.RadioButtonSelectField.PerformClick()
+        OnShown(Of FormFieldDatasource)(Sub(f)
+                                            f.RadioButton2.Checked = True
+                                            f.TableListComboBox.SelectedItem = "customers"
+                                            f.TableFieldListCombox.SelectedItem = "id"
+                                            f.TableFieldLabelListCombox.SelectedItem = "name"
+                                            f.Button1.PerformClick()
+                                        End Sub)
+        EditInGrid(home.PropertyGridFormTextbox, "OptionListDataSource")
+        ' status becomes radio buttons of the orders' statuses, written in the SQL editor.
+        PickField(home, "orders", "add", "status")
+        home.RadioButtonRadioField.PerformClick()
+        OnShown(Of FormFieldDatasource)(Sub(f)
+                                            f.RadioButton3.Checked = True
+                                            f.FormSqlEditor1.sqleditor_fctb.Text = "SELECT DISTINCT status AS value, UPPER(status) AS label FROM orders"
+                                            f.Button1.PerformClick()
+                                        End Sub)
+        EditInGrid(home.PropertyGridFormTextbox, "OptionListDataSource")
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim page = v.GetPage("orders/add")
+                Assert.Matches("<select id=""ctrl-customer_id""[^>]*>[\s\S]*<option value=""1""[^>]*>Ada</option>[\s\S]*<option value=""2""[^>]*>Bob</option>[\s\S]*?</select>", page)
+                Assert.Matches("name=""status"" value=""paid""[^>]*>\s*<label[^>]*>\s*PAID</label>", page)
+                Assert.Matches("name=""status"" value=""new""[^>]*>\s*<label[^>]*>\s*NEW</label>", page)
+            End Sub)
+    End Sub
+
 End Class
