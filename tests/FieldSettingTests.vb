@@ -132,4 +132,31 @@ Public Class FieldSettingTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ListColumnsFollowTheMovedAndToggledFields()
+        Dim port As Integer
+        Dim home = Shop("pb_move", port)
+        PickField(home, "orders", "list", "status")
+        ' Select All, clicked twice, takes every field off the list; three are ticked again in the Output column.
+        Dim toggle = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        toggle.Invoke(home.CheckBoxToggleActionFields, {EventArgs.Empty})
+        toggle.Invoke(home.CheckBoxToggleActionFields, {EventArgs.Empty})
+        Assert.DoesNotContain(home.ActActionPage.ListFields, Function(f) f.Output)
+        For Each row As DataGridViewRow In home.ActiveActionFieldsDataGridView.Rows
+            If CStr(row.Cells("FieldName").Value) <> "id" Then row.Cells("Output").Value = True
+        Next
+        ' status moves up above amount, then customer_id down below status.
+        PickField(home, "orders", "list", "status")
+        home.ToolStripButtonMoveActionFieldUp.PerformClick()
+        PickField(home, "orders", "list", "customer_id")
+        home.ToolStripButtonMoveActionFieldDown.PerformClick()
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim head = Regex.Match(v.GetPage("orders"), "<thead.*?</thead>", RegexOptions.Singleline).Value
+                Dim labels = Regex.Matches(head, "<th >\s*([^<]+)</th>").Cast(Of Match).Select(Function(m) m.Groups(1).Value.Trim()).ToList() ' the field columns
+                Assert.Equal({"Status", "Customer Id", "Amount"}, labels)
+            End Sub)
+    End Sub
+
 End Class
