@@ -159,4 +159,39 @@ Public Class FieldSettingTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ComputedFieldsAreEditedAndDeleted()
+        Dim port As Integer
+        Dim home = Shop("pb_computed", port)
+        PickField(home, "orders", "list", "amount")
+        For Each added In {"gross|orders.amount * 2", "tax|orders.amount / 10"}
+            Dim parts = added.Split("|"c)
+            OnShown(Of FormCustomFieldExpression)(Sub(f)
+                                                      f.TextBoxFieldName.Text = parts(0)
+                                                      f.TextBoxExpression.Text = parts(1)
+                                                      f.ButtonOK.PerformClick()
+                                                  End Sub)
+            home.ButtonAddActionField.PerformClick()
+        Next
+        ' gross is edited into net, and tax deleted.
+        PickField(home, "orders", "list", "gross")
+        Assert.True(home.ButtonEditActionField.Enabled)
+        OnShown(Of FormCustomFieldExpression)(Sub(f)
+                                                  f.TextBoxFieldName.Text = "net"
+                                                  f.TextBoxExpression.Text = "orders.amount * 3"
+                                                  f.ButtonOK.PerformClick()
+                                              End Sub)
+        home.ButtonEditActionField.PerformClick()
+        PickField(home, "orders", "list", "tax")
+        home.ButtonDeleteActionField.PerformClick()
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim page = v.GetPage("orders")
+                Assert.Matches("data-rec-id=""1"">.*?td-net[^>]*>(<[^>]+>)*120\.00<", page)
+                Assert.DoesNotContain("td-gross", page)
+                Assert.DoesNotContain("td-tax", page)
+            End Sub)
+    End Sub
+
 End Class
