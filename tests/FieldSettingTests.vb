@@ -194,4 +194,49 @@ Public Class FieldSettingTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub InputControlsOfTheAddFormsSaveTheirValues()
+        Dim port As Integer
+        Dim home = Shop("pb_inputs", port)
+        ' Each control is picked with the input type buttons beside the field grid, its settings in the grid under them.
+        PickField(home, "customers", "add", "name")
+        home.RadioButtonTextareaField.PerformClick()
+        PickField(home, "customers", "add", "email")
+        home.RadioButtonFileField.PerformClick()
+        home.PropertyGridFormTextbox.SelectedObject.AllowedFileExtentions = "png"
+        PickField(home, "customers", "add", "created_at")
+        home.PropertyGridFormTextbox.SelectedObject.TextboxType = "Date"
+        PickField(home, "orders", "add", "customer_id")
+        home.RadioButtonNoneField.PerformClick()
+        home.PropertyGridFormTextbox.SelectedObject.DefaultValue = "2"
+        PickField(home, "orders", "add", "amount")
+        home.PropertyGridFormTextbox.SelectedObject.TextboxType = "Range"
+        PickField(home, "orders", "add", "status")
+        home.RadioButtonCheckboxField.PerformClick()
+        home.PropertyGridFormTextbox.SelectedObject.OptionValue = "paid"
+        PublishTests.Publish(home)
+        Dim site = "http://localhost:" & port & "/"
+        PublishTests.Visit(site, port,
+            Sub(v)
+                Dim customers = v.GetPage("customers/add")
+                Assert.Matches("<textarea id=""ctrl-name""", customers)
+                Assert.Matches("<input id=""ctrl-email"" class=""form-control-file[^>]*type=""file""", customers)
+                Assert.Matches("<input id=""ctrl-created_at"" class=""form-control datepicker""", customers)
+                Dim orders = v.GetPage("orders/add")
+                Assert.DoesNotContain("ctrl-customer_id", orders)
+                Assert.Matches("<input id=""ctrl-amount"" class=""custom-range"" type=""range""", orders)
+                Assert.Matches("<input id=""ctrl-status"" class=""form-check-input"" type=""checkbox"" name=""status"" value=""paid""", orders)
+                v.PostForm("orders/add", New Dictionary(Of String, String) From {{"amount", "5"}, {"status", "paid"}})
+                ' A file is sent with the form, as the browser sends it.
+                Using client As New Net.Http.HttpClient(New Net.Http.HttpClientHandler With {.CookieContainer = New Net.CookieContainer})
+                    Dim token = Regex.Match(client.GetStringAsync(site & "customers/add").Result, "name=""csrf_token"" value=""([^""]+)""").Groups(1).Value
+                    Dim form As New Net.Http.MultipartFormDataContent From {{New Net.Http.StringContent(token), "csrf_token"}, {New Net.Http.StringContent("Zed"), "name"},
+                                                                             {New Net.Http.StringContent("2026-01-02"), "created_at"}, {New Net.Http.ByteArrayContent({1, 2, 3}), "email", "card.png"}}
+                    Assert.True(client.PostAsync(site & "customers/add", form).Result.IsSuccessStatusCode)
+                End Using
+            End Sub)
+        Assert.Equal(1, CountRows("mysql", "pb_inputs", "", "SELECT COUNT(*) FROM orders WHERE customer_id = 2 AND amount = 5 AND status = 'paid'"))
+        Assert.Equal(1, CountRows("mysql", "pb_inputs", "", "SELECT COUNT(*) FROM customers WHERE name = 'Zed' AND email LIKE '%.png' AND DATE(created_at) = '2026-01-02'"))
+    End Sub
+
 End Class
