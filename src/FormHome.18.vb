@@ -316,6 +316,9 @@ Partial Public Class FormHome
 
     Private Sub ButtonDeleteActionField_Click(sender As Object, e As EventArgs) Handles ButtonDeleteActionField.Click
         Try
+            ' Mono keeps the grid's row position when its list gets shorter, and a position past the end
+            ' makes the rebind below fail, so the first row is made current before the field goes.
+            ActiveActionFieldsDataGridView.BindingContext(ActiveActionFieldsDataGridView.DataSource).Position = 0
             If ActActionPage.Type.ToLower = "view" Then
                 ' The field is removed by reference. If it is not in the list, nothing is removed.
                 ActActionPage.ViewFields.Remove(ActActionViewField)

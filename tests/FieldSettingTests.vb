@@ -184,6 +184,7 @@ Public Class FieldSettingTests
         home.ButtonEditActionField.PerformClick()
         PickField(home, "orders", "list", "tax")
         home.ButtonDeleteActionField.PerformClick()
+        Assert.Equal({"id", "customer_id", "amount", "status", "net"}, home.ActiveActionFieldsDataGridView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("FieldName").Value)))
         PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,
             Sub(v)
