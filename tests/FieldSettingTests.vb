@@ -55,7 +55,7 @@ Public Class FieldSettingTests
                 Assert.Matches("(?s)data-rec-id=""1"">.*?<input type=""checkbox"" disabled checked>", orders)
                 Assert.Matches("(?s)data-rec-id=""2"">.*?<input type=""checkbox"" disabled >", orders)
                 Dim customers = v.GetPage("customers")
-                Assert.Contains(">2 days ago</span>", customers)
+                Assert.Matches(">[12] days? ago</span>", customers) ' two days, whatever the servers' time zones
                 Assert.Contains("href=""http://localhost:" & port & "/customers/index?search=Ada"">", customers)
                 Assert.Contains("href=""mailto:ada@example.com"">", customers)
                 Assert.Contains("<img class=""img-thumbnail"" src=""http://localhost:" & port & "/Ada""", v.GetPage("customers/view/1"))
