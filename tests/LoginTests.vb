@@ -69,10 +69,8 @@ Public Class LoginTests
                 Dim user = "ada" & port
                 v.PostForm("index/register", New Dictionary(Of String, String) From {{"username", user}, {"password", "secret1"}, {"password_confirm", "secret1"}, {"email", user & "@example.com"}})
                 Assert.Equal(1, count("SELECT COUNT(*) FROM users WHERE username = '" & user & "'"))
-                ' The verification mail, read from the SMTP server's folder, and its link.
-                Dim mail = IO.Directory.GetFiles(IO.Path.Combine(MailBox, "new")).Select(Function(f) IO.File.ReadAllText(f)).First(Function(m) m.Contains("To: " & user & "@"))
-                Dim body = Text.Encoding.UTF8.GetString(Convert.FromBase64String(mail.Substring(mail.IndexOf(vbLf & vbLf) + 2).Replace(vbLf, "")))
-                Dim link = Regex.Match(body, "href=""http://localhost:\d+/([^""]+)""").Groups(1).Value
+                ' The verification mail's link, read from the SMTP server's folder.
+                Dim link = MailedLink(user & "@example.com")
                 v.GetPage(link)
                 Assert.Contains("Username or password not correct", v.PostForm("index/login", New Dictionary(Of String, String) From {{"username", user}, {"password", "wrong1"}}))
                 Dim account = v.PostForm("index/login", New Dictionary(Of String, String) From {{"username", user}, {"password", "secret1"}})
@@ -82,4 +80,43 @@ Public Class LoginTests
                 Assert.Contains("name=""password""", v.GetPage("customers"))
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ForgottenPasswordIsResetAccountEditedAndLoginRemembered()
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        NewLoginProject(home, "mysql", "shop_reset", NewFolder("shop_reset"), port)
+        ConfigureLogin(home, Sub(f)
+                                 f.CheckboxPasswordreset.Checked = True
+                                 f.CheckboxRememberMe.Checked = True
+                             End Sub)
+        For Each name In {"UserRegister", "AccountEdit"} ' photo and role are left to the administrator
+            home.ActiveTables.First(Function(t) t.Name = "users").ActionPages.First(Function(p) p.Name = name).FormFields.
+                Where(Function(f) f.FieldName = "photo" OrElse f.FieldName = "role").ToList().ForEach(Sub(f) f.Required = False)
+        Next
+        PublishTests.Publish(home)
+        Dim user = "bob" & port, email = user & "@example.com"
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                v.PostForm("index/register", New Dictionary(Of String, String) From {{"username", user}, {"password", "first1"}, {"password_confirm", "first1"}, {"email", email}})
+                v.GetPage("index/logout") ' the register page signed the new user in
+                ' The reset link mailed to the account's address, then a new password through it.
+                v.PostForm("passwordmanager", New Dictionary(Of String, String) From {{"email", email}})
+                Dim link = MailedLink(email)
+                Assert.Contains("passwordmanager/reset/", link)
+                v.PostForm(link, New Dictionary(Of String, String) From {{"password", "second2"}, {"password_confirm", "second2"}})
+                Assert.Contains("Username or password not correct", v.PostForm("index/login", New Dictionary(Of String, String) From {{"username", email}, {"password", "first1"}}))
+                v.PostForm("index/login", New Dictionary(Of String, String) From {{"username", email}, {"password", "second2"}, {"rememberme", "1"}})
+                Assert.Equal(1, CountRows("mysql", "shop_reset", "", "SELECT COUNT(*) FROM users WHERE login_session_key IS NOT NULL"))
+                v.PostForm("account/edit", New Dictionary(Of String, String) From {{"username", user & "x"}, {"password", "second2"}, {"password_confirm", "second2"}, {"email", email}})
+                Assert.Contains(user & "x", v.GetPage("account"))
+            End Sub)
+    End Sub
+
+    ''' <summary>The link in the last mail to the address, as the SMTP server's folder holds it, relative to the site.</summary>
+    Friend Shared Function MailedLink(address As String) As String
+        Dim mail = IO.Directory.GetFiles(IO.Path.Combine(MailBox, "new")).OrderBy(Function(f) IO.File.GetLastWriteTime(f)).Select(Function(f) IO.File.ReadAllText(f)).Last(Function(m) m.Contains("To: " & address))
+        Dim body = Text.Encoding.UTF8.GetString(Convert.FromBase64String(mail.Substring(mail.IndexOf(vbLf & vbLf) + 2).Replace(vbLf, "")))
+        Return Regex.Match(body, "href=""http://localhost:\d+/([^""]+)""").Groups(1).Value
+    End Function
 End Class
