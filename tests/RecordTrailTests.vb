@@ -54,4 +54,34 @@ Public Class RecordTrailTests
                 Assert.Equal(1, CountRows("mysql", db, "", "SELECT COUNT(*) FROM orders WHERE id = 2 AND status = 'sent' AND date_created IS NOT NULL AND date_updated IS NOT NULL"))
             End Sub)
     End Sub
+    <Fact>
+    Public Sub AuditTrailLogsAddsEditsDeletesAndLoginsToItsTable()
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        LoginTests.NewLoginProject(home, "mysql", "ph_audit", NewFolder("ph_audit"), port)
+        LoginTests.ConfigureLogin(home)
+        ' ada's password is secret1.
+        RunMySql("ph_audit", "INSERT INTO customers(name, email) VALUES ('Ada Lovelace', 'ada@example.com'), ('Alan Turing', 'alan@example.com')",
+                 "INSERT INTO users(username, password, email) VALUES ('ada', '$2y$10$ZtnslFdEzkdwqXS0MtAi7uJi0b4S.HGJXitBqPRfn1x/ZeYVwVBSS', 'ada@example.com')")
+        OnShown(Of FormAuditTrailLog)(Sub(f)
+                                          f.Button2.PerformClick()
+                                          f.Button1.PerformClick()
+                                      End Sub)
+        home.ToolStripButton6.PerformClick()
+        Dim count = Function(sql As String) CountRows("mysql", "ph_audit", "", sql)
+        Assert.Equal(1, count("SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = 'ph_audit' AND table_name = 'app_logs'"))
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                v.PostForm("index/login", New Dictionary(Of String, String) From {{"username", "ada"}, {"password", "secret1"}})
+                v.PostForm("customers/add", New Dictionary(Of String, String) From {{"name", "Grace Hopper"}, {"email", "grace@example.com"}, {"created_at", "2026-01-02 10:00:00"}})
+                v.PostForm("customers/edit/1", New Dictionary(Of String, String) From {{"name", "Ada King"}, {"email", "ada@example.com"}, {"created_at", "2026-01-02 10:00:00"}})
+                v.GetPage("customers/delete/2")
+                v.GetPage("index/logout")
+            End Sub)
+        Assert.Equal(1, count("SELECT COUNT(*) FROM app_logs WHERE Action = 'add' AND TableName = 'customers' AND RecordID = '3' AND UserID = '1' AND RequestData LIKE '%Grace Hopper%'"))
+        For Each action In {"edit", "delete", "userlogin", "userlogout"}
+            Assert.Equal(1, count("SELECT COUNT(*) FROM app_logs WHERE Action = '" & action & "'"))
+        Next
+    End Sub
 End Class
