@@ -52,6 +52,7 @@ Public Class FormRecordSoftDelete
 
                 ' Old bindings must go first, because adding a second binding to the same property
                 ' throws.
+                StopBindings(TxtDateDeletedFieldName, TxtFlagFieldName, CheckBoxSoftDeleteEnabled, TxtFlagValue)
                 TxtDateDeletedFieldName.DataBindings.Clear()
                 TxtFlagFieldName.DataBindings.Clear()
                 CheckBoxSoftDeleteEnabled.DataBindings.Clear()

@@ -48,6 +48,7 @@ Public Class FormRecordTimeStamp
 
                 ' Old bindings must go first, or the controls would keep writing into the
                 ' previously selected table.
+                StopBindings(TxtCreatedAt, TxtUpdatedAt, CheckboxEnableTimeStamp)
                 TxtCreatedAt.DataBindings.Clear()
                 TxtUpdatedAt.DataBindings.Clear()
                 CheckboxEnableTimeStamp.DataBindings.Clear()
