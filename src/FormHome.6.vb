@@ -535,6 +535,8 @@ Partial Public Class FormHome
                     sql = sql.Replace("`", "")
                     ' Any type text written as CHARACTERVARYING is sent to PostgreSQL as VARCHAR.
                     sql = sql.Replace("CHARACTERVARYING", "VARCHAR")
+                    ' PostgreSQL has no DATETIME type: its TIMESTAMP is the same date and time.
+                    sql = sql.Replace(" DATETIME ", " TIMESTAMP ")
                 End If
             End If
             GetSelectedDatabase().ExecuteNonReader(sql)
