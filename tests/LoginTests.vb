@@ -113,6 +113,27 @@ Public Class LoginTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub NewAccountWaitsForTheAdministratorsApproval()
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        NewLoginProject(home, "mysql", "shop_approve", NewFolder("shop_approve"), port)
+        ConfigureLogin(home, Sub(f) f.CheckboxAdminApproveAccount.Checked = True)
+        Assert.Equal(1, CountRows("mysql", "shop_approve", "", "SELECT COUNT(*) FROM information_schema.columns WHERE table_schema = 'shop_approve' AND table_name = 'users' AND column_name = 'account_status'"))
+        Dim register = home.ActiveTables.First(Function(t) t.Name = "users").ActionPages.First(Function(p) p.Name = "UserRegister")
+        register.FormFields.Where(Function(f) f.FieldName = "photo" OrElse f.FieldName = "role").ToList().ForEach(Sub(f) f.Required = False)
+        PublishTests.Publish(home)
+        Dim login = New Dictionary(Of String, String) From {{"username", "cy"}, {"password", "secret1"}}
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Assert.Contains("approval", v.PostForm("index/register", New Dictionary(Of String, String) From {{"username", "cy"}, {"password", "secret1"}, {"password_confirm", "secret1"}, {"email", "cy@example.com"}}))
+                Assert.Contains("Your account is not active yet", v.PostForm("index/login", login))
+                RunMySql("shop_approve", "UPDATE users SET account_status = 'Active' WHERE username = 'cy'") ' the administrator approves
+                v.PostForm("index/login", login)
+                Assert.Contains("cy@example.com", v.GetPage("account"))
+            End Sub)
+    End Sub
+
     ''' <summary>The link in the last mail to the address, as the SMTP server's folder holds it, relative to the site.</summary>
     Friend Shared Function MailedLink(address As String) As String
         Dim mail = IO.Directory.GetFiles(IO.Path.Combine(MailBox, "new")).OrderBy(Function(f) IO.File.GetLastWriteTime(f)).Select(Function(f) IO.File.ReadAllText(f)).Last(Function(m) m.Contains("To: " & address))
