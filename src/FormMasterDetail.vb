@@ -118,6 +118,7 @@ Public Class FormMasterDetail
 
     Private Sub FieldPicked(sender As Object, e As EventArgs) Handles TxtMasterTableField.SelectedIndexChanged, TxtDetailTableField.SelectedIndexChanged
         WriteBindings(sender)
+        SetSampleRelation() ' nor does its TextChanged come
     End Sub
 
     Private Sub SetSampleRelation()
