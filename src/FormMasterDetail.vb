@@ -118,7 +118,7 @@ Public Class FormMasterDetail
 
     Private Sub FieldPicked(sender As Object, e As EventArgs) Handles TxtMasterTableField.SelectedIndexChanged, TxtDetailTableField.SelectedIndexChanged
         WriteBindings(sender)
-        SetSampleRelation() ' nor does its TextChanged come
+        SetSampleRelation() ' TxtDetailTableField_TextChanged does this, but Mono raises no TextChanged here
     End Sub
 
     Private Sub SetSampleRelation()
