@@ -116,29 +116,29 @@ Partial Public Class FormHome
 
     Private Sub SupportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SupportToolStripMenuItem.Click
 
-        Process.Start("https://vendor.example/info/support")
+        OpenAddress("https://vendor.example/info/support")
     End Sub
 
     Private Sub SystemTutorialToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SystemTutorialToolStripMenuItem.Click
-        Process.Start("https://vendor.example/info/tutorial")
+        OpenAddress("https://vendor.example/info/tutorial")
 
     End Sub
 
     Private Sub FaceBookToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FaceBookToolStripMenuItem.Click
-        Process.Start("https://vendor.example/info/social/facebook")
+        OpenAddress("https://vendor.example/info/social/facebook")
     End Sub
 
     Private Sub GitHubToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GitHubToolStripMenuItem.Click
-        Process.Start("https://vendor.example/info/social/github")
+        OpenAddress("https://vendor.example/info/social/github")
 
     End Sub
 
     Private Sub TwitterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TwitterToolStripMenuItem.Click
-        Process.Start("https://vendor.example/info/social/twitter")
+        OpenAddress("https://vendor.example/info/social/twitter")
     End Sub
 
     Private Sub DonateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DonateToolStripMenuItem.Click
-        Process.Start("https://vendor.example/info/donation")
+        OpenAddress("https://vendor.example/info/donation")
     End Sub
 
 

@@ -1,0 +1,43 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>Multi-language, page events, and the help, about and support items of the main window.</summary>
+<Collection("Program")>
+Public Class LanguageEventTests
+
+    <Fact>
+    Public Sub AboutHelpAndSupport()
+        Dim home = StartHome()
+        Dim version = ""
+        OnShown(Of FormAbout)(Sub(f)
+                                  version = f.LabelVersion.Text
+                                  f.ButtonOK.PerformClick()
+                              End Sub)
+        home.AboutToolStripMenuItem.PerformClick()
+        Assert.Equal("Version " & FormHome.AppVersion, version)
+
+        ' The help page describes helper functions that the published application's framework defines.
+        home.ViewHelperToolStripMenuItem.PerformClick()
+        ' The web page does not render here: the page it is given (Formhelp_Load) is read.
+        Dim help = EvvaNex.My.MyProject.Forms.Formhelp
+        Assert.True(help.Visible)
+        help.Button3.PerformClick()
+        Dim page = IO.File.ReadAllText(IO.Path.Combine(FormHome.SystemSampleCodesDirectory, "samplehtml", "functiondescription.html"))
+        Dim framework = IO.Path.Combine(FormHome.AppComponentRootDir, "Bootstrap-4", "systemframework")
+        Dim defined = String.Join("", IO.Directory.GetFiles(framework, "*.php", IO.SearchOption.AllDirectories).Select(AddressOf IO.File.ReadAllText))
+        For Each m As Match In Regex.Matches(page, "<code>(?:\$this-&gt;|\w+::)?(\w+)\(")
+            Assert.Contains("function " & m.Groups(1).Value & "(", defined)
+        Next
+        Assert.Contains("set_flash_msg", page)
+
+        ' Help > Support opens its address in the browser.
+        Dim tools = Environment.GetEnvironmentVariable("PATH").Split(IO.Path.PathSeparator).First(Function(d) IO.File.Exists(IO.Path.Combine(d, "xdg-open")))
+        Dim log = IO.Path.Combine(tools, "opened.txt")
+        IO.File.Delete(log)
+        home.SupportToolStripMenuItem.PerformClick()
+        Dim until = Date.Now.AddSeconds(20)
+        Do Until IO.File.Exists(log) OrElse Date.Now > until
+            Threading.Thread.Sleep(100)
+        Loop
+        Assert.Equal("xdg-open https://vendor.example/info/support", IO.File.ReadAllText(log).Trim())
+    End Sub
+End Class
