@@ -40,4 +40,28 @@ Public Class LanguageEventTests
         Loop
         Assert.Equal("xdg-open https://vendor.example/info/support", IO.File.ReadAllText(log).Trim())
     End Sub
+
+    <Fact>
+    Public Sub AfterAddEventShowsItsMessage()
+        CreateMySqlShop("pg_events")
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "pg_events", NewFolder("pg_events"), "", "http://localhost:" & port & "/")
+        OnShown(Of FormPageEvents)(Sub(f)
+                                       Dim add = f.TreeViewPages.Nodes("database").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "orders").Nodes.Cast(Of TreeNode).First(Function(n) n.Text.ToLower = "add")
+                                       f.TreeViewPages.SelectedNode = add.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "AfterAdd")
+                                       ' Typed into the editor, which hands its text to the event when the focus leaves it for Okay.
+                                       f.sqleditor_fctb.Focus()
+                                       f.sqleditor_fctb.Text = "$this->set_flash_msg(""Thanks for order "" . $rec_id);"
+                                       f.Button1.Focus()
+                                       f.Button1.PerformClick()
+                                   End Sub)
+        home.ToolStripButton13.PerformClick()
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim page = v.PostForm("orders/add", New Dictionary(Of String, String) From {{"customer_id", "1"}, {"amount", "5"}, {"status", "new"}})
+                Assert.Contains("Thanks for order 1", page)
+            End Sub)
+    End Sub
 End Class
