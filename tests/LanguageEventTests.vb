@@ -64,4 +64,35 @@ Public Class LanguageEventTests
                 Assert.Contains("Thanks for order 1", page)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub SecondLanguageWritesItsFileAndTheSwitcherChangesTheLabels()
+        CreateMySqlShop("pg_lang")
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        Dim folder = NewFolder("pg_lang")
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "pg_lang", folder, "", "http://localhost:" & port & "/")
+        OnShown(Of FormMultiLanguageSupport)(Sub(f)
+                                                 f.ComboBoxLanguage.SelectedItem = "French"
+                                                 f.CheckBoxEnableMultiLanguage.Checked = True
+                                                 f.ButtonOK.PerformClick()
+                                             End Sub)
+        home.ToolStripButtonMultiLang.PerformClick()
+        PublishTests.Publish(home)
+        Dim french = IO.Path.Combine(folder, "languages", "french.ini")
+        Assert.Contains("supprimer = ""Supprimer""", IO.File.ReadAllText(french))
+        ' The phrases are keyed by their text in the project's language; a translation is a copy of the file
+        ' with other texts, and the switcher offers every language file of the folder.
+        IO.File.WriteAllText(IO.Path.Combine(folder, "languages", "english.ini"), IO.File.ReadAllText(french).Replace("""Saisir Amount""", """Enter the amount"""))
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim page = v.GetPage("orders/add")
+                Assert.Contains("placeholder=""Saisir Amount""", page)
+                Assert.Contains("index/language/english"">English</a>", page)
+                v.GetPage("index/language/english")
+                Assert.Contains("placeholder=""Enter the amount""", v.GetPage("orders/add"))
+                v.GetPage("index/language/french")
+                Assert.Contains("placeholder=""Saisir Amount""", v.GetPage("orders/add"))
+            End Sub)
+    End Sub
 End Class
