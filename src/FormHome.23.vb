@@ -343,7 +343,7 @@ Partial Class FormHome
             ' with the system's default handler.
             Process.Start(currentbrowser & SystemConfig.SiteAddr)
         Catch
-            Process.Start(SystemConfig.SiteAddr)
+            OpenAddress(SystemConfig.SiteAddr)
 
         End Try
     End Sub
