@@ -23,12 +23,12 @@ Xvfb :97 -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
 XVFB_PID=$!
 export DISPLAY=:97
 
-# MariaDB on 127.0.0.1:3306, user appuser/apppass
+# MariaDB on 127.0.0.1:3306, user appuser/apppass, with room for the pooled connections each test database keeps
 if command -v mariadbd >/dev/null; then
   install -d -o mysql -g mysql "$RUN/mysql" "$RUN/run"
   mariadb-install-db --user=mysql --datadir="$RUN/mysql" >/dev/null 2>&1
   mariadbd --user=mysql --datadir="$RUN/mysql" --socket="$RUN/run/mysqld.sock" --port=3306 --bind-address=127.0.0.1 \
-    --pid-file="$RUN/run/m.pid" --log-error="$RUN/run/m.err" >/dev/null 2>&1 &
+    --pid-file="$RUN/run/m.pid" --log-error="$RUN/run/m.err" --max-connections=1000 >/dev/null 2>&1 &
   for i in $(seq 60); do mariadb-admin --socket="$RUN/run/mysqld.sock" ping >/dev/null 2>&1 && break; sleep 0.5; done
   chmod 755 "$RUN/run"
   mariadb --socket="$RUN/run/mysqld.sock" -e "CREATE USER 'appuser'@'localhost' IDENTIFIED BY 'apppass'; CREATE USER 'appuser'@'127.0.0.1' IDENTIFIED BY 'apppass'; GRANT ALL ON *.* TO 'appuser'@'localhost'; GRANT ALL ON *.* TO 'appuser'@'127.0.0.1';"
