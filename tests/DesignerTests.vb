@@ -1,0 +1,126 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>The page designer: components from its palette, set in its property grid and moved in its tree, as the published pages show them.</summary>
+<Collection("Program")>
+Public Class DesignerTests
+
+    Private Const Hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+
+    ''' <summary>A MariaDB shop project served on the port, with the designer open on a page.</summary>
+    Private Shared Function DesignShop(db As String, port As Integer, page As String, ParamArray rows() As String) As FormHome
+        CreateMySqlShop(db)
+        RunMySql(db, rows)
+        Dim home = StartHome()
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", db, NewFolder(db), "", "http://localhost:" & port & "/")
+        home.TabControlWholePage.SelectedIndex = 1
+        home.PageCombobox.SelectedItem = home.PageCombobox.Items.Cast(Of Object).First(Function(i) i.ToString().ToLower() = page)
+        Return home
+    End Function
+
+    Private Shared Function Palette(home As FormHome, category As String, tag As String) As TreeNode
+        Return home.TreeViewComponents.Nodes(category).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = tag OrElse TypeOf n.Tag Is String AndAlso CStr(n.Tag) = tag)
+    End Function
+
+    Private Shared Sub DoubleClickPalette(home As FormHome, node As TreeNode)
+        home.TreeViewComponents.SelectedNode = node
+        DoubleClickOn(home.TreeViewComponents)
+    End Sub
+
+    ''' <summary>A palette item dropped on a node of the page tree, as the tree's DragDrop receives it.</summary>
+    Private Shared Sub Drop(home As FormHome, item As TreeNode, target As TreeNode)
+        Dim tree = home.TreeViewPageComponents
+        Dim p = tree.PointToScreen(New Drawing.Point(target.Bounds.X + 2, target.Bounds.Y + target.Bounds.Height \ 2))
+        GetType(Control).GetMethod("OnDragDrop", Hidden).Invoke(tree, {New DragEventArgs(New DataObject(item), 0, p.X, p.Y, DragDropEffects.Move, DragDropEffects.Move)})
+    End Sub
+
+    ''' <summary>Selects the page tree's node of that text (the last one when several have it); the property grid shows its component.</summary>
+    Private Shared Function SelectNode(home As FormHome, text As String) As TreeNode
+        Dim all As New List(Of TreeNode)
+        Dim walk As Action(Of TreeNodeCollection) = Nothing
+        walk = Sub(ns)
+                   For Each n As TreeNode In ns
+                       all.Add(n)
+                       walk(n.Nodes)
+                   Next
+               End Sub
+        walk(home.TreeViewPageComponents.Nodes)
+        home.TreeViewPageComponents.SelectedNode = all.Last(Function(n) n.Text = text)
+        Return home.TreeViewPageComponents.SelectedNode
+    End Function
+
+    Private Shared Function GridEntry(grid As PropertyGrid, name As String) As GridItem
+        Dim root = grid.SelectedGridItem
+        While root.Parent IsNot Nothing : root = root.Parent : End While
+        Return root.GridItems.Cast(Of GridItem).SelectMany(Function(c) If(c.GridItemType = GridItemType.Category, c.GridItems.Cast(Of GridItem), {c})).
+            First(Function(i) i.PropertyDescriptor.Name = name)
+    End Function
+
+    ''' <summary>A value typed into the property grid.</summary>
+    Private Shared Sub SetInGrid(grid As PropertyGrid, name As String, value As Object)
+        Dim item = GridEntry(grid, name)
+        item.GetType().GetMethod("SetValue").Invoke(item, {value, Nothing})
+    End Sub
+
+    ''' <summary>The property grid's "..." button of a property: its editor dialog opens.</summary>
+    Private Shared Sub EditInGrid(grid As PropertyGrid, name As String)
+        Dim item = GridEntry(grid, name)
+        item.GetType().GetMethod("EditValue").Invoke(item, {GetType(PropertyGrid).GetField("property_grid_view", Hidden).GetValue(grid)})
+    End Sub
+
+    <Fact>
+    Public Sub ContainersContentMenusAndSubPageShowOnHome()
+        Dim port = PublishTests.FreePort()
+        Dim home = DesignShop("pc_home", port, "home", "INSERT INTO customers(name) VALUES ('Ada'), ('Bob')",
+                              "INSERT INTO orders(customer_id, amount, status) VALUES (1, 12, 'paid'), (2, 34, 'pending')")
+        ' Containers by double click; a custom HTML dragged into the first tab, the rest dragged onto the row.
+        For Each tag In {"TabPage", "Accordion", "FormWizard", "Modal", "Header"}
+            DoubleClickPalette(home, Palette(home, "customview", tag))
+        Next
+        Drop(home, Palette(home, "customview", "CustomView"), SelectNode(home, "Tab 1"))
+        Dim row = home.TreeViewPageComponents.Nodes(0)
+        Drop(home, Palette(home, "recordcounts", "customers"), row)
+        Drop(home, Palette(home, "menu", "Menu"), row)
+        Drop(home, Palette(home, "menu", "DynamicMenu"), row)
+        Drop(home, home.TreeViewComponents.Nodes("pages").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "orders").Nodes(0), row)
+        ' Their settings in the property grid and its editors.
+        home.TreeViewPageComponents.SelectedNode = SelectNode(home, "Tab 1").Nodes(0)
+        SetInGrid(home.PageComponentPropertyGrid, "CustomCode", "<p>Inside the first tab</p>")
+        SelectNode(home, "Header")
+        SetInGrid(home.PageComponentPropertyGrid, "Text", "Our shop")
+        SelectNode(home, "Static Menu")
+        OnShown(Of FormEditMenuItems)(Sub(f)
+                                          f.ButtonAddItem.PerformClick()
+                                          f.TxtPath.Text = "orders"
+                                          f.Txtlabel.Text = "All orders"
+                                          f.ButtonOk.PerformClick()
+                                      End Sub)
+        EditInGrid(home.PageComponentPropertyGrid, "MenuItems")
+        SelectNode(home, "Dynamic Menu")
+        OnShown(Of FormMenuDatasource)(Sub(f)
+                                           f.sqleditor_fctb.Text = "SELECT status, COUNT(*) AS num FROM orders GROUP BY status"
+                                           f.ButtonOk.PerformClick()
+                                       End Sub)
+        EditInGrid(home.PageComponentPropertyGrid, "Datasource")
+        home.TabControlWholePage.SelectedIndex = 0
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim page = v.GetPage("home")
+                Assert.Matches("id=""TabPage-\d+-Page1""[^>]*><div class=""""><p>Inside the first tab</p>", page)
+                Assert.Contains("id=""accordion-", page)
+                Assert.Contains("class=""page-wizard", page)
+                Assert.Contains("class=""modal fade""", page)
+                Assert.Contains("text=""Our shop""", page)
+                Assert.Matches("record-count[\s\S]*?Customers</div>\s*<div class=""h4 mb-0"">2</div>", page)
+                Assert.Matches("href=""[^""]*/orders""> All orders</a>", page)
+                Assert.Matches("href=""[^""]*/orders/list/orders.status/paid\?[^""]*""> paid <span[^>]*>1</span>", page)
+                Assert.Contains("class=""page-include", page)
+                Assert.Contains(">34.00</span>", page) ' an order row of the embedded orders list
+                ' The dynamic menu's link lists the paid orders (as the site's rewrite hands it to index.php).
+                Dim paid = v.GetPage("index.php?url=orders/list/orders.status/paid")
+                Assert.Contains(">12.00</span>", paid)
+                Assert.DoesNotContain(">34.00</span>", paid)
+            End Sub)
+    End Sub
+
+End Class
