@@ -68,6 +68,49 @@ Public Class DesignerTests
     End Sub
 
     <Fact>
+    Public Sub FilterComponentsFilterTheListPage()
+        Dim port = PublishTests.FreePort()
+        Dim home = DesignShop("pc_filters", port, "orders/list", "ALTER TABLE orders ADD placed_on DATE", "INSERT INTO customers(name) VALUES ('Ada'), ('Bob')",
+                              "INSERT INTO orders(customer_id, amount, status, placed_on) VALUES (1, 12, 'paid', '2026-01-05'), (2, 34, 'pending', '2026-02-07'), (2, 56, 'shipped', '2026-03-09')")
+        ' Each filter with its field and data source as typed in the property grid.
+        Dim filters = {({"Select Field", "Select Field", "status", "SELECT DISTINCT status AS value, status AS label FROM orders"}),
+                       ({"Multi Choice Field", "Checkbox List", "customer_id", "SELECT id AS value, name AS label FROM customers"}),
+                       ({"Single Choice Field", "RadioButton List", "customer_id", "[""1:Ada"",""2:Bob""]"}),
+                       ({"Drop Down Menu", "DropDown Menu", "status", "[""paid"",""shipped""]"}),
+                       ({"Nav Menu", "Nav Menu", "status", "[""paid"",""shipped""]"}),
+                       ({"Range Field", "Range Field", "amount", ""}),
+                       ({"Date Field", "Date Field", "placed_on", ""})}
+        Drop(home, Palette(home, "pagecomponent", filters(0)(0)), home.TreeViewPageComponents.Nodes(0))
+        For Each f In filters.Skip(1)
+            DoubleClickPalette(home, Palette(home, "pagecomponent", f(0)))
+        Next
+        For Each f In filters
+            SelectNode(home, f(1))
+            SetInGrid(home.PageComponentPropertyGrid, "FieldName", f(2))
+            If f(3) <> "" Then SetInGrid(home.PageComponentPropertyGrid, "Datasource", f(3))
+        Next
+        home.TabControlWholePage.SelectedIndex = 0
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim ids = Function(path As String) Regex.Matches(v.GetPage(path), "<tr data-rec-id=""(\d+)""").Cast(Of Match).Select(Function(m) CInt(m.Groups(1).Value)).ToArray()
+                Dim page = v.GetPage("orders")
+                Assert.Matches("<select [^>]*name=""status""[\s\S]*?<option value=""pending"" >pending</option>", page)
+                Assert.Matches("type=""checkbox""[^>]*name=""customer_id\[\]"" value=""2""", page)
+                Assert.Matches("type=""radio""[^>]*name=""customer_id"" value=""1"" ><label[^>]*> Ada", page)
+                Assert.Contains("class=""dropdown-item "" href=""?status=shipped""", page)
+                Assert.Contains("class=""nav-link "" href=""?status=paid""", page)
+                Assert.Matches("class=""range-slider[^>]*name=""amount""", page)
+                Assert.Matches("class=""form-control date-filter"" name=""placed_on""", page)
+                Assert.Equal({1, 2, 3}, ids("orders"))
+                Assert.Equal({1}, ids("orders?status=paid"))
+                Assert.Equal({2, 3}, ids("orders?customer_id[]=2"))
+                Assert.Equal({2, 3}, ids("orders?amount=20;60"))
+                Assert.Equal({2}, ids("orders?placed_on=2026-02-07"))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ContainersContentMenusAndSubPageShowOnHome()
         Dim port = PublishTests.FreePort()
         Dim home = DesignShop("pc_home", port, "home", "INSERT INTO customers(name) VALUES ('Ada'), ('Bob')",
