@@ -67,6 +67,44 @@ Public Class DesignerTests
         item.GetType().GetMethod("EditValue").Invoke(item, {GetType(PropertyGrid).GetField("property_grid_view", Hidden).GetValue(grid)})
     End Sub
 
+    ''' <summary>An item of the page tree's context menu, opened on the selected node.</summary>
+    Private Shared Sub ContextMenuClick(home As FormHome, item As ToolStripMenuItem)
+        home.PageDesignContextMenu.Show(home.TreeViewPageComponents, New Drawing.Point(5, 5))
+        Assert.True(item.Enabled, item.Text)
+        item.PerformClick()
+        home.PageDesignContextMenu.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PropertyGridAndContextMenuEditsReachThePage()
+        Dim port = PublishTests.FreePort()
+        Dim home = DesignShop("pc_edit", port, "home")
+        DoubleClickPalette(home, Palette(home, "customview", "CustomView"))
+        SelectNode(home, "CustomView")
+        SetInGrid(home.PageComponentPropertyGrid, "CustomCode", "<p>Alpha</p>")
+        Dim column = SelectNode(home, "col-md-6")
+        SetInGrid(home.PageComponentPropertyGrid, "ColumnWidth", "col-md-4")
+        Assert.Equal("col-md-4", column.Text)
+        ' Copy and paste: the copy goes before the original; it becomes Beta, then moves down below Alpha.
+        SelectNode(home, "CustomView")
+        ContextMenuClick(home, home.MenuCopyComponent)
+        ContextMenuClick(home, home.MenuPasteComponent)
+        home.TreeViewPageComponents.SelectedNode = SelectNode(home, "col-md-4").Nodes(0)
+        SetInGrid(home.PageComponentPropertyGrid, "CustomCode", "<p>Beta</p>")
+        ContextMenuClick(home, home.MenuMoveDownComponent)
+        ' The page's own header goes.
+        SelectNode(home, "Header")
+        home.ButtonDeletePageComponent.PerformClick()
+        home.TabControlWholePage.SelectedIndex = 0
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim page = v.GetPage("home")
+                Assert.Matches("<div class=""col-md-4 comp-grid"">\s*<div class=""""><p>Alpha</p></div><div class=""""><p>Beta</p></div>", page)
+                Assert.DoesNotContain("text=""Dashboard""", page)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub FilterComponentsFilterTheListPage()
         Dim port = PublishTests.FreePort()
