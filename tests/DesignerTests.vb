@@ -106,6 +106,38 @@ Public Class DesignerTests
     End Sub
 
     <Fact>
+    Public Sub PieAndLineChartsGetTheirDataThroughTheChartDialogs()
+        Dim port = PublishTests.FreePort()
+        Dim home = DesignShop("pc_charts", port, "home", "INSERT INTO customers(name) VALUES ('Ada')",
+                              "INSERT INTO orders(customer_id, amount, status) VALUES (1, 1, 'pending'), (1, 2, 'pending'), (1, 4, 'paid')")
+        Dim charts = {({"Pie Chart", "SELECT status, COUNT(*) AS count FROM orders GROUP BY status"}),
+                      ({"Line Chart", "SELECT status, SUM(amount) AS sum_amount FROM orders GROUP BY status"})}
+        For Each c In charts
+            DoubleClickPalette(home, Palette(home, "charts", c(0)))
+            ' The chart's data sets in their dialog; a data set's query in the query editor.
+            SelectNode(home, "New Chart " & (Array.IndexOf(charts, c) + 1))
+            OnShown(Of FormConfigureChart)(Sub(f)
+                                               f.ButtonAddDataset.PerformClick()
+                                               OnShown(Of FormQueryEditor)(Sub(q)
+                                                                               q.FormSqlEditor1.sqleditor_fctb.Text = c(1)
+                                                                               q.Button2.PerformClick()
+                                                                           End Sub)
+                                               EditInGrid(f.PropertyGridDataset, "SqlQuery")
+                                               f.ButtonOK.PerformClick()
+                                           End Sub)
+            EditInGrid(home.PageComponentPropertyGrid, "DataSet")
+        Next
+        home.TabControlWholePage.SelectedIndex = 0
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim page = v.GetPage("home")
+                Assert.Matches("""labels"":\[""paid"",""pending""\],""datasets"":\[\[1,2\]\]};[\s\S]*?type: 'pie'", page)
+                Assert.Matches("""labels"":\[""paid"",""pending""\],""datasets"":\[\[4,3\]\]};[\s\S]*?type: 'line'", page)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub FilterComponentsFilterTheListPage()
         Dim port = PublishTests.FreePort()
         Dim home = DesignShop("pc_filters", port, "orders/list", "ALTER TABLE orders ADD placed_on DATE", "INSERT INTO customers(name) VALUES ('Ada'), ('Bob')",
