@@ -138,6 +138,43 @@ Public Class DesignerTests
     End Sub
 
     <Fact>
+    Public Sub RemovedDashboardAndSubPageAreNotPublished()
+        Dim port = PublishTests.FreePort()
+        Dim home = DesignShop("pc_remove", port, "home", "INSERT INTO customers(name) VALUES ('Ada')")
+        Dim folder = home.SystemConfig.SystemLocation
+        OnShown(Of FormManageDashboards)(Sub(f)
+                                             f.TextBoxName.Text = "manager"
+                                             f.ButtonOK.PerformClick()
+                                         End Sub)
+        home.BtnAddDashboard.PerformClick()
+        home.PageCombobox.SelectedItem = "manager"
+        home.BtnRemoveDashboard.PerformClick()
+        Assert.Contains("Are you sure you want to remove this page", Messages)
+        Assert.DoesNotContain("manager", home.DashboardPages.Select(Function(d) d.Name))
+        ' A duplicated page is a sub-view page: it can be removed, with its menu entries.
+        home.TabControlWholePage.SelectedIndex = 0
+        home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "customers")
+        OnShown(Of Form)(Sub(f)
+                             f.Controls.OfType(Of TextBox)().First().Text = "vip"
+                             CType(f.AcceptButton, Button).PerformClick()
+                         End Sub)
+        home.ButtonDuplicateActionPage.PerformClick()
+        home.DataGridViewActionPages.Rows(home.ActTable.ActionPages.FindIndex(Function(p) p.Name = "vip")).Selected = True
+        Assert.True(home.ButtonRemoveDataView.Enabled)
+        home.ButtonRemoveDataView.PerformClick()
+        PublishTests.Publish(home)
+        Assert.False(IO.File.Exists(IO.Path.Combine(folder, "app/views/partials/home/manager.php")))
+        Assert.False(IO.File.Exists(IO.Path.Combine(folder, "app/views/partials/customers/vip.php")))
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Assert.DoesNotContain("customers/vip", v.GetPage("home"))
+                Using c As New Net.Http.HttpClient
+                    Assert.Equal(Net.HttpStatusCode.NotFound, c.GetAsync(v.Site & "customers/vip").Result.StatusCode)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub FilterComponentsFilterTheListPage()
         Dim port = PublishTests.FreePort()
         Dim home = DesignShop("pc_filters", port, "orders/list", "ALTER TABLE orders ADD placed_on DATE", "INSERT INTO customers(name) VALUES ('Ada'), ('Bob')",
