@@ -227,6 +227,8 @@ Public Class DesignerTests
             DoubleClickPalette(home, Palette(home, "customview", tag))
         Next
         Drop(home, Palette(home, "customview", "CustomView"), SelectNode(home, "Tab 1"))
+        Drop(home, Palette(home, "layout", "Row"), SelectNode(home, "Tab 2"))
+        Drop(home, Palette(home, "customview", "CustomView"), SelectNode(home, "Row").Nodes(0))
         Dim row = home.TreeViewPageComponents.Nodes(0)
         Drop(home, Palette(home, "recordcounts", "customers"), row)
         Drop(home, Palette(home, "menu", "Menu"), row)
@@ -257,6 +259,7 @@ Public Class DesignerTests
             Sub(v)
                 Dim page = v.GetPage("home")
                 Assert.Matches("id=""TabPage-\d+-Page1""[^>]*><div class=""""><p>Inside the first tab</p>", page)
+                Assert.Matches("id=""TabPage-\d+-Page2""[^>]*><section[\s\S]*?<div class=""col-sm-12 comp-grid"">\s*<div class=""""><div class=""custom-component"">", page)
                 Assert.Contains("id=""accordion-", page)
                 Assert.Contains("class=""page-wizard", page)
                 Assert.Contains("class=""modal fade""", page)
