@@ -115,7 +115,7 @@ Public Class DesignerTests
         For Each c In charts
             DoubleClickPalette(home, Palette(home, "charts", c(0)))
             ' The chart's data sets in their dialog; a data set's query in the query editor.
-            SelectNode(home, "New Chart " & (Array.IndexOf(charts, c) + 1))
+            SelectNode(home, "New Chart " & (FormHome.ChartNum - 1))
             OnShown(Of FormConfigureChart)(Sub(f)
                                                f.ButtonAddDataset.PerformClick()
                                                OnShown(Of FormQueryEditor)(Sub(q)
