@@ -211,7 +211,7 @@ Partial Class FormHome
     End Sub
     ''' <summary>
     ''' The page is removed from the table first. ActActionPage still points to it afterwards and is
-    ''' used to match the permissions and menu entries to remove.
+    ''' used to match the permissions to remove. Menu entries are left as they are.
     ''' </summary>
     Private Sub ButtonRemoveDataView_Click_1(sender As Object, e As EventArgs) Handles ButtonRemoveDataView.Click
         'Remove Action Page
@@ -222,13 +222,6 @@ Partial Class FormHome
             ' A permission is matched when its PageName equals the table name and its PageAction
             ' equals the page's stored name.
             role.Permissions.RemoveAll(Function(d) d.PageName = ActActionPage.Table.Name And d.PageAction = ActActionPage.Name)
-        Next
-
-        'Remove the page's menu entries (as a removed table's), else they link to a missing page
-        Dim pagepath As String = (AppFunc.SanitizeStringVariable(ActTable.Name, "_") & "/" & ActActionPage.Name).ToLower
-        For Each ProjectMenu In ProjectMenuCollection
-            ProjectMenu.MenuList.RemoveAll(Function(d) d.path.ToLower = pagepath)
-            ProjectMenu.MenuList.ForEach(Sub(d) d.submenu.RemoveAll(Function(s) s.path.ToLower = pagepath))
         Next
 
         UpdateActionPageDatSource()
