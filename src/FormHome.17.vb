@@ -83,8 +83,8 @@ Partial Public Class FormHome
         WriteProjectFile(ProjectDir & HelperDir & "Html.php", HtmlHelperCode)
         WriteProjectFile(ProjectDir & ViewPagesDir & "appheader.php", AppHeaderCode)
         WriteProjectFile(ProjectDir & ViewPagesDir & "appfooter.php", AppFooterCode)
-        ' The menu helper is written exactly as SetProjectMenu left it, with no pseudo code
-        ' passes.
+        ' The menu helper gets only the icon pass, for the icons picked for menu items.
+        MenuHelperCode = ReplacePagePseudoIcons(MenuHelperCode)
         WriteProjectFile(ProjectDir & HelperDir & "Menu.php", MenuHelperCode)
         WriteProjectFile(ProjectDir & LibsDir & "Pagination.php", PaginationHelperCode)
         SetPublishProjectProgree(75)

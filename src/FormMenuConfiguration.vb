@@ -229,6 +229,10 @@ Public Class FormMenuConfiguration
             End If
             ' A control can hold only one binding per property, so the old bindings are cleared
             ' before rebinding. OnPropertyChanged writes each keystroke into the menu.
+            ' Mono's cleared bindings still write to their menu, so they are stopped first.
+            For Each b As Binding In TxtPath.DataBindings.Cast(Of Binding).Concat(Txtlabel.DataBindings.Cast(Of Binding)).Concat(TxtTarget.DataBindings.Cast(Of Binding)).Concat(TxtIcon.DataBindings.Cast(Of Binding))
+                b.DataSourceUpdateMode = DataSourceUpdateMode.Never
+            Next
             TxtPath.DataBindings.Clear()
             Txtlabel.DataBindings.Clear()
             TxtTarget.DataBindings.Clear()
@@ -382,6 +386,10 @@ Public Class FormMenuConfiguration
         End If
         ' The accordion option applies only to styles whose name contains "collapse".
         CheckBoxAccordionBehavior.Visible = (MenuStyle.ToLower.Contains("collapse"))
+    End Sub
+
+    Private Sub ListPicked(sender As Object, e As EventArgs) Handles TxtTarget.SelectedIndexChanged
+        WriteBindings(sender)
     End Sub
 
     Private Sub TxtMenuBg_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TxtMenuBg.SelectedIndexChanged
