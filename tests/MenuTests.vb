@@ -49,8 +49,12 @@ Public Class MenuTests
                 f.ToolStripButton3.PerformClick() ' delete
                 f.TxtMenuStyle.SelectedItem = "Sidebar"
             End Sub)
-        Assert.Equal("Sidebar", home.SystemConfig.SelectedMenuStyle.DirName)
-        PublishTests.Publish(home)
+        Try
+            Assert.Equal("Sidebar", home.SystemConfig.SelectedMenuStyle.DirName)
+            PublishTests.Publish(home)
+        Finally
+            home.SystemConfig.SelectedMenuStyle.SetMenu("Fixed Top") ' the next project made in this program has the style too
+        End Try
         Dim site = "http://localhost:" & port & "/"
         PublishTests.Visit(site, port,
             Sub(v)
@@ -62,6 +66,34 @@ Public Class MenuTests
                     v.GetPage(link.Groups(1).Value)
                 Next
                 Assert.Contains("record-title", v.GetPage("orders/list"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MovedAndDraggedItemsReachTheTopBars()
+        Dim port = PublishTests.FreePort()
+        Dim home = MenuProject("pd_menu_move", port,
+            Sub(f)
+                Dim bar = Pick(f.MenuTreeView.Nodes, "Navbar Top Left")
+                Pick(bar.Nodes, "Orders")
+                f.ToolStripButton1.PerformClick() ' up: Home, Orders, Customers
+                Pick(bar.Nodes, "Home")
+                f.ToolStripButton2.PerformClick() ' down: Orders, Home, Customers
+                ' Customers dragged onto the right bar, dropped where that bar's node is on the screen.
+                Dim target = f.MenuTreeView.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Navbar Top Right")
+                Dim drop = f.MenuTreeView.PointToScreen(New Drawing.Point(target.Bounds.X + 5, target.Bounds.Y + 5))
+                Dim drag As New DataObject(bar.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Customers"))
+                GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.MenuTreeView,
+                    {New DragEventArgs(drag, 0, drop.X, drop.Y, DragDropEffects.Move, DragDropEffects.Move)})
+            End Sub)
+        PublishTests.Publish(home)
+        Dim site = "http://localhost:" & port & "/"
+        PublishTests.Visit(site, port,
+            Sub(v)
+                Dim bars = Regex.Matches(v.GetPage("orders"), "<ul class=""navbar-nav (m[lr])-auto"">.*?</ul>").Cast(Of Match).ToDictionary(Function(m) m.Groups(1).Value, Function(m) m.Value)
+                Assert.Matches("href=""" & site & "orders"".*href=""" & site & "home""", bars("mr"))
+                Assert.DoesNotContain("Customers", bars("mr"))
+                Assert.Contains("href=""" & site & "customers""", bars("ml"))
             End Sub)
     End Sub
 End Class
