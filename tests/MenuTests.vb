@@ -53,7 +53,7 @@ Public Class MenuTests
             Assert.Equal("Sidebar", home.SystemConfig.SelectedMenuStyle.DirName)
             PublishTests.Publish(home)
         Finally
-            home.SystemConfig.SelectedMenuStyle.SetMenu("Fixed Top") ' the next project made in this program has the style too
+            home.SystemConfig.SelectedMenuStyle.SetMenu("Fixed Top") ' the program keeps the style for the next project it makes
         End Try
         Dim site = "http://localhost:" & port & "/"
         PublishTests.Visit(site, port,

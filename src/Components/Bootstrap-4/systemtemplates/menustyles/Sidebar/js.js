@@ -1,4 +1,4 @@
-/* Side Nav menu: the button in the top bar shows and hides the side menu. */
+/* Sidebar menu: the button in the top bar shows and hides the side menu. */
 document.addEventListener('DOMContentLoaded', function () {
 	var btn = document.getElementById('sidebar-toggle');
 	if (btn) {
