@@ -63,30 +63,34 @@ Public Class PageDialogTests
             End Sub)
     End Sub
     <Fact>
-    Public Sub ExportButtonsOfferTheChosenFormatsAndTheCsvHoldsTheRows()
+    Public Sub ExportButtonsOfferTheChosenFormatsAndTheirFilesHoldTheRows()
         Dim port As Integer
         Dim home = ShopPage("pa_export", "orders", "list", port, "INSERT INTO customers(name) VALUES ('Ada')",
                             "INSERT INTO orders(customer_id, amount, status) VALUES (1, 12, 'new'), (1, 34, 'paid')")
         home.ActActionPage.ListPageProperty.ExportButton = True
-        ' Only CSV and Word kept in the export settings' grid.
+        ' Only PDF, Word and CSV kept in the export settings' grid.
         OnShown(Of FormExportSettings)(Sub(f)
                                            f.Settings.PRINT = False
-                                           f.Settings.PDF = False
                                            f.Settings.EXCEL = False
                                            f.Button1.PerformClick()
                                        End Sub)
         EditPageProperty(home, "ExportSetting")
-        Assert.Equal("WORD, CSV", home.ActActionPage.ListPageProperty.ExportSetting.ToString())
+        Assert.Equal("PDF, WORD, CSV", home.ActActionPage.ListPageProperty.ExportSetting.ToString())
         PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,
             Sub(v)
                 Dim page = v.GetPage("orders")
                 Dim links = Regex.Matches(page, "href=""\?export=(\w+)""").Cast(Of Match).Select(Function(m) m.Groups(1).Value)
-                Assert.Equal({"word", "csv"}, links)
+                Assert.Equal({"pdf", "word", "csv"}, links)
                 Assert.Matches("data-title=""[^""$]+"" data-filename=""\d{4}-\d\d-\d\d-", page) ' the report title and file name, worked out in PHP
                 Dim csv = v.GetPage("orders?export=csv").Trim().Split({vbLf}, StringSplitOptions.None)
                 Assert.Equal(3, csv.Length)
                 Assert.Contains("34.00", csv(2))
+                Dim pdf = v.GetPage("orders?export=pdf")
+                Assert.StartsWith("%PDF-1.4", pdf)
+                Assert.Matches("\(id +customer_id +amount +status *\) '", pdf) ' the header line of the records' text table
+                Assert.Contains("%%EOF", pdf)
+                Assert.Matches("<table[\s\S]*>34.00<", v.GetPage("orders?export=word")) ' the printable page, as a .doc
             End Sub)
     End Sub
     <Fact>

@@ -189,6 +189,74 @@ __allfileuploadsettings
 		fclose($out);
 	}
 
+	/* A page's export (?export=csv|pdf|word|excel|print): CSV and PDF of its records; Word and Excel get the
+	   printable page as a .doc or .xls file, which both open; print shows the printable page. */
+	public function render_export($view, $data, $records) {
+		$format = get_value('export', '');
+		$name = strtolower(str_replace('/', '-', PAGE_NAME));
+		if ($format == 'csv') {
+			return $this->export_csv($records, $name);
+		}
+		if ($format == 'pdf') {
+			return $this->export_pdf($records, $name);
+		}
+		$files = array('word' => array('application/msword', 'doc'), 'excel' => array('application/vnd.ms-excel', 'xls'));
+		if (isset($files[$format])) {
+			header('Content-Type: ' . $files[$format][0] . '; charset=utf-8');
+			header('Content-Disposition: attachment; filename="' . $name . '.' . $files[$format][1] . '"');
+		}
+		$this->render_view($view, $data, 'info_layout.php');
+	}
+
+	/* The records as a PDF: a plain text table in Courier on A4 pages, 60 lines a page. */
+	public function export_pdf($records, $name) {
+		$rows = empty($records) ? array() : array_merge(array(array_keys($records[0])), array_map('array_values', $records));
+		$widths = array();
+		foreach ($rows as $row) {
+			foreach ($row as $i => $value) {
+				$widths[$i] = min(24, max(isset($widths[$i]) ? $widths[$i] : 1, strlen((string)$value)));
+			}
+		}
+		$lines = array();
+		foreach ($rows as $row) {
+			$cells = array();
+			foreach ($row as $i => $value) {
+				$cells[] = str_pad(substr((string)$value, 0, $widths[$i]), $widths[$i]);
+			}
+			$lines[] = implode('  ', $cells);
+		}
+		$objects = array(1 => '<< /Type /Catalog /Pages 2 0 R >>', 3 => '<< /Type /Font /Subtype /Type1 /BaseFont /Courier /Encoding /WinAnsiEncoding >>');
+		$kids = array();
+		foreach (array_chunk($lines ? $lines : array(''), 60) as $page) {
+			$text = 'BT /F1 8 Tf 12 TL 30 820 Td';
+			foreach ($page as $line) {
+				$line = @iconv('UTF-8', 'windows-1252//TRANSLIT', $line);
+				$text .= ' (' . strtr((string)$line, array('\\' => '\\\\', '(' => '\\(', ')' => '\\)')) . ") '";
+			}
+			$text .= ' ET';
+			$n = count($objects) + 2;
+			$objects[$n] = '<< /Type /Page /Parent 2 0 R /MediaBox [0 0 595 842] /Resources << /Font << /F1 3 0 R >> >> /Contents ' . ($n + 1) . ' 0 R >>';
+			$objects[$n + 1] = '<< /Length ' . strlen($text) . " >>\nstream\n$text\nendstream";
+			$kids[] = "$n 0 R";
+		}
+		$objects[2] = '<< /Type /Pages /Kids [' . implode(' ', $kids) . '] /Count ' . count($kids) . ' >>';
+		ksort($objects);
+		$pdf = "%PDF-1.4\n";
+		$offsets = array();
+		foreach ($objects as $i => $object) {
+			$offsets[] = strlen($pdf);
+			$pdf .= "$i 0 obj\n$object\nendobj\n";
+		}
+		$xref = strlen($pdf);
+		$pdf .= "xref\n0 " . (count($objects) + 1) . "\n0000000000 65535 f \n";
+		foreach ($offsets as $offset) {
+			$pdf .= sprintf("%010d 00000 n \n", $offset);
+		}
+		header('Content-Type: application/pdf');
+		header('Content-Disposition: attachment; filename="' . $name . '.pdf"');
+		echo $pdf . "trailer\n<< /Size " . (count($objects) + 1) . " /Root 1 0 R >>\nstartxref\n$xref\n%%EOF\n";
+	}
+
 	/* Called by the layout where the page goes; the view sees its data as $data. */
 	public function render_body() {
 		$data = $this->view_data;

@@ -1,6 +1,10 @@
 /* Page scripts: the links and titles of the page components, record prompts and selections, and the client events of the form fields. */
 var siteAddr = (document.currentScript ? document.currentScript.src : '').replace(/assets\/js\/page-scripts\.js.*$/, '');
 document.addEventListener('DOMContentLoaded', function () {
+	/* The printable page of the Print export opens the browser's print dialog. */
+	if (/[?&]export=print(&|$)/.test(location.search)) {
+		window.addEventListener('load', function () { window.print(); });
+	}
 	/* Component buttons carry their path, text and icon as attributes (the icon in a template). */
 	document.querySelectorAll('a[data-page-link]').forEach(function (a) {
 		var icon = a.querySelector('template.link-icon');
