@@ -276,4 +276,28 @@ Public Class PageSettingTests
         Assert.Contains("To: shop@example.com", mail)
         Assert.Contains("An order was placed.", Text.Encoding.UTF8.GetString(Convert.FromBase64String(mail.Substring(mail.IndexOf(vbLf & vbLf) + 2).Replace(vbLf, ""))))
     End Sub
+
+    <Fact>
+    Public Sub ReportDesignSetsAViewPagesExports()
+        CreateMySqlShop("shop_report")
+        RunMySql("shop_report", "INSERT INTO customers(name) VALUES ('Ada')")
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_report", NewFolder("shop_report"), "", "http://localhost:" & port & "/")
+        ' The report design dialog: customers' view page picked, its PDF button turned off in the grid.
+        OnShown(Of FormReportDesign)(Sub(f)
+                                         f.ListBoxPages.SelectedItem = f.ListBoxPages.Items.Cast(Of String).First(Function(i) i.ToLower() = "customers/view")
+                                         CType(f.PropertyGridReport.SelectedObject, ExportSetting).PDF = False
+                                         f.ButtonOK.PerformClick()
+                                     End Sub)
+        home.ToolStripButtonReportDesign.PerformClick()
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim page = v.GetPage("customers/view/1")
+                Assert.Contains("href=""?export=csv""", page)
+                Assert.DoesNotContain("href=""?export=pdf""", page)
+                Assert.Matches("\(1 +Ada +\) '", v.GetPage("customers/view/1?export=pdf"))
+            End Sub)
+    End Sub
 End Class
