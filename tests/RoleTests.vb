@@ -1,0 +1,65 @@
+''' <summary>Roles and page permissions, record ownership and dashboards per role, in the published application.</summary>
+<Collection("Program")>
+Public Class RoleTests
+
+    ''' <summary>The password "secret1", hashed as the site keeps it.</summary>
+    Const Secret1 As String = "$2y$10$dyvOf62j2McNnAxeMjwrkezrwL.l3K7H7GXhJLOF8pqgSoZApI.uu"
+
+    Private Shared Function LogIn(v As PublishTests.Visitor, user As String) As String
+        v.GetPage("index/logout")
+        Return v.PostForm("index/login", New Dictionary(Of String, String) From {{"username", user}, {"password", "secret1"}})
+    End Function
+
+    ''' <summary>Answers the next input box with a text.</summary>
+    Private Shared Sub AnswerInput(text As String)
+        OnShown(Of Form)(Sub(f)
+                             f.Controls.OfType(Of TextBox)().First().Text = text
+                             CType(f.AcceptButton, Button).PerformClick()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StaticRolesGuardThePages()
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        Dim folder = NewFolder("pe_static")
+        LoginTests.NewLoginProject(home, "mysql", "pe_static", folder, port)
+        LoginTests.ConfigureLogin(home)
+        OnShown(Of FormManagePermissions)(
+            Sub(f)
+                Dim node = Function(name As String) f.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = name)
+                f.RadioButtonStaticPermission.Checked = True ' the roles are edited once a mode with roles is chosen
+                AnswerInput("Manager")
+                f.ToolStripButton1.PerformClick()
+                f.TreeView1.SelectedNode = node("Manager")
+                AnswerInput("Clerk")
+                DoubleClickOn(f.TreeView1)
+                Assert.Contains("Clerk", home.ProjectUsersRoles.Select(Function(r) r.RoleID))
+                f.TreeView1.SelectedNode = node("Manager") ' the tree shows the new name when it is next built
+                f.ToolStripButton2.PerformClick()
+                ' User: every page granted with the toggle, then orders/delete denied in the grid.
+                f.TreeView1.SelectedNode = node("User")
+                f.CheckBoxToggleCheckPermission.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.CheckBoxToggleCheckPermission, {EventArgs.Empty})
+                Dim row = f.DataGridViewPermissions.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("PageName").Value = "orders" AndAlso r.Cells("PageAction").Value = "Delete")
+                row.Cells("Permision").Value = False
+                f.ComboBox1.SelectedItem = "role"
+                f.Button1.PerformClick()
+            End Sub)
+        home.ToolStripButton9.PerformClick()
+        Assert.Equal({"Administrator", "User"}, home.ProjectUsersRoles.Select(Function(r) r.RoleID))
+        Assert.False(home.ProjectUsersRoles(1).Permissions.First(Function(p) p.PageName = "orders" AndAlso p.PageAction = "Delete").Permision)
+        PublishTests.Publish(home)
+        RunMySql("pe_static", "INSERT INTO users(username, password, email, role) VALUES ('ada', '" & Secret1 & "', 'ada@example.com', 'Administrator'), ('bob', '" & Secret1 & "', 'bob@example.com', 'User')",
+                 "INSERT INTO orders(customer_id, amount, status) VALUES (1, 5, 'new')")
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                LogIn(v, "bob")
+                Assert.Contains("<option value=""User""", v.GetPage("users/add")) ' the role field, a select of the roles
+                Assert.Contains("not allowed", Assert.ThrowsAny(Of Exception)(Function() v.GetPage("orders/delete/1")).Message)
+                Assert.Equal(1, CountRows("mysql", "pe_static", "", "SELECT COUNT(*) FROM orders"))
+                LogIn(v, "ada")
+                v.GetPage("orders/delete/1")
+                Assert.Equal(0, CountRows("mysql", "pe_static", "", "SELECT COUNT(*) FROM orders"))
+            End Sub)
+    End Sub
+End Class
