@@ -18,17 +18,22 @@ Public Class RoleTests
                          End Sub)
     End Sub
 
-    <Fact>
-    Public Sub StaticRolesGuardThePages()
+    ''' <summary>Static roles are kept in the role field of the users; dynamic ones in the role and permission tables the program creates.</summary>
+    <Theory>
+    <InlineData("static")>
+    <InlineData("dynamic")>
+    Public Sub RolesGuardThePages(mode As String)
         Dim port = PublishTests.FreePort()
         Dim home = StartHome()
-        Dim folder = NewFolder("pe_static")
-        LoginTests.NewLoginProject(home, "mysql", "pe_static", folder, port)
+        Dim db = "pe_" & mode
+        LoginTests.NewLoginProject(home, "mysql", db, NewFolder(db), port)
+        Dim count = Function(sql As String) CountRows("mysql", db, "", sql)
         LoginTests.ConfigureLogin(home)
         OnShown(Of FormManagePermissions)(
             Sub(f)
                 Dim node = Function(name As String) f.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = name)
-                f.RadioButtonStaticPermission.Checked = True ' the roles are edited once a mode with roles is chosen
+                ' The roles are edited once a mode with roles is chosen.
+                If mode = "static" Then f.RadioButtonStaticPermission.Checked = True Else f.RadioButtonDynamicPermission.Checked = True
                 AnswerInput("Manager")
                 f.ToolStripButton1.PerformClick()
                 f.TreeView1.SelectedNode = node("Manager")
@@ -42,24 +47,37 @@ Public Class RoleTests
                 f.CheckBoxToggleCheckPermission.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.CheckBoxToggleCheckPermission, {EventArgs.Empty})
                 Dim row = f.DataGridViewPermissions.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("PageName").Value = "orders" AndAlso r.Cells("PageAction").Value = "Delete")
                 row.Cells("Permision").Value = False
-                f.ComboBox1.SelectedItem = "role"
+                If mode = "static" Then
+                    f.ComboBox1.SelectedItem = "role"
+                Else ' the tables' dialog, with its default names, creates the tables
+                    OnShown(Of FormManageTablePermissions)(Sub(t) t.Button1.PerformClick())
+                    f.Button2.PerformClick()
+                End If
                 f.Button1.PerformClick()
             End Sub)
         home.ToolStripButton9.PerformClick()
         Assert.Equal({"Administrator", "User"}, home.ProjectUsersRoles.Select(Function(r) r.RoleID))
         Assert.False(home.ProjectUsersRoles(1).Permissions.First(Function(p) p.PageName = "orders" AndAlso p.PageAction = "Delete").Permision)
-        PublishTests.Publish(home)
-        RunMySql("pe_static", "INSERT INTO users(username, password, email, role) VALUES ('ada', '" & Secret1 & "', 'ada@example.com', 'Administrator'), ('bob', '" & Secret1 & "', 'bob@example.com', 'User')",
+        If mode = "dynamic" Then
+            Assert.Equal(2, count("SELECT COUNT(*) FROM roles WHERE role_name IN ('Administrator', 'User')"))
+            Dim pages = "SELECT COUNT(*) FROM role_permissions p JOIN roles r ON r.role_id = p.role_id WHERE r.role_name = 'User' AND p.page_name = 'orders' AND p.action_name = "
+            Assert.Equal(1, count(pages & "'list'"))
+            Assert.Equal(0, count(pages & "'delete'"))
+        End If
+        ' A user's role: its name in the role field, or its id in the role table.
+        Dim role = Function(name As String) If(mode = "static", "'" & name & "'", "(SELECT role_id FROM roles WHERE role_name = '" & name & "')")
+        RunMySql(db, $"INSERT INTO users(username, password, email, {If(mode = "static", "role", "user_role_id")}) VALUES ('ada', '{Secret1}', 'ada@example.com', {role("Administrator")}), ('bob', '{Secret1}', 'bob@example.com', {role("User")})",
                  "INSERT INTO orders(customer_id, amount, status) VALUES (1, 5, 'new')")
+        PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,
             Sub(v)
                 LogIn(v, "bob")
-                Assert.Contains("<option value=""User""", v.GetPage("users/add")) ' the role field, a select of the roles
+                Assert.Contains(">User</option>", v.GetPage("users/add")) ' the role field, a select of the roles
                 Assert.Contains("not allowed", Assert.ThrowsAny(Of Exception)(Function() v.GetPage("orders/delete/1")).Message)
-                Assert.Equal(1, CountRows("mysql", "pe_static", "", "SELECT COUNT(*) FROM orders"))
+                Assert.Equal(1, count("SELECT COUNT(*) FROM orders"))
                 LogIn(v, "ada")
                 v.GetPage("orders/delete/1")
-                Assert.Equal(0, CountRows("mysql", "pe_static", "", "SELECT COUNT(*) FROM orders"))
+                Assert.Equal(0, count("SELECT COUNT(*) FROM orders"))
             End Sub)
     End Sub
 End Class
