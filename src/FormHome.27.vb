@@ -239,6 +239,9 @@ Partial Public Class FormHome
         page.ModelCode = String.Join(", ", modelfields)
 
         If tb.EnbleTimeStamp Then defaults &= "$modeldata['" & If(isadd, tb.TimeStampCreatedFieldName, tb.TimeStampUpdatedFieldName) & "'] = datetime_now();" & vbCrLf
+        If isadd AndAlso LoginRegistrationConfig.isConfigured AndAlso tb.UserIDRecordField <> "" Then ' posted by: the user who adds the record
+            defaults &= "$modeldata['" & GetFieldNameFromDBFieild(tb.UserIDRecordField) & "'] = get_active_user('" & If(tb.UserIDRecordFieldUserRecType <> "", tb.UserIDRecordFieldUserRecType, LoginRegistrationConfig.UserIDField) & "');" & vbCrLf
+        End If
         If isadd AndAlso LoginRegistrationConfig.isConfigured AndAlso tb.UserIDRecordAssignField <> "" Then
             Dim rectype As String = If(tb.UserIDRecordFieldAssignUserRecType <> "", tb.UserIDRecordFieldAssignUserRecType, LoginRegistrationConfig.UserIDField)
             defaults &= "$modeldata['" & GetFieldNameFromDBFieild(tb.UserIDRecordAssignField) & "'] = get_active_user('" & rectype & "');" & vbCrLf

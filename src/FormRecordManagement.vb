@@ -116,6 +116,10 @@ Public Class FormRecordManagement
         BindDG()
     End Sub
 
+    Private Sub TxtPostedBy_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TxtPostedBy.SelectedIndexChanged
+        WriteBindings(sender)
+    End Sub
+
     Private Sub TxtListUserRecordsOnly_CheckedChanged(sender As Object, e As EventArgs) Handles TxtListUserRecordsOnly.CheckedChanged
     End Sub
 

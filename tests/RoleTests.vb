@@ -80,4 +80,41 @@ Public Class RoleTests
                 Assert.Equal(0, count("SELECT COUNT(*) FROM orders"))
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub UsersListOnlyTheOrdersTheyPosted()
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        LoginTests.NewLoginProject(home, "mysql", "pe_owner", NewFolder("pe_owner"), port)
+        RunMySql("pe_owner", "ALTER TABLE orders ADD user_id INT NULL")
+        home.ToolStripButton12.PerformClick() ' sync
+        LoginTests.ConfigureLogin(home)
+        OnShown(Of FormRecordManagement)(
+            Sub(f)
+                f.TreeView1.SelectedNode = f.TreeView1.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "orders")
+                f.TxtPostedBy.SelectedItem = "orders.user_id"
+                f.TxtListUserRecordsOnly.Checked = True
+                f.ButtonOkay.PerformClick()
+            End Sub)
+        home.ToolStripButton20.PerformClick()
+        Dim orders = home.ActiveTables.First(Function(t) t.Name = "orders")
+        Assert.Equal("orders.user_id", orders.UserIDRecordField)
+        orders.ActionPages.First(Function(p) p.Type.ToLower = "add").FormFields.RemoveAll(Function(f) f.FieldName = "user_id") ' not typed in: the site fills it
+        PublishTests.Publish(home)
+        RunMySql("pe_owner", $"INSERT INTO users(username, password, email) VALUES ('ada', '{Secret1}', 'ada@example.com'), ('bob', '{Secret1}', 'bob@example.com')")
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                For Each user In {"ada", "bob"}
+                    LogIn(v, user)
+                    v.PostForm("orders/add", New Dictionary(Of String, String) From {{"customer_id", "1"}, {"amount", "7"}, {"status", "by " & user}})
+                Next
+                Dim list = v.GetPage("orders")
+                Assert.Contains("by bob", list)
+                Assert.DoesNotContain("by ada", list)
+                LogIn(v, "ada")
+                list = v.GetPage("orders")
+                Assert.Contains("by ada", list)
+                Assert.DoesNotContain("by bob", list)
+            End Sub)
+    End Sub
 End Class
