@@ -346,6 +346,7 @@ Partial Public Class FormHome
                 If dcp.Name.ToLower <> "home" Then
                     Dim dinc As String = CodeActions("dashboardincludeviewstatementsmultiple")
                     dinc = ReplacePseudoCode(dinc, "pagename", dcp.Name.ToLower, False, False)
+                    dinc = ReplacePseudoCode(dinc, "pageroles", String.Join(", ", dcp.PageUserRoles.Select(Function(r) "'" & r.ToLower & "'")), False, False)
                     allinclude &= dinc
                 End If
             Next

@@ -117,4 +117,38 @@ Public Class RoleTests
                 Assert.DoesNotContain("by bob", list)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub UserRoleSeesItsDashboardOnHome()
+        Dim port = PublishTests.FreePort()
+        Dim home = StartHome()
+        LoginTests.NewLoginProject(home, "mysql", "pe_dash", NewFolder("pe_dash"), port)
+        LoginTests.ConfigureLogin(home)
+        OnShown(Of FormManagePermissions)(Sub(f)
+                                              f.RadioButtonStaticPermission.Checked = True
+                                              f.ComboBox1.SelectedItem = "role"
+                                              f.Button1.PerformClick()
+                                          End Sub)
+        home.ToolStripButton9.PerformClick()
+        home.TabControlWholePage.SelectedIndex = 1 ' the designer, whose dashboards toolbar is on with roles
+        OnShown(Of FormManageDashboards)(Sub(f)
+                                             f.TextBoxName.Text = "desk"
+                                             f.CheckedListBoxRoles.SetItemChecked(f.CheckedListBoxRoles.Items.IndexOf("User"), True)
+                                             f.ButtonOK.PerformClick()
+                                         End Sub)
+        home.BtnAddDashboard.PerformClick()
+        Dim desk = home.DashboardPages.First(Function(d) d.Name = "desk")
+        Assert.Equal({"User"}, desk.PageUserRoles)
+        CType(desk.PageSection(0).Components(0).Components(0).Component, HeaderElementComponent).Text = "Desk of users"
+        home.TabControlWholePage.SelectedIndex = 0
+        PublishTests.Publish(home)
+        RunMySql("pe_dash", $"INSERT INTO users(username, password, email, role) VALUES ('ada', '{Secret1}', 'ada@example.com', 'Administrator'), ('bob', '{Secret1}', 'bob@example.com', 'User')")
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                LogIn(v, "bob")
+                Assert.Contains("Desk of users", v.GetPage("home"))
+                LogIn(v, "ada")
+                Assert.DoesNotContain("Desk of users", v.GetPage("home"))
+            End Sub)
+    End Sub
 End Class
