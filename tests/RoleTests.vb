@@ -5,10 +5,10 @@ Public Class RoleTests
     ''' <summary>The password "secret1", hashed as the site keeps it.</summary>
     Const Secret1 As String = "$2y$10$dyvOf62j2McNnAxeMjwrkezrwL.l3K7H7GXhJLOF8pqgSoZApI.uu"
 
-    Private Shared Function LogIn(v As PublishTests.Visitor, user As String) As String
+    Private Shared Sub LogIn(v As PublishTests.Visitor, user As String)
         v.GetPage("index/logout")
-        Return v.PostForm("index/login", New Dictionary(Of String, String) From {{"username", user}, {"password", "secret1"}})
-    End Function
+        v.PostForm("index/login", New Dictionary(Of String, String) From {{"username", user}, {"password", "secret1"}})
+    End Sub
 
     ''' <summary>Answers the next input box with a text.</summary>
     Private Shared Sub AnswerInput(text As String)
