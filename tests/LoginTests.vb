@@ -12,14 +12,18 @@ Public Class LoginTests
     ''' </summary>
     Friend Shared Function NewLoginProject(home As FormHome, engine As String, database As String, folder As String, port As Integer) As String
         Dim file = ""
-        If engine = "sqlite" Then
-            file = CreateSqliteShop(NewFolder("db_" & database))
-            RunSqlite(file, UsersTable.Replace("AUTO_INCREMENT", "AUTOINCREMENT"))
-        Else
-            CreateMySqlShop(database)
-            RunMySql(database, UsersTable)
-        End If
-        ProjectJobTests.NewProject(home, engine, "127.0.0.1", "3306", database, folder, file, "http://localhost:" & port & "/")
+        Select Case engine
+            Case "sqlite"
+                file = CreateSqliteShop(NewFolder("db_" & database))
+                RunSqlite(file, UsersTable.Replace("AUTO_INCREMENT", "AUTOINCREMENT"))
+            Case "postgres"
+                CreatePgShop(database)
+                RunPg(database, UsersTable.Replace("INTEGER PRIMARY KEY AUTO_INCREMENT", "SERIAL PRIMARY KEY"))
+            Case Else
+                CreateMySqlShop(database)
+                RunMySql(database, UsersTable)
+        End Select
+        ProjectJobTests.NewProject(home, engine, "127.0.0.1", If(engine = "postgres", "5432", "3306"), database, folder, file, "http://localhost:" & port & "/")
         With home.SystemConfig.EmailSettings ' the SMTP server that tests/run.sh starts
             .SMTPHost = "127.0.0.1"
             .SMTPPort = "2525"
@@ -45,6 +49,7 @@ Public Class LoginTests
 
     <Theory>
     <InlineData("mysql")>
+    <InlineData("postgres")>
     <InlineData("sqlite")>
     Public Sub RegisteredUserVerifiesLogsInAndOut(engine As String)
         Dim port = PublishTests.FreePort()
@@ -54,11 +59,11 @@ Public Class LoginTests
         Dim count = Function(sql As String) CountRows(engine, "shop_login", file, sql)
         ConfigureLogin(home, Sub(f) f.txtregemailverification.Checked = True)
         Assert.True(home.LoginRegistrationConfig.isConfigured)
+        Dim columns = "FROM information_schema.columns WHERE table_schema = '" & If(engine = "postgres", "public", "shop_login") & "' AND table_name = 'users' AND column_name = "
         For Each column In {"login_session_key", "email_status", "password_expire_date", "password_reset_key"}
-            Assert.Equal(1, count(If(engine = "sqlite", "SELECT COUNT(*) FROM pragma_table_info('users') WHERE name = '" & column & "'",
-                                     "SELECT COUNT(*) FROM information_schema.columns WHERE table_schema = 'shop_login' AND table_name = 'users' AND column_name = '" & column & "'")))
+            Assert.Equal(1, count(If(engine = "sqlite", "SELECT COUNT(*) FROM pragma_table_info('users') WHERE name = '" & column & "'", "SELECT COUNT(*) " & columns & "'" & column & "'")))
         Next
-        If engine = "mysql" Then Assert.Equal(255, count("SELECT character_maximum_length FROM information_schema.columns WHERE table_schema = 'shop_login' AND table_name = 'users' AND column_name = 'password'"))
+        If engine <> "sqlite" Then Assert.Equal(255, count("SELECT character_maximum_length " & columns & "'password'")) ' SQLite has no column sizes
         ' Photo and role are left to the administrator: not required on the register page.
         Dim register = home.ActiveTables.First(Function(t) t.Name = "users").ActionPages.First(Function(p) p.Name = "UserRegister")
         register.FormFields.Where(Function(f) f.FieldName = "photo" OrElse f.FieldName = "role").ToList().ForEach(Sub(f) f.Required = False)
