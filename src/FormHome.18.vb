@@ -58,8 +58,7 @@ Partial Public Class FormHome
     End Sub
 
     Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles ToolStripButtonProjectSettings.Click
-        LoadPublishFiles()
-        FormProjectPublish.ShowDialog()
+        FormProjectSettings.ShowDialog()
     End Sub
 
     Private Sub ToolStripButton10_Click_1(sender As Object, e As EventArgs) Handles ToolStripButton10.Click

@@ -95,7 +95,7 @@ $base = rtrim(str_replace('\\', '/', dirname($_SERVER['SCRIPT_NAME'])), '/');
 $url = isset($_GET['url']) ? $_GET['url'] : substr(parse_url($_SERVER['REQUEST_URI'], PHP_URL_PATH), strlen($base));
 $parts = array_values(array_filter(explode('/', trim($url, '/')), 'strlen'));
 if (empty($parts)) {
-	$parts = array(DEFAULT_PAGE);
+	$parts = explode('/', DEFAULT_PAGE);
 }
 define('PAGE_NAME', strtolower($parts[0]));
 $action = isset($parts[1]) ? strtolower($parts[1]) : 'index';
