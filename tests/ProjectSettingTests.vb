@@ -36,4 +36,31 @@ Public Class ProjectSettingTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub MailSettingsOfTheAuditTrailDialogReachConfig()
+        Dim port As Integer
+        Dim home = NewShop("pf_mail", port)
+        OnShown(Of FormAuditTrailLog)(Sub(f)
+                                          f.Button2.PerformClick() ' Enable Audit Log
+                                          f.ComboBoxLogLocation.SelectedIndex = 2 ' Email: its tab holds the mail settings button
+                                          OnShown(Of FormEmailEditor)(Sub(m)
+                                                                          m.TxtSMTPHost.Text = "127.0.0.1"
+                                                                          m.TxtSMTPPort.Text = "2525"
+                                                                          m.TxtSMTPUsername.Text = "shop@example.test"
+                                                                          m.TxtSMTPPassword.Text = "secret"
+                                                                          m.ButtonOk.PerformClick()
+                                                                      End Sub)
+                                          f.BtnStartMailConfig.PerformClick()
+                                          f.CheckBoxEnableAuditLog.Checked = False ' the mail settings stay, the audit trail is left off
+                                          f.Button1.PerformClick()
+                                      End Sub)
+        home.ToolStripButton6.PerformClick()
+        PublishTests.Publish(home)
+        Dim config = IO.File.ReadAllText(IO.Path.Combine(home.SystemConfig.SystemLocation, "config.php"))
+        Assert.Contains("define('USE_SMTP', true);", config)
+        Assert.Contains("define('SMTP_HOST', '127.0.0.1');", config)
+        Assert.Contains("define('SMTP_USERNAME', 'shop@example.test');", config)
+        PublishTests.Visit("http://localhost:" & port & "/", port, Sub(v) v.GetPage("customers"))
+    End Sub
+
 End Class
