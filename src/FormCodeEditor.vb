@@ -145,11 +145,11 @@ Public Class FormCodeEditor
     End Sub
 
     Sub SetEditorText()
-        WebBrowser1.Document.InvokeScript("setText", New String() {EditorCode})
+        WebBrowser1.Document?.InvokeScript("setText", New String() {EditorCode})
     End Sub
 
     Sub GetEditorText()
-        EditorCode = WebBrowser1.Document.InvokeScript("getText")
+        If WebBrowser1.Document IsNot Nothing Then EditorCode = WebBrowser1.Document.InvokeScript("getText")
     End Sub
 
     Sub insertEditorText(txt As String)
@@ -161,7 +161,7 @@ Public Class FormCodeEditor
     End Sub
 
     Sub SetLanguage(Optional lang As String = "php")
-        WebBrowser1.Document.InvokeScript("setMode", New String() {lang})
+        WebBrowser1.Document?.InvokeScript("setMode", New String() {lang})
     End Sub
 
     Private Sub WebBrowser1_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted

@@ -37,6 +37,26 @@ Public Class ProjectSettingTests
     End Sub
 
     <Fact>
+    Public Sub CustomCssAndJavaScriptReachTheSiteFiles()
+        Dim port As Integer
+        Dim home = NewShop("pf_code", port)
+        ' The editor's page (a WebBrowser page) hands back the code it holds: here the code the editor opened with, and a line added.
+        For Each edit In {(home.ToolStripButton16, "body{background:#eee}"), (home.ToolStripButton8, "console.log('shop ready');")}
+            OnShown(Of FormCodeEditor)(Sub(f)
+                                           f.EditorCode &= edit.Item2
+                                           f.Button2.PerformClick()
+                                       End Sub)
+            edit.Item1.PerformClick()
+        Next
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Assert.Contains("body{background:#eee}", v.GetPage("assets/css/custom-style.css"))
+                Assert.Contains("console.log('shop ready');", v.GetPage("assets/js/page-scripts.js"))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub MailSettingsOfTheAuditTrailDialogReachConfig()
         Dim port As Integer
         Dim home = NewShop("pf_mail", port)
