@@ -35,7 +35,7 @@ Public Class FormProjectTheme
     Private Sub updatepreview()
 
         'Update Theme Preview
-        WebBrowser1.Document.GetElementById("selectedtheme").SetAttribute("href", seltheme.CssPath)
+        WebBrowser1.Document?.GetElementById("selectedtheme").SetAttribute("href", seltheme.CssPath)
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
@@ -79,6 +79,6 @@ Public Class FormProjectTheme
         NavbarClass = "navbar navbar-expand-lg  fixed-top " + NavbarClass
         ' The WebBrowser control sets DOM properties through SetAttribute, so the class list goes
         ' in via "classname", not "class".
-        WebBrowser1.Document.GetElementById("navbar").SetAttribute("classname", NavbarClass)
+        WebBrowser1.Document?.GetElementById("navbar").SetAttribute("classname", NavbarClass)
     End Sub
 End Class

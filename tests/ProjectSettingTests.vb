@@ -37,6 +37,28 @@ Public Class ProjectSettingTests
     End Sub
 
     <Fact>
+    Public Sub ThemeDialogGivesThePagesTheNightThemeWithADarkNavbar()
+        Dim port As Integer
+        Dim home = NewShop("pf_theme", port)
+        OnShown(Of FormProjectTheme)(Sub(f)
+                                         f.ComboBoxThemeSelect.SelectedItem = "bootswatches - night.css"
+                                         f.ComboBoxBgColor.Select()
+                                         f.ComboBoxBgColor.SelectedItem = "Dark"
+                                         f.Button1.Select()
+                                         f.Button1.PerformClick()
+                                     End Sub)
+        home.ToolStripButtonProjectTheme.PerformClick()
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim page = v.GetPage("customers")
+                Assert.Contains("assets/css/bootstrap-theme-night.css", page)
+                Assert.Contains("<header class=""bg-dark navbar-dark"">", page)
+                Assert.Contains("Night: dark colours", v.GetPage("assets/css/bootstrap-theme-night.css"))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CustomCssAndJavaScriptReachTheSiteFiles()
         Dim port As Integer
         Dim home = NewShop("pf_code", port)
