@@ -1,3 +1,5 @@
+Imports System.Text.RegularExpressions
+
 ''' <summary>Project-wide settings from the main window's toolbar and menus, as the published site shows them.</summary>
 <Collection("Program")>
 Public Class ProjectSettingTests
@@ -76,6 +78,80 @@ Public Class ProjectSettingTests
                 Assert.Contains("body{background:#eee}", v.GetPage("assets/css/custom-style.css"))
                 Assert.Contains("console.log('shop ready');", v.GetPage("assets/js/page-scripts.js"))
             End Sub)
+    End Sub
+
+    ''' <summary>A value typed into a row of a property grid and entered, as a user does.</summary>
+    Private Shared Sub EnterGridValue(grid As PropertyGrid, label As String, text As String)
+        Dim root = grid.SelectedGridItem
+        Do While root.Parent IsNot Nothing
+            root = root.Parent
+        Loop
+        Dim row = root.GridItems.Cast(Of GridItem).SelectMany(Function(c) c.GridItems.Cast(Of GridItem)).First(Function(i) i.Label = label)
+        grid.SelectedGridItem = row
+        Dim args = New Object() {text, Nothing}
+        Assert.True(CBool(row.GetType().GetMethod("SetValue").Invoke(row, args)), CStr(args(1)))
+    End Sub
+
+    <Fact>
+    Public Sub GeneralSettingAppliedToAllPagesShowsOnEveryPageAndSurvivesARestart()
+        Dim port As Integer
+        Dim home = NewShop("pf_general", port)
+        Const message = "Nothing sold yet"
+        Try
+            OnShown(Of FormGeneralSettings)(Sub(f)
+                                                EnterGridValue(f.PropertyGrid1, "EmptyRecordMessage", message)
+                                                f.Button1.PerformClick()
+                                            End Sub)
+            home.ToolStripMenuItem2.PerformClick()
+            PublishTests.Publish(home)
+            PublishTests.Visit("http://localhost:" & port & "/", port,
+                Sub(v)
+                    Assert.Contains(message, v.GetPage("customers"))
+                    Assert.Contains(message, v.GetPage("orders"))
+                End Sub)
+            ' A restart: a new main window reads the saved settings as the program's start does.
+            OnShown(Of FormTrialExpired)(Sub(f) f.ButtonContinue.PerformClick())
+            Using restarted As New FormHome
+                restarted.Show()
+                Assert.Equal(message, restarted.AppSettings.EmptyRecordMessage)
+            End Using
+        Finally
+            OnShown(Of FormGeneralSettings)(Sub(f) f.Button3.PerformClick()) ' Reset to Default
+            home.ToolStripMenuItem2.PerformClick()
+        End Try
+        Assert.Contains("Changes will take effect when next you start new application", Messages)
+        Assert.NotEqual(message, home.AppSettings.EmptyRecordMessage)
+    End Sub
+
+    <Fact>
+    Public Sub GeneralSettingsApplyToPagesFieldsAndThemeOnlyWhenTicked()
+        Dim port As Integer
+        Dim home = NewShop("pf_apply", port)
+        RunMySql("pf_apply", "INSERT INTO customers(name) VALUES ('Ada'), ('Bob')")
+        Try
+            OnShown(Of FormGeneralSettings)(Sub(f)
+                                                EnterGridValue(f.PropertyGrid1, "QueryLimit", "1") ' each list page
+                                                EnterGridValue(f.PropertyGrid1, "FormFieldValidationRequired", "False") ' each form field
+                                                EnterGridValue(f.PropertyGrid1, "DefaultAppTheme", "night.css") ' the project's theme
+                                                f.TxtApply.Checked = False
+                                                EnterGridValue(f.PropertyGrid1, "AddPageSubmitButtonText", "Keep it") ' the default only
+                                                f.Button1.PerformClick()
+                                            End Sub)
+            home.ToolStripMenuItem2.PerformClick()
+            PublishTests.Publish(home)
+            PublishTests.Visit("http://localhost:" & port & "/", port,
+                Sub(v)
+                    Dim list = v.GetPage("customers")
+                    Assert.Single(Regex.Matches(list, "data-rec-id=").Cast(Of Match))
+                    Assert.Contains("bootstrap-theme-night.css", list)
+                    Dim add = v.GetPage("customers/add")
+                    Assert.DoesNotMatch("id=""ctrl-email""[^>]*required", add)
+                    Assert.Contains(">Submit</button>", add)
+                End Sub)
+        Finally
+            OnShown(Of FormGeneralSettings)(Sub(f) f.Button3.PerformClick()) ' Reset to Default
+            home.ToolStripMenuItem2.PerformClick()
+        End Try
     End Sub
 
     <Fact>
