@@ -48,6 +48,9 @@ Public Class LanguageEventTests
         Dim home = StartHome()
         ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "pg_events", NewFolder("pg_events"), "", "http://localhost:" & port & "/")
         OnShown(Of FormPageEvents)(Sub(f)
+                                       ' A snippet needs an event to go to: with none picked, the dialog says so.
+                                       f.TreeViewCodeSnippets.SelectedNode = f.TreeViewCodeSnippets.Nodes(0).Nodes(0)
+                                       DoubleClickOn(f.TreeViewCodeSnippets)
                                        Dim add = f.TreeViewPages.Nodes("database").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "orders").Nodes.Cast(Of TreeNode).First(Function(n) n.Text.ToLower = "add")
                                        f.TreeViewPages.SelectedNode = add.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "AfterAdd")
                                        ' Typed into the editor, which hands its text to the event when the focus leaves it for Okay.
@@ -57,6 +60,7 @@ Public Class LanguageEventTests
                                        f.Button1.PerformClick()
                                    End Sub)
         home.ToolStripButton13.PerformClick()
+        Assert.Contains("Please select page action to add event", Messages)
         PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,
             Sub(v)
