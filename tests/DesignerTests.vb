@@ -8,10 +8,7 @@ Public Class DesignerTests
 
     ''' <summary>A MariaDB shop project served on the port, with the designer open on a page.</summary>
     Private Shared Function DesignShop(db As String, port As Integer, page As String, ParamArray rows() As String) As FormHome
-        CreateMySqlShop(db)
-        RunMySql(db, rows)
-        Dim home = StartHome()
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", db, NewFolder(db), "", "http://localhost:" & port & "/")
+        Dim home = PublishTests.ShopProject(db, port, rows)
         home.TabControlWholePage.SelectedIndex = 1
         home.PageCombobox.SelectedItem = home.PageCombobox.Items.Cast(Of Object).First(Function(i) i.ToString().ToLower() = page)
         Return home

@@ -6,13 +6,9 @@ Public Class FieldSettingTests
 
     ''' <summary>A new MariaDB shop project with a customer and an order, served on a free port.</summary>
     Private Shared Function Shop(name As String, ByRef port As Integer) As FormHome
-        CreateMySqlShop(name)
-        RunMySql(name, "INSERT INTO customers(name, email, created_at) VALUES ('Ada', 'ada@example.com', NOW() - INTERVAL 2 DAY), ('Bob', 'bob@example.com', NOW())",
-                 "INSERT INTO orders(customer_id, amount, status) VALUES (1, 40, 'paid'), (2, 20, 'new')")
         port = PublishTests.FreePort()
-        Dim home = StartHome()
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", name, NewFolder(name), "", "http://localhost:" & port & "/")
-        Return home
+        Return PublishTests.ShopProject(name, port, "INSERT INTO customers(name, email, created_at) VALUES ('Ada', 'ada@example.com', NOW() - INTERVAL 2 DAY), ('Bob', 'bob@example.com', NOW())",
+                                        "INSERT INTO orders(customer_id, amount, status) VALUES (1, 40, 'paid'), (2, 20, 'new')")
     End Function
 
     ''' <summary>The table node, the page row and the field row picked as a user clicks them.</summary>

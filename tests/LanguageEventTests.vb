@@ -43,10 +43,8 @@ Public Class LanguageEventTests
 
     <Fact>
     Public Sub AfterAddEventShowsItsMessage()
-        CreateMySqlShop("pg_events")
         Dim port = PublishTests.FreePort()
-        Dim home = StartHome()
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "pg_events", NewFolder("pg_events"), "", "http://localhost:" & port & "/")
+        Dim home = PublishTests.ShopProject("pg_events", port)
         OnShown(Of FormPageEvents)(Sub(f)
                                        ' A snippet needs an event to go to: with none picked, the dialog says so.
                                        f.TreeViewCodeSnippets.SelectedNode = f.TreeViewCodeSnippets.Nodes(0).Nodes(0)
@@ -71,11 +69,9 @@ Public Class LanguageEventTests
 
     <Fact>
     Public Sub SecondLanguageWritesItsFileAndTheSwitcherChangesTheLabels()
-        CreateMySqlShop("pg_lang")
         Dim port = PublishTests.FreePort()
-        Dim home = StartHome()
-        Dim folder = NewFolder("pg_lang")
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "pg_lang", folder, "", "http://localhost:" & port & "/")
+        Dim home = PublishTests.ShopProject("pg_lang", port)
+        Dim folder = home.SystemConfig.SystemLocation
         OnShown(Of FormMultiLanguageSupport)(Sub(f)
                                                  f.ComboBoxLanguage.SelectedItem = "French"
                                                  f.CheckBoxEnableMultiLanguage.Checked = True

@@ -6,9 +6,7 @@ Public Class MenuTests
 
     ''' <summary>A new shop project whose site the program serves on the port, with the menu dialog answered by act.</summary>
     Private Shared Function MenuProject(database As String, port As Integer, act As Action(Of FormMenuConfiguration)) As FormHome
-        CreateMySqlShop(database)
-        Dim home = StartHome()
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", database, NewFolder(database), "", "http://localhost:" & port & "/")
+        Dim home = PublishTests.ShopProject(database, port)
         OnShown(Of FormMenuConfiguration)(Sub(f)
                                               act(f)
                                               f.Button1.PerformClick()

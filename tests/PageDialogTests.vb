@@ -6,11 +6,8 @@ Public Class PageDialogTests
 
     ''' <summary>A new MariaDB shop project served on a free port, with a table's page of the given type picked in the pages grid.</summary>
     Private Shared Function ShopPage(db As String, table As String, type As String, ByRef port As Integer, ParamArray rows() As String) As FormHome
-        CreateMySqlShop(db)
-        RunMySql(db, rows)
         port = PublishTests.FreePort()
-        Dim home = StartHome()
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", db, NewFolder(db), "", "http://localhost:" & port & "/")
+        Dim home = PublishTests.ShopProject(db, port, rows)
         home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = table)
         home.DataGridViewActionPages.Rows(home.ActTable.ActionPages.FindIndex(Function(p) p.Type.ToLower = type)).Selected = True
         Assert.Equal(type, home.ActActionPage.Type.ToLower)

@@ -6,12 +6,9 @@ Public Class PageSettingTests
 
     <Fact>
     Public Sub ListPageSettingsReachThePublishedPage()
-        CreateMySqlShop("shop_pages")
-        RunMySql("shop_pages", "INSERT INTO customers(name) VALUES ('Ada')",
-                 "INSERT INTO orders(customer_id, amount, status) VALUES (1, 1, 'new'), (1, 20, 'new'), (1, 30, 'paid'), (1, 40, 'new'), (1, 50, 'paid'), (1, 60, 'new'), (1, 70, 'paid'), (1, 80, 'new')")
         Dim port = PublishTests.FreePort()
-        Dim home = StartHome()
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_pages", NewFolder("shop_pages"), "", "http://localhost:" & port & "/")
+        Dim home = PublishTests.ShopProject("shop_pages", port, "INSERT INTO customers(name) VALUES ('Ada')",
+                                            "INSERT INTO orders(customer_id, amount, status) VALUES (1, 1, 'new'), (1, 20, 'new'), (1, 30, 'paid'), (1, 40, 'new'), (1, 50, 'paid'), (1, 60, 'new'), (1, 70, 'paid'), (1, 80, 'new')")
         home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "orders")
         Dim list = home.ActTable.ActionPages.First(Function(p) p.Type.ToLower = "list")
         Assert.Same(list, home.ActActionPage)
@@ -44,11 +41,9 @@ Public Class PageSettingTests
 
     <Fact>
     Public Sub FormFieldControlsReachThePublishedForm()
-        CreateMySqlShop("shop_fields")
         Dim port = PublishTests.FreePort()
-        Dim home = StartHome()
-        Dim folder = NewFolder("shop_fields")
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_fields", folder, "", "http://localhost:" & port & "/")
+        Dim home = PublishTests.ShopProject("shop_fields", port)
+        Dim folder = home.SystemConfig.SystemLocation
         Dim tables = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode)
         ' customers.email becomes an e-mail box and orders.status a select of pending and paid, as the field grids set them.
         home.DatabaseTreeView.SelectedNode = tables.First(Function(n) n.Text = "customers")
@@ -75,11 +70,8 @@ Public Class PageSettingTests
 
     <Fact>
     Public Sub JoinedTableAddsItsColumnToTheList()
-        CreateMySqlShop("shop_join")
-        RunMySql("shop_join", "INSERT INTO customers(name) VALUES ('Ada')", "INSERT INTO orders(customer_id, amount, status) VALUES (1, 12, 'new')")
         Dim port = PublishTests.FreePort()
-        Dim home = StartHome()
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_join", NewFolder("shop_join"), "", "http://localhost:" & port & "/")
+        Dim home = PublishTests.ShopProject("shop_join", port, "INSERT INTO customers(name) VALUES ('Ada')", "INSERT INTO orders(customer_id, amount, status) VALUES (1, 12, 'new')")
         home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "orders")
         Dim list = home.ActActionPage
         ' What the Join Tables editor of the list page's property grid does: the join dialog on the page's joins.
@@ -106,12 +98,9 @@ Public Class PageSettingTests
 
     <Fact>
     Public Sub DuplicatedPageIsPublishedWithItsMenuEntry()
-        CreateMySqlShop("shop_dup")
-        RunMySql("shop_dup", "INSERT INTO customers(name) VALUES ('Ada')")
         Dim port = PublishTests.FreePort()
-        Dim home = StartHome()
-        Dim folder = NewFolder("shop_dup")
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_dup", folder, "", "http://localhost:" & port & "/")
+        Dim home = PublishTests.ShopProject("shop_dup", port, "INSERT INTO customers(name) VALUES ('Ada')")
+        Dim folder = home.SystemConfig.SystemLocation
         home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "customers")
         ' The page name is asked with an input box (a plain form).
         OnShown(Of Form)(Sub(f)
@@ -128,10 +117,8 @@ Public Class PageSettingTests
 
     <Fact>
     Public Sub AddedDashboardGetsItsPage()
-        CreateMySqlShop("shop_dash")
-        Dim home = StartHome()
-        Dim folder = NewFolder("shop_dash")
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_dash", folder)
+        Dim home = PublishTests.ShopProject("shop_dash", 0)
+        Dim folder = home.SystemConfig.SystemLocation
         OnShown(Of FormManageDashboards)(Sub(f)
                                              f.TextBoxName.Text = "manager"
                                              f.ButtonOK.PerformClick()
@@ -145,12 +132,9 @@ Public Class PageSettingTests
 
     <Fact>
     Public Sub BarChartOnHomeShowsItsData()
-        CreateMySqlShop("shop_chart")
-        RunMySql("shop_chart", "INSERT INTO customers(name) VALUES ('Ada')",
-                 "INSERT INTO orders(customer_id, amount, status) VALUES (1, 1, 'pending'), (1, 2, 'pending'), (1, 3, 'paid')")
         Dim port = PublishTests.FreePort()
-        Dim home = StartHome()
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_chart", NewFolder("shop_chart"), "", "http://localhost:" & port & "/")
+        Dim home = PublishTests.ShopProject("shop_chart", port, "INSERT INTO customers(name) VALUES ('Ada')",
+                                            "INSERT INTO orders(customer_id, amount, status) VALUES (1, 1, 'pending'), (1, 2, 'pending'), (1, 3, 'paid')")
         ' The page designer on Home: a double click on the palette's bar chart adds one.
         home.TabControlWholePage.SelectedIndex = 1
         home.PageCombobox.SelectedItem = home.PageCombobox.Items.Cast(Of Object).First(Function(i) i.ToString().ToLower() = "home")
@@ -178,10 +162,8 @@ Public Class PageSettingTests
 
     <Fact>
     Public Sub DesignerSearchBoxAndButtonShowOnTheListPage()
-        CreateMySqlShop("shop_design")
         Dim port = PublishTests.FreePort()
-        Dim home = StartHome()
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_design", NewFolder("shop_design"), "", "http://localhost:" & port & "/")
+        Dim home = PublishTests.ShopProject("shop_design", port)
         home.TabControlWholePage.SelectedIndex = 1
         home.PageCombobox.SelectedItem = home.PageCombobox.Items.Cast(Of Object).First(Function(i) i.ToString().ToLower() = "orders/list")
         Dim list = home.ActiveTables.First(Function(t) t.Name = "orders").ActionPages.First(Function(p) p.Type.ToLower = "list")
@@ -204,12 +186,9 @@ Public Class PageSettingTests
     End Sub
     <Fact>
     Public Sub ViewPageShowsTheCustomersOrdersThroughMasterDetailWithAPickedIcon()
-        CreateMySqlShop("shop_md")
-        RunMySql("shop_md", "INSERT INTO customers(name) VALUES ('Ada'), ('Bob')",
-                 "INSERT INTO orders(customer_id, amount, status) VALUES (1, 12, 'paid'), (2, 34, 'pending')")
         Dim port = PublishTests.FreePort()
-        Dim home = StartHome()
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_md", NewFolder("shop_md"), "", "http://localhost:" & port & "/")
+        Dim home = PublishTests.ShopProject("shop_md", port, "INSERT INTO customers(name) VALUES ('Ada'), ('Bob')",
+                                            "INSERT INTO orders(customer_id, amount, status) VALUES (1, 12, 'paid'), (2, 34, 'pending')")
         home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "customers")
         ' The view page, then its id field, as picked in the pages and fields grids.
         home.DataGridViewActionPages.Rows(home.ActTable.ActionPages.FindIndex(Function(p) p.Type.ToLower = "view")).Selected = True
@@ -243,10 +222,8 @@ Public Class PageSettingTests
     End Sub
     <Fact>
     Public Sub AddPageSendsItsMailThroughTheSmtpServer()
-        CreateMySqlShop("shop_mail")
         Dim port = PublishTests.FreePort()
-        Dim home = StartHome()
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_mail", NewFolder("shop_mail"), "", "http://localhost:" & port & "/")
+        Dim home = PublishTests.ShopProject("shop_mail", port)
         ' The project's e-mail settings point at the SMTP server that tests/run.sh starts.
         With home.SystemConfig.EmailSettings
             .SMTPHost = "127.0.0.1"
@@ -279,11 +256,8 @@ Public Class PageSettingTests
 
     <Fact>
     Public Sub ReportDesignSetsAViewPagesExports()
-        CreateMySqlShop("shop_report")
-        RunMySql("shop_report", "INSERT INTO customers(name) VALUES ('Ada')")
         Dim port = PublishTests.FreePort()
-        Dim home = StartHome()
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_report", NewFolder("shop_report"), "", "http://localhost:" & port & "/")
+        Dim home = PublishTests.ShopProject("shop_report", port, "INSERT INTO customers(name) VALUES ('Ada')")
         ' The report design dialog: customers' view page picked, its PDF button turned off in the grid.
         OnShown(Of FormReportDesign)(Sub(f)
                                          f.ListBoxPages.SelectedItem = f.ListBoxPages.Items.Cast(Of String).First(Function(i) i.ToLower() = "customers/view")

@@ -5,11 +5,8 @@ Imports System.Text.RegularExpressions
 Public Class ProjectSettingTests
 
     Private Shared Function NewShop(name As String, ByRef port As Integer) As FormHome
-        CreateMySqlShop(name)
         port = PublishTests.FreePort()
-        Dim home = StartHome()
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", name, NewFolder(name), "", "http://localhost:" & port & "/")
-        Return home
+        Return PublishTests.ShopProject(name, port)
     End Function
 
     <Fact>

@@ -169,17 +169,23 @@ Public Class PublishTests
         End Try
     End Sub
 
-    ''' <summary>A MariaDB shop project on the PHP server, published once.</summary>
-    ''' <summary>New Project on a new MariaDB shop database, in a new folder; served by the PHP server when a port is given.</summary>
-    Private Shared Function NewShop(name As String, ByRef folder As String, Optional port As Integer = 0) As FormHome
+    ''' <summary>New Project on a new MariaDB shop database holding the rows given, in a new folder; served by the PHP server when a port is given.</summary>
+    Friend Shared Function ShopProject(name As String, port As Integer, ParamArray rows() As String) As FormHome
         CreateMySqlShop(name)
-        ShopRows("mysql", "", name)
-        folder = NewFolder(name)
+        RunMySql(name, rows)
         Dim home = StartHome()
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", name, folder, "", If(port > 0, "http://localhost:" & port & "/", ""))
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", name, NewFolder(name), "", If(port > 0, "http://localhost:" & port & "/", ""))
         Return home
     End Function
 
+    Private Shared Function NewShop(name As String, ByRef folder As String, Optional port As Integer = 0) As FormHome
+        Dim home = ShopProject(name, port)
+        ShopRows("mysql", "", name)
+        folder = home.SystemConfig.SystemLocation
+        Return home
+    End Function
+
+    ''' <summary>A MariaDB shop project on the PHP server, published once.</summary>
     Private Shared Function PublishedShop(name As String, ByRef port As Integer) As FormHome
         port = FreePort()
         Dim home = NewShop(name, "", port)

@@ -2,12 +2,9 @@
 <Collection("Program")>
 Public Class RecordTrailTests
 
-    Private Shared Function NewShop(home As FormHome, name As String, port As Integer) As String
-        CreateMySqlShop(name)
-        RunMySql(name, "INSERT INTO customers(name, email) VALUES ('Ada Lovelace', 'ada@example.com'), ('Alan Turing', 'alan@example.com')",
-                 "INSERT INTO orders(customer_id, amount, status) VALUES (1, 12.50, 'new')")
-        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", name, NewFolder(name), "", "http://localhost:" & port & "/")
-        Return name
+    Private Shared Function NewShop(name As String, port As Integer) As FormHome
+        Return PublishTests.ShopProject(name, port, "INSERT INTO customers(name, email) VALUES ('Ada Lovelace', 'ada@example.com'), ('Alan Turing', 'alan@example.com')",
+                                        "INSERT INTO orders(customer_id, amount, status) VALUES (1, 12.50, 'new')")
     End Function
 
     ''' <summary>Ticks the box of a table in the dialog's tree of tables (FormRecordTimeStamp or FormRecordSoftDelete) and gives its Okay.</summary>
@@ -23,8 +20,8 @@ Public Class RecordTrailTests
     <Fact>
     Public Sub SoftDeletedCustomerStaysInTheTableAndLeavesTheList()
         Dim port = PublishTests.FreePort()
-        Dim home = StartHome()
-        Dim db = NewShop(home, "ph_soft", port)
+        Dim db = "ph_soft"
+        Dim home = NewShop(db, port)
         OnShown(Of FormRecordSoftDelete)(Sub(f) EnableOn(f.TreeView1, "customers", f.CheckBoxSoftDeleteEnabled, f.Button1))
         home.ToolStripButton3.PerformClick()
         Assert.Equal(2, CountRows("mysql", db, "", "SELECT COUNT(*) FROM information_schema.columns WHERE table_schema = 'ph_soft' AND table_name IN ('customers', 'orders') AND column_name IN ('is_deleted', 'date_deleted')"))
@@ -42,8 +39,8 @@ Public Class RecordTrailTests
     <Fact>
     Public Sub AddedAndEditedOrderGetTheirDates()
         Dim port = PublishTests.FreePort()
-        Dim home = StartHome()
-        Dim db = NewShop(home, "ph_stamp", port)
+        Dim db = "ph_stamp"
+        Dim home = NewShop(db, port)
         OnShown(Of FormRecordTimeStamp)(Sub(f) EnableOn(f.TreeView1, "orders", f.CheckboxEnableTimeStamp, f.Button1))
         home.ToolStripButton1.PerformClick()
         Assert.Equal(2, CountRows("mysql", db, "", "SELECT COUNT(*) FROM information_schema.columns WHERE table_schema = 'ph_stamp' AND table_name IN ('orders', 'customers') AND column_name IN ('date_created', 'date_updated')"))
