@@ -156,4 +156,36 @@ Public Class PageDialogTests
                 Assert.DoesNotContain("name=""limit""", pager)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub LoadMoreAndInfiniteScrollPagersGetTheirButtonTextAndScript()
+        Dim port As Integer
+        Dim home = ShopPage("pa_more", "orders", "list", port, "INSERT INTO customers(name) VALUES ('Ada'), ('Bob'), ('Cy')",
+                            "INSERT INTO orders(customer_id, amount, status) VALUES (1, 1, 'new'), (1, 2, 'new'), (1, 3, 'new')")
+        ' A load-more button on the orders list, infinite scroll on the customers list.
+        For Each table In {"orders", "customers"}
+            home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = table)
+            home.ActActionPage.ListPageProperty.RecordLimit = 2
+            OnShown(Of FormSetPagination)(Sub(f)
+                                              If table = "orders" Then
+                                                  f.loadmoreradio.Checked = True
+                                                  f.TextBoxLoadMoreText.Select() ' typed in, then left for OK, which writes it
+                                                  f.TextBoxLoadMoreText.Text = "More orders"
+                                              Else
+                                                  f.infiniteload.Checked = True
+                                              End If
+                                              f.Button1.Select()
+                                              f.Button1.PerformClick()
+                                          End Sub)
+            EditPageProperty(home, "PaginationSettings")
+        Next
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Assert.Matches("data-style=""loadmore"" data-load-more=""More orders""[\s\S]*rel=""next""", v.GetPage("orders"))
+                Dim customers = v.GetPage("customers")
+                Assert.Matches("data-style=""inifintescroll""[\s\S]*rel=""next""", customers)
+                Assert.Contains("loadNext", v.GetPage(Regex.Match(customers, "src=""http://localhost:\d+/(assets/plugins/infinitescroll/[^""]+)""").Groups(1).Value))
+            End Sub)
+    End Sub
 End Class

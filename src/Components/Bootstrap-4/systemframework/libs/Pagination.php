@@ -40,12 +40,12 @@ class Pagination {
 			$links[] = array($i, $i);
 		}
 		if ($this->page_no < $count) {
-			$links[] = array('&raquo;', $this->page_no + 1);
+			$links[] = array('&raquo;', $this->page_no + 1, ' rel="next"');
 		}
 		$html .= '<ul class="pagination pagination-sm">';
 		foreach ($links as $link) {
 			$query['page_no'] = $link[1];
-			$html .= '<li class="page-item' . ($link[0] === $this->page_no ? ' active' : '') . '"><a class="page-link" href="?' . htmlspecialchars(http_build_query($query)) . '">' . $link[0] . '</a></li>';
+			$html .= '<li class="page-item' . ($link[0] === $this->page_no ? ' active' : '') . '"><a class="page-link" href="?' . htmlspecialchars(http_build_query($query)) . '"' . (isset($link[2]) ? $link[2] : '') . '>' . $link[0] . '</a></li>';
 		}
 		return $html . '</ul>';
 	}

@@ -48,5 +48,40 @@ document.addEventListener('DOMContentLoaded', function () {
 			}
 		});
 	});
+	/* Load more and infinite scroll pagers: the next page's records are fetched and added to the list. */
+	document.querySelectorAll('.list-pagination[data-style="loadmore"], .list-pagination[data-style="inifintescroll"]').forEach(function (box) {
+		box.loadNext = function () {
+			var next = box.querySelector('a[rel=next]');
+			if (!next || box.loading) {
+				return;
+			}
+			box.loading = true;
+			box.innerHTML = '<div class="text-muted small">' + box.getAttribute('data-indicator') + '</div>';
+			fetch(next.href).then(function (r) { return r.text(); }).then(function (html) {
+				var page = new DOMParser().parseFromString(html, 'text/html');
+				var rows = document.querySelector('.page-data'), more = page.querySelector('.page-data');
+				while (rows && more && more.firstElementChild) {
+					rows.appendChild(more.firstElementChild);
+				}
+				var pager = page.querySelector('.list-pagination');
+				box.innerHTML = pager ? pager.innerHTML : '';
+				box.loading = false;
+				showPager();
+			});
+		};
+		function showPager() {
+			box.querySelectorAll('.pagination, form').forEach(function (el) { el.style.display = 'none'; });
+			if (!box.querySelector('a[rel=next]')) {
+				box.insertAdjacentHTML('beforeend', '<div class="text-muted small">' + box.getAttribute('data-load-completed') + '</div>');
+			} else if (box.getAttribute('data-style') == 'loadmore') {
+				var button = document.createElement('button');
+				button.className = 'btn btn-sm btn-secondary load-more';
+				button.textContent = box.getAttribute('data-load-more');
+				button.addEventListener('click', box.loadNext);
+				box.appendChild(button);
+			}
+		}
+		showPager();
+	});
 	__allclientevents
 });
