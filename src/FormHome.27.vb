@@ -211,10 +211,11 @@ Partial Public Class FormHome
             rules.Add(ValidationRules(f))
             If f.FormTag = "Textbox" AndAlso f.TextboxType = "Password" Then
                 Dim hashing As String = f.TextBoxPasswordProperties.PasswordHashing
+                ' Hashed only when posted: an inline edit of another field leaves it out.
                 If hashing = "PHP_Default" Then
-                    pwdhash &= "$modeldata['" & f.FieldName & "'] = password_hash($modeldata['" & f.FieldName & "'], PASSWORD_DEFAULT);" & vbCrLf
+                    pwdhash &= "if (isset($modeldata['" & f.FieldName & "'])) $modeldata['" & f.FieldName & "'] = password_hash($modeldata['" & f.FieldName & "'], PASSWORD_DEFAULT);" & vbCrLf
                 ElseIf hashing <> "" And hashing <> "No Hashing" Then
-                    pwdhash &= "$modeldata['" & f.FieldName & "'] = " & hashing & "($modeldata['" & f.FieldName & "']);" & vbCrLf
+                    pwdhash &= "if (isset($modeldata['" & f.FieldName & "'])) $modeldata['" & f.FieldName & "'] = " & hashing & "($modeldata['" & f.FieldName & "']);" & vbCrLf
                 End If
                 If f.PasswordConfirmation Then rules.Add("'" & f.FieldName & "_confirm' => 'required|equalsfield," & f.FieldName & "'")
             End If

@@ -274,4 +274,25 @@ Public Class PageSettingTests
                 Assert.Matches("\(1 +Ada +\) '", v.GetPage("customers/view/1?export=pdf"))
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub InlineEditOfAListCellSavesThatFieldOnly()
+        Dim port = PublishTests.FreePort()
+        Dim home = PublishTests.ShopProject("shop_inline", port, "INSERT INTO customers(name) VALUES ('Ada')", "INSERT INTO orders(customer_id, amount, status) VALUES (1, 12, 'new')")
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim list = v.GetPage("orders")
+                Assert.Matches("<span class=""inline-edit"" data-name=""status""[^>]*data-url=""http://localhost:\d+/orders/edit/1""", list)
+                Assert.Contains("$.fn.editable", v.GetPage(Regex.Match(list, "src=""http://localhost:\d+/(assets/plugins/editable/editable.js)""").Groups(1).Value))
+                ' What editable.js posts: the one field, as an ajax request.
+                Using c As New Net.Http.HttpClient
+                    c.DefaultRequestHeaders.Add("X-Requested-With", "XMLHttpRequest")
+                    Dim post = Function(field As String, value As String) c.PostAsync(v.Site & "orders/edit/1", New Net.Http.FormUrlEncodedContent(New Dictionary(Of String, String) From {{field, value}})).Result.Content.ReadAsStringAsync().Result
+                    Assert.Equal("{""status"":""ok""}", post("status", "paid"))
+                    Assert.Contains("""status"":""error""", post("amount", "lots"))
+                End Using
+                Assert.Equal(1, CountRows("mysql", "shop_inline", "", "SELECT COUNT(*) FROM orders WHERE status = 'paid' AND amount = 12 AND customer_id = 1"))
+            End Sub)
+    End Sub
 End Class
