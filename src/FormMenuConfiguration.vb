@@ -230,9 +230,7 @@ Public Class FormMenuConfiguration
             ' A control can hold only one binding per property, so the old bindings are cleared
             ' before rebinding. OnPropertyChanged writes each keystroke into the menu.
             ' Mono's cleared bindings still write to their menu, so they are stopped first.
-            For Each b As Binding In TxtPath.DataBindings.Cast(Of Binding).Concat(Txtlabel.DataBindings.Cast(Of Binding)).Concat(TxtTarget.DataBindings.Cast(Of Binding)).Concat(TxtIcon.DataBindings.Cast(Of Binding))
-                b.DataSourceUpdateMode = DataSourceUpdateMode.Never
-            Next
+            StopBindings(TxtPath, Txtlabel, TxtTarget, TxtIcon)
             TxtPath.DataBindings.Clear()
             Txtlabel.DataBindings.Clear()
             TxtTarget.DataBindings.Clear()
