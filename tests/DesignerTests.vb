@@ -58,12 +58,6 @@ Public Class DesignerTests
         item.GetType().GetMethod("SetValue").Invoke(item, {value, Nothing})
     End Sub
 
-    ''' <summary>The property grid's "..." button of a property: its editor dialog opens.</summary>
-    Private Shared Sub EditInGrid(grid As PropertyGrid, name As String)
-        Dim item = GridEntry(grid, name)
-        item.GetType().GetMethod("EditValue").Invoke(item, {GetType(PropertyGrid).GetField("property_grid_view", Hidden).GetValue(grid)})
-    End Sub
-
     ''' <summary>An item of the page tree's context menu, opened on the selected node.</summary>
     Private Shared Sub ContextMenuClick(home As FormHome, item As ToolStripMenuItem)
         home.PageDesignContextMenu.Show(home.TreeViewPageComponents, New Drawing.Point(5, 5))

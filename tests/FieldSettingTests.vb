@@ -82,18 +82,6 @@ Public Class FieldSettingTests
             End Sub)
     End Sub
 
-    ''' <summary>The "..." button of a property in a property grid, which opens the property's editor dialog.</summary>
-    Private Shared Sub EditInGrid(grid As PropertyGrid, name As String)
-        Dim root = grid.SelectedGridItem
-        Do While root.Parent IsNot Nothing
-            root = root.Parent
-        Loop
-        Dim items = root.GridItems.Cast(Of GridItem).SelectMany(Function(c) c.GridItems.Cast(Of GridItem)).ToList()
-        grid.SelectedGridItem = items.First(Function(i) i.PropertyDescriptor IsNot Nothing AndAlso i.PropertyDescriptor.Name = name)
-        Dim view = GetType(PropertyGrid).GetField("property_grid_view", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(grid)
-        view.GetType().GetMethod("DialogButtonClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(view, {Nothing, EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub OptionListsFromATableAndFromSqlShowOnTheAddPage()
         Dim port As Integer

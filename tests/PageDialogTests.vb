@@ -14,20 +14,6 @@ Public Class PageDialogTests
         Return home
     End Function
 
-    ''' <summary>The "..." button of a property of the page's property grid: its editor shows the property's dialog.</summary>
-    Private Shared Sub EditPageProperty(home As FormHome, name As String)
-        Dim grid = home.PropertyGridPageProperty
-        Dim root As GridItem = grid.SelectedGridItem
-        Do While root.Parent IsNot Nothing
-            root = root.Parent
-        Loop
-        Dim items = root.GridItems.Cast(Of GridItem).SelectMany(Function(c) c.GridItems.Cast(Of GridItem))
-        grid.SelectedGridItem = items.First(Function(i) i.PropertyDescriptor IsNot Nothing AndAlso i.PropertyDescriptor.Name = name)
-        Const hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        Dim view = GetType(PropertyGrid).GetField("property_grid_view", hidden).GetValue(grid)
-        view.GetType().GetMethod("DialogButtonClicked", hidden).Invoke(view, {view, EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub GroupedListShowsOnlyTheGroupsPassingHaving()
         Dim port As Integer
@@ -48,7 +34,7 @@ Public Class PageDialogTests
                                              f.ClauseTextBox.AppendText(" > 50")
                                              f.ButtonOk.PerformClick()
                                          End Sub)
-        EditPageProperty(home, "Having")
+        EditInGrid(home.PropertyGridPageProperty, "Having")
         Assert.Equal("total > 50", home.ActActionPage.ListPageProperty.Having)
         PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,
@@ -71,7 +57,7 @@ Public Class PageDialogTests
                                            f.Settings.EXCEL = False
                                            f.Button1.PerformClick()
                                        End Sub)
-        EditPageProperty(home, "ExportSetting")
+        EditInGrid(home.PropertyGridPageProperty, "ExportSetting")
         Assert.Equal("PDF, WORD, CSV", home.ActActionPage.ListPageProperty.ExportSetting.ToString())
         PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,
@@ -99,7 +85,7 @@ Public Class PageDialogTests
                                                f.ImportDataSetting.SeparatorChar = ";"
                                                f.Button1.PerformClick()
                                            End Sub)
-        EditPageProperty(home, "ImportCSVData")
+        EditInGrid(home.PropertyGridPageProperty, "ImportCSVData")
         PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,
             Sub(v)
@@ -121,7 +107,7 @@ Public Class PageDialogTests
                                                          f.sqleditor_fctb.Text = parts(1)
                                                          f.Button1.PerformClick()
                                                      End Sub)
-            EditPageProperty(home, parts(0))
+            EditInGrid(home.PropertyGridPageProperty, parts(0))
         Next
         Assert.Contains("strtoupper", home.ActActionPage.AddPageProperty.ActionBeforeAdd)
         PublishTests.Publish(home)
@@ -144,7 +130,7 @@ Public Class PageDialogTests
                                           f.pagelimit.Checked = False
                                           f.Button1.PerformClick()
                                       End Sub)
-        EditPageProperty(home, "PaginationSettings")
+        EditInGrid(home.PropertyGridPageProperty, "PaginationSettings")
         PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,
             Sub(v)
@@ -177,7 +163,7 @@ Public Class PageDialogTests
                                               f.Button1.Select()
                                               f.Button1.PerformClick()
                                           End Sub)
-            EditPageProperty(home, "PaginationSettings")
+            EditInGrid(home.PropertyGridPageProperty, "PaginationSettings")
         Next
         PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,

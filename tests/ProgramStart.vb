@@ -72,6 +72,16 @@ Public Module ProgramStart
         GetType(TreeView).GetMethod("OnNodeMouseClick", Hidden).Invoke(node.TreeView, {New TreeNodeMouseClickEventArgs(node, button, 1, 0, 0)})
     End Sub
 
+    ''' <summary>The "..." button of a property in a property grid (found by its name, in a category or not): its editor's dialog opens.</summary>
+    Public Sub EditInGrid(grid As PropertyGrid, name As String)
+        Dim root = grid.SelectedGridItem
+        While root.Parent IsNot Nothing : root = root.Parent : End While
+        grid.SelectedGridItem = root.GridItems.Cast(Of GridItem).SelectMany(Function(c) If(c.GridItemType = GridItemType.Category, c.GridItems.Cast(Of GridItem), {c})).
+            First(Function(i) i.PropertyDescriptor IsNot Nothing AndAlso i.PropertyDescriptor.Name = name)
+        Dim view = GetType(PropertyGrid).GetField("property_grid_view", Hidden).GetValue(grid)
+        view.GetType().GetMethod("DialogButtonClicked", Hidden).Invoke(view, {view, EventArgs.Empty})
+    End Sub
+
     ''' <summary>A double click on a control, raising its DoubleClick.</summary>
     Public Sub DoubleClickOn(c As Control)
         GetType(Control).GetMethod("OnDoubleClick", Hidden).Invoke(c, {EventArgs.Empty})
