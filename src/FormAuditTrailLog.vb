@@ -315,4 +315,7 @@ Public Class FormAuditTrailLog
             SetActionsGridviewDatasource()
         End If
     End Sub
+    Private Sub DataGridViewActionPages_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewActionPages.CellContentClick
+        ClickCheckBox(sender, e)
+    End Sub
 End Class

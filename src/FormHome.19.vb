@@ -220,6 +220,10 @@ Partial Public Class FormHome
 
     End Sub
 
+    Private Sub Grids_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles ActiveActionFieldsDataGridView.CellContentClick, DataGridViewActionPages.CellContentClick
+        ClickCheckBox(sender, e)
+    End Sub
+
     Private Sub ToolStrip1_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ToolStrip1.ItemClicked
 
     End Sub

@@ -291,4 +291,7 @@ Public Class FormManageDb
         e.Cancel = True
     End Sub
 
+    Private Sub ActiveFieldsDataGridView_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles ActiveFieldsDataGridView.CellContentClick
+        ClickCheckBox(sender, e)
+    End Sub
 End Class

@@ -393,4 +393,7 @@ Public Class FormManagePermissions
             GroupBoxDynamicPermissions.Enabled = False
         End If
     End Sub
+    Private Sub DataGridViewPermissions_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewPermissions.CellContentClick
+        ClickCheckBox(sender, e)
+    End Sub
 End Class

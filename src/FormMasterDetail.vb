@@ -324,4 +324,7 @@ Public Class FormMasterDetail
             Me.TxtIcon.Text = FormPickIcon.SelectedIcon
         End If
     End Sub
+    Private Sub ActiveActionPagesDataGridView_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles ActiveActionPagesDataGridView.CellContentClick
+        ClickCheckBox(sender, e)
+    End Sub
 End Class

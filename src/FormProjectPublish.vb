@@ -39,4 +39,7 @@ Public Class FormProjectPublish
         ' A tick is written to the file entry at once rather than when the cell is left.
         If DataGridViewFiles.IsCurrentCellDirty Then DataGridViewFiles.CommitEdit(DataGridViewDataErrorContexts.Commit)
     End Sub
+    Private Sub DataGridViewFiles_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewFiles.CellContentClick
+        ClickCheckBox(sender, e)
+    End Sub
 End Class

@@ -1240,4 +1240,7 @@ Public Class FormQueryCreator
     End Sub
 
 
+    Private Sub SelectedFieldsGridView_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles SelectedFieldsGridView.CellContentClick
+        ClickCheckBox(sender, e)
+    End Sub
 End Class

@@ -191,4 +191,7 @@ Public Class FormQueryWizard
         e.Cancel = True
     End Sub
 
+    Private Sub SelectedFieldsGridView_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles SelectedFieldsGridView.CellContentClick
+        ClickCheckBox(sender, e)
+    End Sub
 End Class

@@ -123,4 +123,7 @@ Public Class FormRecordManagement
     Private Sub TxtListUserRecordsOnly_CheckedChanged(sender As Object, e As EventArgs) Handles TxtListUserRecordsOnly.CheckedChanged
     End Sub
 
+    Private Sub DGUserRoles_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGUserRoles.CellContentClick
+        ClickCheckBox(sender, e)
+    End Sub
 End Class

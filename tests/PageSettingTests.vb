@@ -16,7 +16,9 @@ Public Class PageSettingTests
         list.ListPageProperty.RecordLimit = 5
         list.ListPageProperty.Filters = "orders.amount > 1"
         list.ListPageProperty.OrderField = "orders.amount DESC"
-        list.ListFields.First(Function(f) f.FieldName = "status").Output = False
+        ' status unticked with a click in the fields grid.
+        ClickCell(home.ActiveActionFieldsDataGridView.Rows(list.ListFields.FindIndex(Function(f) f.FieldName = "status")).Cells("Output"))
+        Assert.False(list.ListFields.First(Function(f) f.FieldName = "status").Output)
         ' A computed column, through the Add Field dialog of the page's fields.
         OnShown(Of FormCustomFieldExpression)(Sub(f)
                                                   f.TextBoxFieldName.Text = "gross"
@@ -199,7 +201,7 @@ Public Class PageSettingTests
                                          f.TxtDetailTableField.SelectedItem = "customer_id"
                                          ' The orders list as the detail page, ticked in the pages grid.
                                          Dim pages = f.ActiveActionPagesDataGridView
-                                         pages.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("PageName").Value = "List").Cells("Include").Value = True
+                                         ClickCell(pages.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("PageName").Value = "List").Cells("Include"))
                                          ' The link's icon, typed into the icon picker.
                                          OnShown(Of FormPickIcon)(Sub(p)
                                                                       p.TextBoxIconId.Text = "list"

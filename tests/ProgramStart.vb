@@ -67,6 +67,18 @@ Public Module ProgramStart
         GetType(Control).GetMethod("OnMouseClick", Hidden).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
     End Sub
 
+    ''' <summary>A mouse click in the middle of a grid cell, scrolled into view, as the grid gets a user's click.</summary>
+    Public Sub ClickCell(cell As DataGridViewCell)
+        Dim grid = cell.DataGridView
+        grid.CurrentCell = cell
+        Application.DoEvents()
+        Dim r = grid.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, False)
+        Dim args = New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        For Each m In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(DataGridView).GetMethod(m, Hidden).Invoke(grid, {args})
+        Next
+    End Sub
+
     ''' <summary>A mouse click on a tree node, raising its tree's NodeMouseClick.</summary>
     Public Sub ClickNode(node As TreeNode, Optional button As MouseButtons = MouseButtons.Left)
         GetType(TreeView).GetMethod("OnNodeMouseClick", Hidden).Invoke(node.TreeView, {New TreeNodeMouseClickEventArgs(node, button, 1, 0, 0)})

@@ -46,7 +46,7 @@ Public Class RoleTests
                 f.TreeView1.SelectedNode = node("User")
                 f.CheckBoxToggleCheckPermission.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.CheckBoxToggleCheckPermission, {EventArgs.Empty})
                 Dim row = f.DataGridViewPermissions.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("PageName").Value = "orders" AndAlso r.Cells("PageAction").Value = "Delete")
-                row.Cells("Permision").Value = False
+                ClickCell(row.Cells("Permision"))
                 If mode = "static" Then
                     f.ComboBox1.SelectedItem = "role"
                 Else ' the tables' dialog, with its default names, creates the tables
@@ -68,10 +68,21 @@ Public Class RoleTests
         Dim role = Function(name As String) If(mode = "static", "'" & name & "'", "(SELECT role_id FROM roles WHERE role_name = '" & name & "')")
         RunMySql(db, $"INSERT INTO users(username, password, email, {If(mode = "static", "role", "user_role_id")}) VALUES ('ada', '{Secret1}', 'ada@example.com', {role("Administrator")}), ('bob', '{Secret1}', 'bob@example.com', {role("User")})",
                  "INSERT INTO orders(customer_id, amount, status) VALUES (1, 5, 'new')")
+        ' The customers' view page shows their orders in a master-detail tab, a page of orders that a User may list.
+        home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "customers")
+        home.DataGridViewActionPages.Rows(home.ActTable.ActionPages.FindIndex(Function(p) p.Type.ToLower = "view")).Selected = True
+        OnShown(Of FormMasterDetail)(Sub(f)
+                                         f.TxtDetailTable.SelectedItem = "orders"
+                                         f.TxtDetailTableField.SelectedItem = "customer_id"
+                                         ClickCell(f.ActiveActionPagesDataGridView.Rows(0).Cells("Include"))
+                                         f.Button1.PerformClick()
+                                     End Sub)
+        home.ToolStripButton17.PerformClick()
         PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,
             Sub(v)
                 LogIn(v, "bob")
+                Assert.Contains("data-rec-id=""1""", v.GetPage("masterdetail/index/customers/orders/1"))
                 Assert.Contains(">User</option>", v.GetPage("users/add")) ' the role field, a select of the roles
                 Assert.Contains("not allowed", Assert.ThrowsAny(Of Exception)(Function() v.GetPage("orders/delete/1")).Message)
                 Assert.Equal(1, count("SELECT COUNT(*) FROM orders"))

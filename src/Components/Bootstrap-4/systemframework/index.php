@@ -97,9 +97,10 @@ $parts = array_values(array_filter(explode('/', trim($url, '/')), 'strlen'));
 if (empty($parts)) {
 	$parts = explode('/', DEFAULT_PAGE);
 }
-define('PAGE_NAME', strtolower($parts[0]));
+/* masterdetail/index/<master>/<detail>/<value> shows the detail table's pages: they run under its name and permissions. */
+define('PAGE_NAME', strtolower($parts[0] == 'masterdetail' && isset($parts[3]) ? $parts[3] : $parts[0]));
 $action = isset($parts[1]) ? strtolower($parts[1]) : 'index';
-$controller = ucfirst(PAGE_NAME) . 'Controller';
+$controller = ucfirst(strtolower($parts[0])) . 'Controller';
 /* A table's list page is its index action; menus and filters also reach it as <table>/list. */
 if ($action == 'list' && class_exists($controller) && !method_exists($controller, 'list')) {
 	$action = 'index';
