@@ -262,7 +262,7 @@ Partial Class FormCreateActionView
         Me.DataGridViewViews.RowHeadersWidth = 51
         Me.DataGridViewViews.RowTemplate.DefaultCellStyle.Font = New System.Drawing.Font("Segoe UI", 10.25!, System.Drawing.FontStyle.Bold)
         Me.DataGridViewViews.RowTemplate.DefaultCellStyle.Padding = New System.Windows.Forms.Padding(10)
-        Me.DataGridViewViews.RowTemplate.Height = 40
+        Me.DataGridViewViews.RowTemplate.Height = 44
         Me.DataGridViewViews.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DataGridViewViews.Size = New System.Drawing.Size(291, 412)
         Me.DataGridViewViews.TabIndex = 27

@@ -29,7 +29,7 @@ Public Class FormCreateActionView
                 DataGridViewViews.AutoSize = True
 
                 DataGridViewViews.DataSource = Alist
-                DataGridViewViews.Columns.Add(FormHome.CreateDatagridTextBox("Name"))
+                DataGridViewViews.Columns.Add(FormHome.CreateDatagridTextBox("DisplayTitle"))
             End If
         Catch ex As Exception
 
@@ -41,7 +41,7 @@ Public Class FormCreateActionView
     End Sub
 
     Public Sub SetActionSqlText()
-        Dim index = Me.DataGridViewViews.SelectedRows.Item(0).Index
+        Dim index = Me.DataGridViewViews.CurrentRow.Index
         If (index > -1) Then
             Dim v As ActionPage = Alist(index)
             sqleditor_fctb.DataBindings.Clear()
@@ -68,7 +68,7 @@ Public Class FormCreateActionView
 
     Sub RemoveActionPage()
         Try
-            Dim index = Me.DataGridViewViews.SelectedRows.Item(0).Index
+            Dim index = Me.DataGridViewViews.CurrentRow.Index
             If (index > -1) Then
                 Dim v As ActionPage = Alist(index)
                 Dim msg = "Are You Sure You Want to Drop this View"
@@ -124,6 +124,7 @@ Public Class FormCreateActionView
 
     Private Sub ToolStripDropDownButton1_Click(sender As Object, e As EventArgs) Handles ToolStripDropDownButton1.Click
         FormAddActionPage.ShowDialog()
+        LoadActionPage()
     End Sub
 
     Private Sub DataGridViewViews_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewViews.CellContentClick

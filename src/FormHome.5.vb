@@ -103,6 +103,7 @@ Partial Public Class FormHome
                                 ' removed below because they appear in foundfields.
                                 If fieldName <> "email_status" And fieldName <> "password_reset_key" And fieldName <> "password_salt" And fieldName <> "login_session_key" Then
                                     Dim fld As New TableField(field.FieldName, field.DataType, tble, field.DefaultValue, field.ExtraFieldInfo, PrimaryKey)
+                                    fld.Null = field.Null
                                     tble.Fields.Add(fld)
                                 End If
                             End If

@@ -140,7 +140,7 @@ Public Class FormJoinTableModel
     ''' a blank join type is shown as INNER JOIN, e.g. "LEFT JOIN orders AS o2 ON
     ''' customers.id=o2.cust_id".
     ''' </summary>
-    Private Sub SetJoinStatementText() Handles TxtJoinType.SelectedIndexChanged, TxtLeftField.SelectedIndexChanged, TxtRightField.SelectedIndexChanged
+    Private Sub SetJoinStatementText() Handles TxtLeftField.SelectedIndexChanged, TxtRightField.SelectedIndexChanged
         Dim str As String = "SELECT * FROM " + FormHome.ActTable.Name + " " + vbCrLf
         Dim joinc As String = ""
         For Each item As JoinTableModel In JoinList
@@ -158,6 +158,11 @@ Public Class FormJoinTableModel
         Next
         str += joinc
         sqleditor_fctb.Text = str
+    End Sub
+
+    Private Sub TxtJoinType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TxtJoinType.SelectedIndexChanged
+        WriteBindings(sender)
+        SetJoinStatementText()
     End Sub
 
     Private Sub ButtonOkay_Click(sender As Object, e As EventArgs) Handles Button1.Click

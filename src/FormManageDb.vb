@@ -45,6 +45,8 @@ Public Class FormManageDb
                 AllTables.Add(copy)
             Next
 
+            ' The table name box keeps its designed width (Mono lays the hosted text box out 1 px wide).
+            DBnameTextbox.TextBox.MinimumSize = New Size(200, 0)
             SelectedTreeIndex = 0
             UpdateTreeView()
 

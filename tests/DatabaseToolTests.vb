@@ -75,10 +75,13 @@ Public Class DatabaseToolTests
         Assert.NotNull(TableNode(home, "tables", "products"))
         Assert.Contains("phone", home.ActiveTables.First(Function(t) t.Name = "customers").Fields.Select(Function(x) x.FieldName))
 
-        ' Rename phone to mobile and drop email (customers, the first table, opens selected).
+        ' Rename phone to mobile and drop email (customers, the first table, opens selected), keeping its row.
+        Dim row = "INSERT INTO customers(name, email) VALUES ('Ada', 'ada@example.com')"
+        If engine = "mysql" Then RunMySql(database, row) Else RunSqlite(file, row)
         OnShown(Of FormManageDb)(
             Sub(f)
                 Assert.Equal("customers", f.Acttable.Name)
+                Assert.True(f.DBnameTextbox.TextBox.Width >= 200) ' the table name box can be read
                 f.Acttable.Fields.First(Function(x) x.FieldName = "phone").FieldName = "mobile"
                 f.Acttable.Fields.First(Function(x) x.FieldName = "name").FieldType = "TEXT"
                 Dim email = f.Acttable.Fields.FindIndex(Function(x) x.FieldName = "email")
@@ -95,6 +98,7 @@ Public Class DatabaseToolTests
         Assert.DoesNotContain("phone", cols)
         Assert.DoesNotContain("email", cols)
         Assert.Equal("text", ColumnTypes(engine, database, file, "customers")("name"))
+        Assert.Equal(1, CountRows(engine, database, file, "SELECT COUNT(*) FROM customers WHERE name = 'Ada' AND mobile IS NULL"))
     End Sub
 
     <Fact>
@@ -222,9 +226,8 @@ Public Class DatabaseToolTests
                                                   a.ButtonOK.PerformClick()
                                               End Sub)
                 f.ToolStripDropDownButton1.PerformClick()
-                f.LoadActionPage()
-                f.DataGridViewViews.Rows(0).Selected = True
-                f.SetActionSqlText()
+                Assert.Equal("buyers Page", f.DataGridViewViews.Rows(0).Cells(0).FormattedValue)
+                ClickCell(f.DataGridViewViews.Rows(0).Cells(0))
                 f.Controls.Find("sqleditor_fctb", True)(0).Text = "SELECT c.name, o.amount FROM customers c JOIN orders o ON o.customer_id = c.id"
                 f.ToolStripButton3.PerformClick()
                 rows = CType(f.DataGridView1.DataSource, DataTable).Rows.Count

@@ -73,7 +73,7 @@ Public Class PageSettingTests
     <Fact>
     Public Sub JoinedTableAddsItsColumnToTheList()
         Dim port = PublishTests.FreePort()
-        Dim home = PublishTests.ShopProject("shop_join", port, "INSERT INTO customers(name) VALUES ('Ada')", "INSERT INTO orders(customer_id, amount, status) VALUES (1, 12, 'new')")
+        Dim home = PublishTests.ShopProject("shop_join", port, "INSERT INTO customers(name) VALUES ('Ada')", "INSERT INTO orders(customer_id, amount, status) VALUES (1, 12, 'new'), (9, 47, 'new')")
         home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "orders")
         Dim list = home.ActActionPage
         ' What the Join Tables editor of the list page's property grid does: the join dialog on the page's joins.
@@ -82,9 +82,9 @@ Public Class PageSettingTests
             OnShown(Of FormJoinTableModel)(Sub(f)
                                                f.AllTableList.SelectedItem = "customers"
                                                f.ButtonAdd.PerformClick()
-                                               f.JoinList(0).JoinType = "LEFT JOIN"
-                                               f.JoinList(0).LeftField = "orders.customer_id"
-                                               f.JoinList(0).RightField = "customers.id"
+                                               f.TxtJoinType.SelectedItem = "LEFT JOIN"
+                                               f.TxtLeftField.SelectedItem = "orders.customer_id"
+                                               f.TxtRightField.SelectedItem = "customers.id"
                                                f.Button1.PerformClick()
                                            End Sub)
             Assert.Equal(DialogResult.OK, dialog.ShowDialog())
@@ -94,7 +94,9 @@ Public Class PageSettingTests
         PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,
             Sub(v)
-                Assert.Matches("td-customers_name[^>]*>(<[^>]+>)*Ada", v.GetPage("orders"))
+                Dim page = v.GetPage("orders")
+                Assert.Matches("td-customers_name[^>]*>(<[^>]+>)*Ada", page)
+                Assert.Matches("td-amount[^>]*>(<[^>]+>)*47", page) ' the order whose customer is missing stays, joined LEFT
             End Sub)
     End Sub
 
