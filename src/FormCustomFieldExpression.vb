@@ -31,6 +31,12 @@ Public Class FormCustomFieldExpression
         Field.FieldName = fname
         Field.FieldAlias = fname
         Field.FieldExpression = TextBoxExpression.Text.Trim
+        ' A new field's display properties were made before it had a name: they are made again from it.
+        If TypeOf Field Is ActionViewField Then
+            If Field.ViewTagProperty.Display = "" Then Field.ViewTagProperty = New FieldDisplayViewTagProp(Field)
+        ElseIf Field.ListTagProperty.Display = "" Then
+            Field.ListTagProperty = New FieldDisplayListTagProp(Field)
+        End If
         Me.DialogResult = DialogResult.OK
     End Sub
 End Class

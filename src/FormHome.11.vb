@@ -459,7 +459,8 @@ Partial Public Class FormHome
                 res = ReplacePseudoCode(res, "text", SetDefaultHtmlTranslation("btn", btnComponent.Text, btnComponent.LinkPath.Replace("/", "_")))
 
                 res = ReplacePseudoCode(res, "class", btnComponent.ButtonClass)
-                res = ReplacePseudoCode(res, "icon", btnComponent.Icon)
+                ' The icon goes into its template as it is: an empty one leaves the template empty.
+                res = ReplacePseudoCode(res, "icon", btnComponent.Icon, False, True)
 
                 'Integrate auth role permission
                 If LoginRegistrationConfig.isConfigured And LoginRegistrationConfig.RolePermType And btnComponent.IncludeIfAddbutton Then

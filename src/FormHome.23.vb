@@ -338,10 +338,14 @@ Partial Class FormHome
         'Open the project in Browser
 
         Try
-            ' currentbrowser is empty until a browser has been chosen, so at first only the site
-            ' address is started. If the combined string cannot be started, the address is opened
-            ' with the system's default handler.
-            Process.Start(currentbrowser & SystemConfig.SiteAddr)
+            ' Edge (the browser until another is chosen) is started through its "microsoft-edge:" address, the
+            ' other browsers by name with the address as their argument. If that cannot be started, the address
+            ' is opened with the system's default handler.
+            If currentbrowser.EndsWith(":") Then
+                Process.Start(currentbrowser & SystemConfig.SiteAddr)
+            Else
+                Process.Start(currentbrowser, SystemConfig.SiteAddr)
+            End If
         Catch
             OpenAddress(SystemConfig.SiteAddr)
 

@@ -382,10 +382,15 @@ Partial Public Class FormHome
     End Sub
 
     Public Sub SetPageViewCode(EditorCode As String)
-        PageViewEditorBrowser.Document.InvokeScript("setText", New String() {EditorCode})
+        PageViewEditorBrowser.Document?.InvokeScript("setText", New String() {EditorCode})
     End Sub
 
+    ''' <summary>
+    ''' The code in the page editor. Where the editor page has no document (the WebBrowser does not render under
+    ''' Mono), the active page's stored code is given back unchanged.
+    ''' </summary>
     Public Function GetPageViewCode() As String
+        If PageViewEditorBrowser.Document Is Nothing Then Return ActActionPage.CustomViewCode
         Dim res = PageViewEditorBrowser.Document.InvokeScript("getText")
 
         Return res

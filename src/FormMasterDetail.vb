@@ -4,6 +4,17 @@ Public Class FormMasterDetail
     Public RecordDetail As RecordDetailRelation
     Private Sub FormMasterDetail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
+            ' The previous opening's bindings are stopped and cleared first, so emptying the lists below writes
+            ' nothing into the relation (Mono's cleared bindings still write, as StopBindings tells).
+            StopBindings(TxtDetailTable, TxtDetailTableField, TxtIcon, TxtLinkClass, TxtMasterTableField, TxtListPageDisplayStyle, TxtRecordDisplayTxt)
+            ' Arranging the Page Properties
+            Me.TxtDetailTable.DataBindings.Clear()
+            Me.TxtDetailTableField.DataBindings.Clear()
+            Me.TxtIcon.DataBindings.Clear()
+            Me.TxtLinkClass.DataBindings.Clear()
+            Me.TxtMasterTableField.DataBindings.Clear()
+            Me.TxtListPageDisplayStyle.DataBindings.Clear()
+            Me.TxtRecordDisplayTxt.DataBindings.Clear()
             Me.TxtDetailTable.Items.Clear()
             Me.TxtDetailTableField.Items.Clear()
             Me.TxtRecordDisplayTxt.Items.Clear()
@@ -32,15 +43,6 @@ Public Class FormMasterDetail
                     Me.TxtMasterTableField.Items.Add(f.FieldName)
                 Next
             End If
-
-            ' Arranging the Page Properties
-            Me.TxtDetailTable.DataBindings.Clear()
-            Me.TxtDetailTableField.DataBindings.Clear()
-            Me.TxtIcon.DataBindings.Clear()
-            Me.TxtLinkClass.DataBindings.Clear()
-            Me.TxtMasterTableField.DataBindings.Clear()
-            Me.TxtListPageDisplayStyle.DataBindings.Clear()
-            Me.TxtRecordDisplayTxt.DataBindings.Clear()
 
             ' OnPropertyChanged writes each pick into RecordDetail at once.
             ' TxtDetailTable_SelectedIndexChanged reads RecordDetail.DetailTable rather than the

@@ -186,6 +186,7 @@ Public Class PageSettingTests
                 Dim page = v.GetPage("orders")
                 Assert.Equal(2, Regex.Matches(page, "class=""search-form").Count) ' the page's own search and the added one
                 Assert.Equal(2, Regex.Matches(page, "data-page-link").Count) ' the add button and the added one
+                Assert.DoesNotContain(">icon</template>", page) ' the added button has no icon
             End Sub)
     End Sub
     <Fact>
@@ -213,6 +214,14 @@ Public Class PageSettingTests
                                          f.Button1.PerformClick()
                                      End Sub)
         home.ToolStripButton17.PerformClick()
+        ' Opened again, the dialog shows the relation, and Okay keeps it.
+        Dim shown = ""
+        OnShown(Of FormMasterDetail)(Sub(f)
+                                         shown = f.TxtDetailTable.Text
+                                         f.Button1.PerformClick()
+                                     End Sub)
+        home.ToolStripButton17.PerformClick()
+        Assert.Equal("orders", shown)
         Assert.Equal("List,View", home.ActActionViewField.ViewTagProperty.PlainTextProperties.RecordDetailRelation.ToString())
         PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,

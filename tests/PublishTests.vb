@@ -208,12 +208,22 @@ Public Class PublishTests
     <Fact>
     Public Sub HandEditedViewCodeIsPublished()
         Dim folder As String = ""
-        Dim home = NewShop("shop_custom", folder)
+        Dim port = FreePort()
+        Dim home = NewShop("shop_custom", folder, port)
         Dim list = home.ActiveTables.First(Function(t) t.Name = "customers").ActionPages.First(Function(p) p.Name.ToLower = "list")
         list.Custom = True
-        ' What the editor tab hands back (BindPageEditorCode): the generated code with a heading added.
+        ' The code as edited: the generated code with a heading added.
         list.CustomViewCode = "<h1>Our customers</h1>" & list.CustomViewCode
-        Publish(home)
+        ' With the page active, the Preview tab republishes, keeping the page's code (BindPageEditorCode).
+        home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "customers")
+        home.DataGridViewActionPages.Rows(home.ActTable.ActionPages.IndexOf(list)).Selected = True
+        Try
+            home.TabControlWholePage.SelectedIndex = 2
+            WaitForPublish(home)
+        Finally
+            home.TabControlWholePage.SelectedIndex = 0
+            StopPhpServer(port)
+        End Try
         Dim page = IO.File.ReadAllText(IO.Path.Combine(folder, "app/views/partials/customers/list.php"))
         Assert.Contains("<h1>Our customers</h1>", page)
         Assert.Contains("foreach ($records as $data)", page)
@@ -267,13 +277,16 @@ Public Class PublishTests
         Try
             Dim tools = Environment.GetEnvironmentVariable("PATH").Split(IO.Path.PathSeparator).First(Function(d) IO.File.Exists(IO.Path.Combine(d, "chrome")))
             Dim log = IO.Path.Combine(tools, "opened.txt")
-            IO.File.Delete(log)
-            home.ChromeToolStripMenuItem.PerformClick()
-            Dim until = Date.Now.AddSeconds(20)
-            Do Until IO.File.Exists(log) OrElse Date.Now > until
-                Threading.Thread.Sleep(100)
-            Loop
-            Assert.Equal("chrome http://localhost:" & port & "/", IO.File.ReadAllText(log).Trim())
+            ' The item, then the split button itself, which starts the browser last picked.
+            For Each click As Action In {Sub() home.ChromeToolStripMenuItem.PerformClick(), Sub() home.ToolStripButtonPreviewBrowser.PerformButtonClick()}
+                IO.File.Delete(log)
+                click()
+                Dim until = Date.Now.AddSeconds(20)
+                Do Until IO.File.Exists(log) OrElse Date.Now > until
+                    Threading.Thread.Sleep(100)
+                Loop
+                Assert.Equal("chrome http://localhost:" & port & "/", IO.File.ReadAllText(log).Trim())
+            Next
         Finally
             StopPhpServer(port)
         End Try
