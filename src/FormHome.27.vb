@@ -142,7 +142,8 @@ Partial Public Class FormHome
                                        "joins", JoinClause(lp.Join), "groupby", String.Join(", ", groupby), "recordlimit", CStr(lp.RecordLimit), "pagination", PhpBool(lp.Pagination),
                                        "searchcondition", If(searchcond.Count > 0, "(" & String.Join(" OR ", searchcond) & ")", ""), "searchparams", String.Join(", ", searchparams),
                                        "pagetitle", TrPhp(page.PageTitle), "recordmanagement", BuildUserRecordManagement(page), "auditlogsuccess", AuditLogCode(page, False), "auditlogfailed", AuditLogCode(page, True),
-                                       "filters", lp.Filters, "having", lp.Having, "orderby", lp.OrderField, "actionbefore", lp.ActionBeforeList, "actionafter", lp.ActionAfterList, "selectfields", page.ModelCode) & importaction
+                                       "filters", lp.Filters, "having", lp.Having, "orderby", lp.OrderField, "actionbefore", lp.ActionBeforeList, "actionafter", lp.ActionAfterList, "selectfields", page.ModelCode,
+                                       "exportsettings", ExportSettingsCode(lp.ExportSetting)) & importaction
     End Sub
 
     Private Sub GenerateViewPageCode(page As ActionPage)
@@ -180,7 +181,8 @@ Partial Public Class FormHome
 
         page.ControllerCode = FillCode(CodeActions("pageviewaction"), "functionname", PageFunctionName(page), "viewfile", PageViewFile(page), "tablename", FromSource(tb), "tablealias", tb.Name, "primarykey", tb.PrimaryKey, "recid", RecId(page),
                                        "joins", JoinClause(vp.Join), "pagetitle", TrPhp(page.PageTitle), "recordmanagement", BuildUserRecordManagement(page), "mailaction", MailActionCode(vt.MailAction),
-                                       "auditlogsuccess", AuditLogCode(page, False), "auditlogfailed", AuditLogCode(page, True), "actionbefore", vp.ActionBeforeView, "actionafter", vp.ActionAfterView, "selectfields", page.ModelCode)
+                                       "auditlogsuccess", AuditLogCode(page, False), "auditlogfailed", AuditLogCode(page, True), "actionbefore", vp.ActionBeforeView, "actionafter", vp.ActionAfterView, "selectfields", page.ModelCode,
+                                       "exportsettings", ExportSettingsCode(vp.ExportSetting))
     End Sub
 
     ''' <summary>
@@ -519,6 +521,18 @@ Partial Public Class FormHome
         Return FillCode(CodeViews("pageexportbuttons"), "exportformats", es.ToString.ToLower.Replace(" ", ""), "exportlayout", es.Layout, "exportorientation", es.ReportPageOrientation.ToString.ToLower,
                         "exportpapersize", es.PaperSize, "exportreporttitle", es.ReportTitle, "exportfilename", es.FileNameFormat, "exporthiddenfields", hidden,
                         "exportremovelinks", PhpBool(es.RemoveLinks), "exportremovesequence", PhpBool(es.RemoveListSequence), "exportbuttontext", Tr(text))
+    End Function
+
+    ''' <summary>
+    ''' The page's export settings as the PHP array that BaseController's render_export takes. The title and the
+    ''' file name are PHP expressions, as in the export buttons.
+    ''' </summary>
+    Private Function ExportSettingsCode(es As ExportSetting) As String
+        If es Is Nothing Then Return "array()"
+        Dim hidden As New List(Of String)
+        If es.HiddenFields IsNot Nothing Then hidden = es.HiddenFields.Where(Function(h) h.Hidden).Select(Function(h) PhpValue(h.Field)).ToList
+        Return "array('layout' => " & PhpValue(es.Layout) & ", 'title' => " & es.ReportTitle & ", 'filename' => " & es.FileNameFormat & ", 'hidden' => array(" & String.Join(", ", hidden) &
+            "), 'remove_links' => " & PhpBool(es.RemoveLinks) & ", 'remove_sequence' => " & PhpBool(es.RemoveListSequence) & ", 'paper' => " & PhpValue(es.PaperSize) & ", 'orientation' => " & PhpValue(es.ReportPageOrientation.ToString.ToLower) & ")"
     End Function
 
     Private Function PaginationCode(ps As PaginationSettings) As String

@@ -138,7 +138,7 @@ Public Class FieldSettingTests
         PublishTests.Visit("http://localhost:" & port & "/", port,
             Sub(v)
                 Dim head = Regex.Match(v.GetPage("orders"), "<thead.*?</thead>", RegexOptions.Singleline).Value
-                Dim labels = Regex.Matches(head, "<th >\s*([^<]+)</th>").Cast(Of Match).Select(Function(m) m.Groups(1).Value.Trim()).ToList() ' the field columns
+                Dim labels = Regex.Matches(head, "<th data-field=""\w+"" >\s*([^<]+)</th>").Cast(Of Match).Select(Function(m) m.Groups(1).Value.Trim()).ToList() ' the field columns
                 Assert.Equal({"Status", "Customer Id", "Amount"}, labels)
             End Sub)
     End Sub

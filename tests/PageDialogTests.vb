@@ -41,7 +41,7 @@ Public Class PageDialogTests
             Sub(v)
                 Dim page = v.GetPage("orders")
                 Assert.Matches("td-total[^>]*>(<[^>]+>)*90", page)
-                Assert.Matches("<th >\s*Total\s*</th>", page) ' the added field's heading
+                Assert.Matches("<th data-field=""total"" >\s*Total\s*</th>", page) ' the added field's heading
                 Assert.Contains(">paid<", page)
                 Assert.DoesNotContain(">new<", page) ' its total, 30, fails the having
             End Sub)

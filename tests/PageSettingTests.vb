@@ -268,23 +268,40 @@ Public Class PageSettingTests
     End Sub
 
     <Fact>
-    Public Sub ReportDesignSetsAViewPagesExports()
+    Public Sub ReportDesignSetsAListPagesExports()
         Dim port = PublishTests.FreePort()
-        Dim home = PublishTests.ShopProject("shop_report", port, "INSERT INTO customers(name) VALUES ('Ada')")
-        ' The report design dialog: customers' view page picked, its PDF button turned off in the grid.
+        Dim home = PublishTests.ShopProject("shop_report", port, "INSERT INTO customers(name, email) VALUES ('Ada', 'ada@example.com')")
+        ' The report design dialog: customers' list page picked, its report set in the grid.
         OnShown(Of FormReportDesign)(Sub(f)
-                                         f.ListBoxPages.SelectedItem = f.ListBoxPages.Items.Cast(Of String).First(Function(i) i.ToLower() = "customers/view")
-                                         CType(f.PropertyGridReport.SelectedObject, ExportSetting).PDF = False
+                                         f.ListBoxPages.SelectedItem = f.ListBoxPages.Items.Cast(Of String).First(Function(i) i.ToLower() = "customers/list")
+                                         Dim report = CType(f.PropertyGridReport.SelectedObject, ExportSetting)
+                                         report.EXCEL = False
+                                         report.HiddenFields.First(Function(h) h.Field = "email").Hidden = True
+                                         report.PaperSize = "A5"
+                                         report.ReportPageOrientation = PageOrientation.Landscape
+                                         report.RemoveListSequence = True
+                                         report.ReportTitle = """Customer Report""" ' a PHP expression
                                          f.ButtonOK.PerformClick()
                                      End Sub)
         home.ToolStripButtonReportDesign.PerformClick()
         PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,
             Sub(v)
-                Dim page = v.GetPage("customers/view/1")
+                Dim page = v.GetPage("customers")
                 Assert.Contains("href=""?export=csv""", page)
-                Assert.DoesNotContain("href=""?export=pdf""", page)
-                Assert.Matches("\(1 +Ada +\) '", v.GetPage("customers/view/1?export=pdf"))
+                Assert.DoesNotContain("href=""?export=excel""", page)
+                Dim print = v.GetPage("customers?export=print")
+                Assert.Contains("<title>Customer Report</title>", print)
+                Assert.Contains("size: A5 landscape", print)
+                Assert.Contains(">Ada<", print)
+                Assert.DoesNotContain("ada@example.com", print)
+                Assert.DoesNotContain("td-sno", print)
+                Assert.DoesNotContain("email", v.GetPage("customers?export=csv"))
+                Dim pdf = v.GetPage("customers?export=pdf")
+                Assert.Contains("/MediaBox [0 0 595 420]", pdf)
+                Assert.Contains("(Customer Report) '", pdf)
+                Assert.DoesNotContain("ada@example.com", pdf)
+                Assert.Matches("\(1 +Ada +ada@example\.com", v.GetPage("customers/view/1?export=pdf")) ' the view page's export, its settings as they were
             End Sub)
     End Sub
 

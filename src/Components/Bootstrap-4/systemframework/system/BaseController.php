@@ -9,6 +9,8 @@ __allfileuploadsettings
 	public $page_view = '';
 	public $redirect_to = null;
 	public $page_title = '';
+	/* The export settings of the page being exported (render_export), read by the report layout. */
+	public $export_settings = array();
 	public $show_header = true;
 	/* Soft delete column and its "deleted" value; set by the table controllers that use it. */
 	public $soft_delete_field = '';
@@ -190,26 +192,53 @@ __allfileuploadsettings
 	}
 
 	/* A page's export (?export=csv|pdf|word|excel|print): CSV and PDF of its records; Word and Excel get the
-	   printable page as a .doc or .xls file, which both open; print shows the printable page. */
-	public function render_export($view, $data, $records) {
+	   printable page as a .doc or .xls file, which both open; print shows the printable page. The page's export
+	   settings give the layout, title, file name, hidden fields, the removal of links and of the sequence column,
+	   and the paper size and orientation. */
+	public function render_export($view, $data, $records, $settings = array()) {
+		$settings = array_merge(array('layout' => 'info_layout.php', 'title' => $this->page_title, 'filename' => strtolower(str_replace('/', '-', PAGE_NAME)),
+			'hidden' => array(), 'remove_links' => false, 'remove_sequence' => false, 'paper' => 'A4', 'orientation' => 'portrait'), $settings);
+		$this->export_settings = $settings;
 		$format = get_value('export', '');
-		$name = strtolower(str_replace('/', '-', PAGE_NAME));
+		$name = str_replace(array('"', "\r", "\n", '/', '\\'), '-', (string)$settings['filename']);
+		$hidden = array_flip($settings['hidden']);
+		$records = array_map(function ($record) use ($hidden) { return array_diff_key($record, $hidden); }, $records);
 		if ($format == 'csv') {
 			return $this->export_csv($records, $name);
 		}
 		if ($format == 'pdf') {
-			return $this->export_pdf($records, $name);
+			return $this->export_pdf($records, $name, $settings);
 		}
 		$files = array('word' => array('application/msword', 'doc'), 'excel' => array('application/vnd.ms-excel', 'xls'));
 		if (isset($files[$format])) {
 			header('Content-Type: ' . $files[$format][0] . '; charset=utf-8');
 			header('Content-Disposition: attachment; filename="' . $name . '.' . $files[$format][1] . '"');
 		}
-		$this->render_view($view, $data, 'info_layout.php');
+		ob_start();
+		$this->render_view($view, $data, is_file('app/views/layouts/' . $settings['layout']) ? $settings['layout'] : 'info_layout.php');
+		$html = ob_get_clean();
+		$columns = array_keys($hidden);
+		if ($settings['remove_sequence']) {
+			$columns[] = 'sno';
+		}
+		foreach ($columns as $field) {
+			$field = preg_quote($field, '#');
+			$html = preg_replace('#<(th|td|tr)\b[^>]*\b(?:class="td-' . $field . '"|data-field="' . $field . '")[^>]*>.*?</\1>#s', '', $html);
+		}
+		if ($settings['remove_links']) {
+			$html = preg_replace('#<a\b[^>]*>(.*?)</a>#s', '$1', $html);
+		}
+		echo $html;
 	}
 
-	/* The records as a PDF: a plain text table in Courier on A4 pages, 60 lines a page. */
-	public function export_pdf($records, $name) {
+	/* The records as a PDF: a plain text table in Courier under the title, on pages of the paper size and
+	   orientation given (A3, A4, A5, Letter or Legal; A4 by default), 12 points a line. */
+	public function export_pdf($records, $name, $settings = array('title' => '', 'paper' => 'A4', 'orientation' => 'portrait')) {
+		$sizes = array('a3' => array(842, 1191), 'a4' => array(595, 842), 'a5' => array(420, 595), 'letter' => array(612, 792), 'legal' => array(612, 1008));
+		$size = isset($sizes[strtolower($settings['paper'])]) ? $sizes[strtolower($settings['paper'])] : $sizes['a4'];
+		if (strtolower($settings['orientation']) == 'landscape') {
+			$size = array_reverse($size);
+		}
 		$rows = empty($records) ? array() : array_merge(array(array_keys($records[0])), array_map('array_values', $records));
 		$widths = array();
 		foreach ($rows as $row) {
@@ -217,7 +246,7 @@ __allfileuploadsettings
 				$widths[$i] = min(24, max(isset($widths[$i]) ? $widths[$i] : 1, strlen((string)$value)));
 			}
 		}
-		$lines = array();
+		$lines = $settings['title'] !== '' ? array($settings['title'], '') : array();
 		foreach ($rows as $row) {
 			$cells = array();
 			foreach ($row as $i => $value) {
@@ -227,15 +256,15 @@ __allfileuploadsettings
 		}
 		$objects = array(1 => '<< /Type /Catalog /Pages 2 0 R >>', 3 => '<< /Type /Font /Subtype /Type1 /BaseFont /Courier /Encoding /WinAnsiEncoding >>');
 		$kids = array();
-		foreach (array_chunk($lines ? $lines : array(''), 60) as $page) {
-			$text = 'BT /F1 8 Tf 12 TL 30 820 Td';
+		foreach (array_chunk($lines ? $lines : array(''), (int)(($size[1] - 40) / 12)) as $page) {
+			$text = 'BT /F1 8 Tf 12 TL 30 ' . ($size[1] - 22) . ' Td';
 			foreach ($page as $line) {
 				$line = @iconv('UTF-8', 'windows-1252//TRANSLIT', $line);
 				$text .= ' (' . strtr((string)$line, array('\\' => '\\\\', '(' => '\\(', ')' => '\\)')) . ") '";
 			}
 			$text .= ' ET';
 			$n = count($objects) + 2;
-			$objects[$n] = '<< /Type /Page /Parent 2 0 R /MediaBox [0 0 595 842] /Resources << /Font << /F1 3 0 R >> >> /Contents ' . ($n + 1) . ' 0 R >>';
+			$objects[$n] = '<< /Type /Page /Parent 2 0 R /MediaBox [0 0 ' . $size[0] . ' ' . $size[1] . '] /Resources << /Font << /F1 3 0 R >> >> /Contents ' . ($n + 1) . ' 0 R >>';
 			$objects[$n + 1] = '<< /Length ' . strlen($text) . " >>\nstream\n$text\nendstream";
 			$kids[] = "$n 0 R";
 		}
