@@ -150,37 +150,7 @@ Partial Public Class FormHome
         newsect.SectionClass = newsect.SectionClass & " py-5"
         IndexPageSections.Add(newsect)
 
-        ' The button and message texts are only re-read when the default language has changed;
-        ' saving the new language below keeps this from running again on the next connect.
-        If AppSettings.DefaultLanguage <> SystemConfig.DefaultLanguage Then
-            AppSettings.AddPageSubmitButtonText = GetPhraseText("BTN_submit")
-            AppSettings.EditPageSubmitButtonText = GetPhraseText("BTN_update")
-
-            AppSettings.ExportButtonText = GetPhraseText("BTN_export")
-            AppSettings.ViewPageExportButtonText = GetPhraseText("BTN_export")
-
-            AppSettings.ImportButtonText = GetPhraseText("BTN_import_data")
-
-            AppSettings.PromptMessageBeforeDelete = GetPhraseText("PROMPT_delete_record")
-            AppSettings.EmptyRecordMessage = GetPhraseText("TXT_page_record_not_found")
-            AppSettings.MessageAfterDelete = GetPhraseText("PROMPT_record_deleted")
-            AppSettings.MessageAfterUpdate = GetPhraseText("PROMPT_record_updated")
-            AppSettings.MessageAfterAdd = GetPhraseText("PROMPT_record_added")
-
-            AppSettings.EditButtonText = GetPhraseText("BTN_edit")
-            AppSettings.ViewButtonText = GetPhraseText("BTN_view")
-            AppSettings.DeleteButtonText = GetPhraseText("BTN_delete")
-
-            AppSettings.ViewPageDeleteButtonText = GetPhraseText("BTN_delete")
-            AppSettings.ViewPageExportButtonText = GetPhraseText("BTN_export")
-            AppSettings.ViewPageEditButtonText = GetPhraseText("BTN_edit")
-
-            AppSettings.LoadCompletedText = GetPhraseText("TXT_no_more_record")
-            AppSettings.LoadMoreButtonText = GetPhraseText("TXT_load_more")
-            AppSettings.LoadIndicatorText = GetPhraseText("PROMPT_loading")
-            AppSettings.DefaultLanguage = SystemConfig.DefaultLanguage
-            SaveAppSettings()
-        End If
+        ReadAppSettingsPhrases()
 
         LoginRegistrationConfig = New ProjectLoginRegistrationConfiguration
 
@@ -290,6 +260,44 @@ Partial Public Class FormHome
             MsgBox(ex.Message)
         End Try
         Me.Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Reads the settings' button and message texts from the phrases of the default language (ConnectProject, and the
+    ''' Languages dialog when it changes the language).
+    ''' </summary>
+    Public Sub ReadAppSettingsPhrases()
+        ' The button and message texts are only re-read when the default language has changed;
+        ' saving the new language below keeps this from running again on the next connect.
+        If AppSettings.DefaultLanguage <> SystemConfig.DefaultLanguage Then
+            AppSettings.AddPageSubmitButtonText = GetPhraseText("BTN_submit")
+            AppSettings.EditPageSubmitButtonText = GetPhraseText("BTN_update")
+
+            AppSettings.ExportButtonText = GetPhraseText("BTN_export")
+            AppSettings.ViewPageExportButtonText = GetPhraseText("BTN_export")
+
+            AppSettings.ImportButtonText = GetPhraseText("BTN_import_data")
+
+            AppSettings.PromptMessageBeforeDelete = GetPhraseText("PROMPT_delete_record")
+            AppSettings.EmptyRecordMessage = GetPhraseText("TXT_page_record_not_found")
+            AppSettings.MessageAfterDelete = GetPhraseText("PROMPT_record_deleted")
+            AppSettings.MessageAfterUpdate = GetPhraseText("PROMPT_record_updated")
+            AppSettings.MessageAfterAdd = GetPhraseText("PROMPT_record_added")
+
+            AppSettings.EditButtonText = GetPhraseText("BTN_edit")
+            AppSettings.ViewButtonText = GetPhraseText("BTN_view")
+            AppSettings.DeleteButtonText = GetPhraseText("BTN_delete")
+
+            AppSettings.ViewPageDeleteButtonText = GetPhraseText("BTN_delete")
+            AppSettings.ViewPageExportButtonText = GetPhraseText("BTN_export")
+            AppSettings.ViewPageEditButtonText = GetPhraseText("BTN_edit")
+
+            AppSettings.LoadCompletedText = GetPhraseText("TXT_no_more_record")
+            AppSettings.LoadMoreButtonText = GetPhraseText("TXT_load_more")
+            AppSettings.LoadIndicatorText = GetPhraseText("PROMPT_loading")
+            AppSettings.DefaultLanguage = SystemConfig.DefaultLanguage
+            SaveAppSettings()
+        End If
     End Sub
 
     ''' <summary>

@@ -701,6 +701,31 @@ Partial Public Class FormHome
             DefaultLanguagePhrases.Add(lp.Name, lp.Phrase)
         Next
     End Sub
+    ''' <summary>
+    ''' After the default language changed: the texts of the tables, their pages and the pages' header and button
+    ''' components that still hold a phrase of the previous language (previous, name to phrase) take the phrase
+    ''' of the same name in the default language, as a project connected in that language gets them.
+    ''' </summary>
+    Public Sub TranslatePageTexts(previous As Hashtable)
+        For Each tb As DBTable In ActiveTables
+            Dim texts As New Dictionary(Of String, String)
+            For Each name As String In previous.Keys
+                Dim was As String = CStr(previous(name)).Replace("{TableDisplayLabel}", tb.DisplayLabel)
+                If DefaultLanguagePhrases.ContainsKey(name) AndAlso Not texts.ContainsKey(was) Then texts(was) = CStr(DefaultLanguagePhrases(name)).Replace("{TableDisplayLabel}", tb.DisplayLabel)
+            Next
+            Dim parts As New List(Of Object) From {tb}
+            For Each page As ActionPage In tb.ActionPages
+                parts.AddRange({page, page.ListPageProperty, page.ListPageProperty?.TableTemplateOptions, page.ViewPageProperty, page.ViewPageProperty?.TableTemplateProperty, page.AddPageProperty, page.EditPageProperty, page.DeletePageProperty})
+                parts.AddRange(page.ViewComponents.SelectMany(Function(s) s.Components).SelectMany(Function(c) c.Components).Select(Function(d) d.Component))
+            Next
+            For Each part In parts.Where(Function(o) o IsNot Nothing)
+                For Each prop In part.GetType.GetProperties.Where(Function(p) p.PropertyType Is GetType(String) AndAlso p.CanWrite AndAlso p.GetIndexParameters.Length = 0 AndAlso (p.Name = "PageTitle" OrElse p.Name.EndsWith("Text") OrElse p.Name.Contains("Message")))
+                    Dim value = CStr(prop.GetValue(part))
+                    If value IsNot Nothing AndAlso texts.ContainsKey(value) Then prop.SetValue(part, texts(value))
+                Next
+            Next
+        Next
+    End Sub
     Public Function GetPhraseText(ByVal key As String) As String
         ' An unknown key returns Nothing rather than throwing.
         Return DefaultLanguagePhrases(key)

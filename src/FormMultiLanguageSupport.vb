@@ -25,12 +25,16 @@ Public Class FormMultiLanguageSupport
     End Sub
 
     Private Sub ButtonOK_Click(sender As Object, e As EventArgs) Handles ButtonOK.Click
+        Dim previous As New Hashtable(FormHome.DefaultLanguagePhrases)
         If ComboBoxLanguage.SelectedIndex >= 0 Then
             FormHome.SystemConfig.DefaultLanguage = ComboBoxLanguage.Text
             FormHome.AppLanguagePhrases = FormHome.CodeLang(ComboBoxLanguage.Text)
         End If
         FormHome.SystemConfig.EnableMultiLanguage = CheckBoxEnableMultiLanguage.Checked
         FormHome.SetDefaultLanguagePhrases()
+        ' The texts taken from the previous language's phrases follow the language, as at connect.
+        FormHome.ReadAppSettingsPhrases()
+        FormHome.TranslatePageTexts(previous)
         Me.DialogResult = DialogResult.OK
     End Sub
 End Class

@@ -68,6 +68,25 @@ Public Class LanguageEventTests
     End Sub
 
     <Fact>
+    Public Sub LanguagePickedLaterChangesThePagesTexts()
+        Dim port = PublishTests.FreePort()
+        Dim home = PublishTests.ShopProject("pg_french", port)
+        OnShown(Of FormMultiLanguageSupport)(Sub(f)
+                                                 f.ComboBoxLanguage.SelectedItem = "French"
+                                                 f.ButtonOK.PerformClick()
+                                             End Sub)
+        home.ToolStripButtonMultiLang.PerformClick()
+        PublishTests.Publish(home)
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim page = v.GetPage("orders/add")
+                Assert.Contains("Ajouter Orders", page) ' the page's title and its submit button
+                Assert.Contains("Envoyer", page)
+                Assert.DoesNotContain("Submit", page)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SecondLanguageWritesItsFileAndTheSwitcherChangesTheLabels()
         Dim port = PublishTests.FreePort()
         Dim home = PublishTests.ShopProject("pg_lang", port)

@@ -21,6 +21,7 @@ Public Class ProjectJobTests
         OnShown(Of FormNewProject)(
             Sub(f)
                 f.TxtProjectName.Text = "Shop"
+                f.TxtLanguage.SelectedItem = "English" ' the dialog offers the language last used
                 Select Case engine
                     Case "mysql" : f.OptionMysql.Checked = True
                     Case "postgres" : f.Optionpostgre.Checked = True
