@@ -37,6 +37,8 @@ Public Class FormPageEvents
                     Dim tempcode As String = sel.Tag.ToString()
                     ' The snippet is appended at the end of the text, not at the caret.
                     sqleditor_fctb.AppendText(tempcode)
+                    ' The editor's binding writes on validation, which a snippet added from the tree does not reach.
+                    WriteBindings(sqleditor_fctb)
                 End If
             Else
                 MsgBox("Please select page action to add event")

@@ -54,12 +54,16 @@ Public Class LanguageEventTests
                                        ' Typed into the editor, which hands its text to the event when the focus leaves it for Okay.
                                        f.sqleditor_fctb.Focus()
                                        f.sqleditor_fctb.Text = "$this->set_flash_msg(""Thanks for order "" . $rec_id);"
-                                       f.Button1.Focus()
+                                       ' Then a snippet, double-clicked in while the snippet tree has the focus.
+                                       f.TreeViewCodeSnippets.Focus()
+                                       f.TreeViewCodeSnippets.SelectedNode = f.TreeViewCodeSnippets.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Write To Error Log")
+                                       DoubleClickOn(f.TreeViewCodeSnippets)
                                        f.Button1.PerformClick()
                                    End Sub)
         home.ToolStripButton13.PerformClick()
         Assert.Contains("Please select page action to add event", Messages)
         PublishTests.Publish(home)
+        Assert.Contains("error_log('Page event: '", IO.File.ReadAllText(IO.Path.Combine(home.SystemConfig.SystemLocation, "app", "controllers", "OrdersController.php")))
         PublishTests.Visit("http://localhost:" & port & "/", port,
             Sub(v)
                 Dim page = v.PostForm("orders/add", New Dictionary(Of String, String) From {{"customer_id", "1"}, {"amount", "5"}, {"status", "new"}})
