@@ -81,7 +81,7 @@ Public Class RecordTrailTests
                 v.GetPage("customers/delete/2")
                 v.GetPage("index/logout")
             End Sub)
-        Assert.Equal(1, count("SELECT COUNT(*) FROM app_logs WHERE Action = 'add' AND TableName = 'customers' AND RecordID = '3' AND UserID = '1' AND RequestData LIKE '%Grace Hopper%'"))
+        Assert.Equal(1, count("SELECT COUNT(*) FROM app_logs WHERE Action = 'add' AND TableName = 'customers' AND RecordID = '3' AND UserID = '1' AND RequestData LIKE '%Grace Hopper%' AND SqlQuery LIKE 'INSERT INTO customers %'"))
         For Each action In {"edit", "delete", "userlogin", "userlogout"}
             Assert.Equal(1, count("SELECT COUNT(*) FROM app_logs WHERE Action = '" & action & "'"))
         Next

@@ -11,6 +11,8 @@ __allfileuploadsettings
 	public $page_title = '';
 	/* The export settings of the page being exported (render_export), read by the report layout. */
 	public $export_settings = array();
+	/* The statement last run (query), which the audit log keeps with the action. */
+	public $last_query = '';
 	public $show_header = true;
 	/* Soft delete column and its "deleted" value; set by the table controllers that use it. */
 	public $soft_delete_field = '';
@@ -50,6 +52,7 @@ __allfileuploadsettings
 
 	/* Runs one statement, its values bound as parameters. */
 	public function query($sql, $params = array()) {
+		$this->last_query = $sql;
 		$stmt = $this->db()->prepare($sql);
 		$stmt->execute($params);
 		return $stmt;
