@@ -13,12 +13,15 @@ Public Class ProjectSettingTests
     Public Sub ProjectSettingsNameTheSiteAndItsDefaultPage()
         Dim port As Integer
         Dim home = NewShop("pf_settings", port)
+        Dim logo = IO.Path.Combine(IO.Path.GetTempPath(), "pf_logo.png")
+        Using b As New Drawing.Bitmap(8, 8) : b.Save(logo) : End Using
         OnShown(Of FormProjectSettings)(Sub(f)
                                             ' Typed into each box in turn: leaving a box writes it into the settings.
                                             f.TextBoxProjectName.Select()
                                             f.TextBoxProjectName.Text = "Corner Shop"
                                             f.TxtDefaultPage.Select()
                                             f.TxtDefaultPage.SelectedItem = "orders/list"
+                                            f.settings.SiteLogo = logo ' as the logo's file picker sets it
                                             f.Button1.Select()
                                             f.Button1.PerformClick()
                                         End Sub)
@@ -31,6 +34,7 @@ Public Class ProjectSettingTests
             Sub(v)
                 Dim start = v.GetPage("")
                 Assert.Contains("<title>Corner Shop</title>", start)
+                Assert.Contains("src=""http://localhost:" & port & "/assets/images/logo.png""", start) ' the logo in the header
                 Assert.Contains("path=""orders/add""", start) ' the orders list
             End Sub)
     End Sub
