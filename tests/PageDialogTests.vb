@@ -139,7 +139,7 @@ Public Class PageDialogTests
                 Assert.Contains("data-style=""prevnext""", pager)
                 Assert.Equal({"1", "3"}, Regex.Matches(pager, "page_no=(\d)""").Cast(Of Match).Select(Function(m) m.Groups(1).Value))
                 Assert.Matches("<select name=""page_no""[^>]*>(<option[^>]*>\d</option>){3}</select>", pager)
-                Assert.DoesNotContain("records", pager)
+                Assert.DoesNotContain("record-count", pager)
                 Assert.DoesNotContain("name=""limit""", pager)
             End Sub)
     End Sub
