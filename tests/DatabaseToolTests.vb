@@ -212,10 +212,9 @@ Public Class DatabaseToolTests
 
     <Fact>
     Public Sub DataViewPageRunsItsQueryAndIsPublished()
-        Dim home = StartHome()
-        Dim file = ""
-        Dim folder = NewShopProject(home, "mysql", "shop_dataview", file)
-        RunMySql("shop_dataview", "INSERT INTO customers(name) VALUES ('Ada'), ('Alan')", "INSERT INTO orders(customer_id, amount, status) VALUES (2, 9, 'paid')")
+        Dim port = PublishTests.FreePort()
+        Dim home = PublishTests.ShopProject("shop_dataview", port, "INSERT INTO customers(name) VALUES ('Ada'), ('Alan')", "INSERT INTO orders(customer_id, amount, status) VALUES (2, 9, 'paid')")
+        Dim folder = home.SystemConfig.SystemLocation
         home.DatabaseTreeView.SelectedNode = TableNode(home, "tables", "customers")
         Dim rows = 0
         OnShown(Of FormCreateActionView)(
@@ -228,7 +227,7 @@ Public Class DatabaseToolTests
                 f.ToolStripDropDownButton1.PerformClick()
                 Assert.Equal("buyers Page", f.DataGridViewViews.Rows(0).Cells(0).FormattedValue)
                 ClickCell(f.DataGridViewViews.Rows(0).Cells(0))
-                f.Controls.Find("sqleditor_fctb", True)(0).Text = "SELECT c.name, o.amount FROM customers c JOIN orders o ON o.customer_id = c.id"
+                f.Controls.Find("sqleditor_fctb", True)(0).Text = "SELECT c.id, c.name, o.id, o.amount FROM customers c JOIN orders o ON o.customer_id = c.id" ' two columns named id, as the builder writes them
                 f.ToolStripButton3.PerformClick()
                 rows = CType(f.DataGridView1.DataSource, DataTable).Rows.Count
                 f.Button1.PerformClick()
@@ -242,6 +241,12 @@ Public Class DatabaseToolTests
         Assert.Contains("function buyers()", view)
         Assert.Contains("JOIN orders o ON o.customer_id = c.id", view)
         Assert.True(IO.File.Exists(IO.Path.Combine(folder, "app/views/partials/customers/buyers.php")))
+        PublishTests.Visit("http://localhost:" & port & "/", port,
+            Sub(v)
+                Dim list = v.GetPage("customers/buyers")
+                Assert.Contains("<td>Alan</td>", list)
+                Assert.Contains("<td>9.00</td>", list)
+            End Sub)
     End Sub
 
     Private Shared Sub Publish(home As FormHome)
