@@ -236,7 +236,7 @@ __allfileuploadsettings
 
 	/* The records as a PDF: a plain text table in Courier under the title, on pages of the paper size and
 	   orientation given (A3, A4, A5, Letter or Legal; A4 by default), 12 points a line. */
-	public function export_pdf($records, $name, $settings = array('title' => '', 'paper' => 'A4', 'orientation' => 'portrait')) {
+	public function export_pdf($records, $name, $settings) {
 		$sizes = array('a3' => array(842, 1191), 'a4' => array(595, 842), 'a5' => array(420, 595), 'letter' => array(612, 792), 'legal' => array(612, 1008));
 		$size = isset($sizes[strtolower($settings['paper'])]) ? $sizes[strtolower($settings['paper'])] : $sizes['a4'];
 		if (strtolower($settings['orientation']) == 'landscape') {
