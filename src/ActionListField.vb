@@ -125,11 +125,14 @@ Imports System.ComponentModel
             Return m_aggre
         End Get
         Set(value As String)
-            m_aggre = value
+            m_aggre = If(value, "")
             ' Setting an aggregate overwrites any alias. For example, " SUM " gives "sum_of_"
-            ' followed by the compared field name. An empty aggregate gives "_of_" followed by the
-            ' same.
-            FieldAlias = value.Trim.ToLower & "_of_" & FormQueryCreator.CompareField(FieldName)
+            ' followed by the compared field name. An empty aggregate clears the alias.
+            If m_aggre.Trim = "" Then
+                FieldAlias = ""
+            Else
+                FieldAlias = m_aggre.Trim.ToLower & "_of_" & FormQueryCreator.CompareField(FieldName)
+            End If
         End Set
     End Property
 
