@@ -47,13 +47,13 @@ Public Class ActionPageAddType
             ' A non-empty master form forces the DynamicTableRow layout, which also runs the
             ' FormLayoutType setter. It then picks the first form field whose name contains the
             ' master's table name in lower case. For example, table "Orders" gives "orders", and
-            ' "orders_id" matches. Contains is case-sensitive, so "Orders_ID" would not match. If
+            ' "orders_id" matches. The field name is lower-cased first, so "Orders_ID" also matches. If
             ' nothing matches, MasterField keeps its earlier value.
             If value <> "" Then
                 Me.FormLayoutType = FormLayoutType.DynamicTableRow
                 Dim tbl As String = FormHome.GetActionPageByLink(parentform).Table.Name.ToLower
                 For Each Field In Parent.FormFields
-                    If Field.FieldName.Contains(tbl) Then
+                    If Field.FieldName.ToLower.Contains(tbl) Then
                         Me.MasterField = Field.FieldName
                         Exit For
                     End If
