@@ -152,6 +152,7 @@ Public Class ChartDataset
                 If FormHome.IsSqlQuery(query) Then
                     Dim db = FormHome.GetSelectedDatabase
                     db.Connect()
+                    Try
                     Dim rs = db.ExecuteReader(query)
                     ' dsource is shared through the ListboxEditor type, so it always holds the
                     ' columns of the last query run, for whichever dataset ran it.
@@ -181,7 +182,9 @@ Public Class ChartDataset
                         End If
                     End If
 
-                    db.Close()
+                    Finally
+                        db.Close()
+                    End Try
                 End If
             End If
         Catch ex As Exception
