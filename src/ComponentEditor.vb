@@ -7,8 +7,8 @@ Imports System.Windows.Forms.Design
 Public Class StringEditor
     Inherits System.Drawing.Design.UITypeEditor
     ''' <summary>
-    ''' Holds the text captured by btnSaveClick. EditValue returns this field rather than the value
-    ''' it was given.
+    ''' Holds the text captured by btnSaveClick. When the dialog is saved, EditValue returns this
+    ''' field rather than the value it was given.
     ''' </summary>
     Public strPassedFromForm As String
     ''' <summary>
@@ -30,7 +30,7 @@ Public Class StringEditor
 
     ''' <summary>
     ''' Adds the controls, shows myForm through the editor service, then returns strPassedFromForm
-    ''' whatever the dialog's outcome.
+    ''' when the dialog is saved, or the incoming value otherwise.
     ''' </summary>
     Public Overrides Function EditValue(ByVal context As System.ComponentModel.ITypeDescriptorContext,
     ByVal provider As System.IServiceProvider, ByVal value As Object) As Object
@@ -41,6 +41,7 @@ Public Class StringEditor
 
         ' Exit if service is unavailable
         If Not edSvc Is Nothing Then
+            myForm.Controls.Clear()
 
             Dim edtControl As New Windows.Forms.TextBox
             Dim btn As New Windows.Forms.Button
@@ -52,6 +53,7 @@ Public Class StringEditor
             edtControl.Location = New System.Drawing.Point(10, 20)
             edtControl.Size = New Point(150, 50)
             edtControl.TabIndex = 1
+            edtControl.Text = Convert.ToString(value)
             ' btnSaveClick finds this box by its type and by the name txtHtmlMessage, so the name
             ' set above must match the check there.
             myForm.Controls.Add(edtControl)
@@ -69,13 +71,14 @@ Public Class StringEditor
             ' which is the TextBox control. This control 
             ' is passed as the IWindowsFormsEditorService object 
             ' (edSvc) is passed to this method.
-            edSvc.ShowDialog(myForm)
+            If edSvc.ShowDialog(myForm) = System.Windows.Forms.DialogResult.OK Then
+                value = strPassedFromForm
+            End If
 
         End If
 
-        ' Reached whether or not the service was found. Without a service, the field's current
-        ' content is returned, which is Nothing on a fresh editor.
-        value = strPassedFromForm
+        ' Reached whether or not the service was found. Without a service, or when the dialog
+        ' closes without saving, the incoming value is returned.
 
         Return value
     End Function 'EditValue
@@ -92,6 +95,7 @@ Public Class StringEditor
                 End If
             End If
         Next
+        myForm.DialogResult = System.Windows.Forms.DialogResult.OK
         myForm.Close()
     End Sub
 End Class
@@ -119,7 +123,7 @@ Public Class SqlDataSourceEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -139,6 +143,7 @@ Public Class SqlDataSourceEditor
                     ' value untouched.
                     value = strForm.src
                 End If
+                strForm.Dispose()
             Else
                 ' A provider without an editor service yields Nothing here, not the incoming value
                 ' kept by the skipped-dialog path.
@@ -158,7 +163,7 @@ Public Class SqlDataSourceEditor
 
         ' Both checks must pass for Modal. Otherwise the base editor's style, None, is returned
         ' and the grid shows no "..." button.
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -183,7 +188,7 @@ Public Class DbTableFieldEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -200,6 +205,7 @@ Public Class DbTableFieldEditor
                 If service.ShowDialog(strForm) = System.Windows.Forms.DialogResult.OK Then
                     value = strForm.src
                 End If
+                strForm.Dispose()
             Else
                 ' Nothing, not the incoming value, when the editor service is missing.
                 Return Nothing
@@ -216,7 +222,7 @@ Public Class DbTableFieldEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -239,7 +245,7 @@ Public Class RecordFooterExpressionEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -258,6 +264,7 @@ Public Class RecordFooterExpressionEditor
                     ' The form's Record replaces value only on OK.
                     value = strForm.Record
                 End If
+                strForm.Dispose()
             Else
                 Return Nothing
             End If
@@ -273,7 +280,7 @@ Public Class RecordFooterExpressionEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -299,7 +306,7 @@ Public Class LoadIndicatorEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -319,6 +326,7 @@ Public Class LoadIndicatorEditor
                     ' value.
                     value = strForm.LoadSetting
                 End If
+                strForm.Dispose()
             Else
                 Return Nothing
             End If
@@ -334,7 +342,7 @@ Public Class LoadIndicatorEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -358,7 +366,7 @@ Public Class OrderByFieldEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -376,6 +384,7 @@ Public Class OrderByFieldEditor
                     ' Only an OK result replaces value with the form's SelecteFields.
                     value = ofrm.SelecteFields
                 End If
+                ofrm.Dispose()
             Else
                 Return Nothing
             End If
@@ -391,7 +400,7 @@ Public Class OrderByFieldEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -416,7 +425,7 @@ Public Class ImportCSVDataSettingsEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -435,6 +444,7 @@ Public Class ImportCSVDataSettingsEditor
                     ' Read back only on OK.
                     value = ofrm.ImportDataSetting
                 End If
+                ofrm.Dispose()
             Else
                 Return Nothing
             End If
@@ -450,7 +460,7 @@ Public Class ImportCSVDataSettingsEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -474,7 +484,7 @@ Public Class ExportSettingsEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -493,6 +503,7 @@ Public Class ExportSettingsEditor
                     ' On any result but OK, the incoming value is returned as it came.
                     value = ofrm.Settings
                 End If
+                ofrm.Dispose()
             Else
                 Return Nothing
             End If
@@ -508,7 +519,7 @@ Public Class ExportSettingsEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -532,7 +543,7 @@ Public Class SqlEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -551,6 +562,7 @@ Public Class SqlEditor
                     ' The edited query replaces value only on OK.
                     value = frmSql.SqlQuery
                 End If
+                frmSql.Dispose()
             Else
                 Return Nothing
             End If
@@ -566,7 +578,7 @@ Public Class SqlEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -591,7 +603,7 @@ Public Class IconPickerEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -622,7 +634,7 @@ Public Class IconPickerEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -646,7 +658,7 @@ Public Class ChartDataSetEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -663,6 +675,7 @@ Public Class ChartDataSetEditor
                 If service.ShowDialog(ofrm) = System.Windows.Forms.DialogResult.OK Then
                     value = ofrm.Datasets
                 End If
+                ofrm.Dispose()
             Else
                 Return Nothing
             End If
@@ -678,7 +691,7 @@ Public Class ChartDataSetEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -701,7 +714,7 @@ Public Class ClientEventsEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -718,6 +731,7 @@ Public Class ClientEventsEditor
                 If service.ShowDialog(ofrm) = System.Windows.Forms.DialogResult.OK Then
                     value = ofrm.ClientsCodes
                 End If
+                ofrm.Dispose()
             Else
                 Return Nothing
             End If
@@ -733,7 +747,7 @@ Public Class ClientEventsEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -757,7 +771,7 @@ Public Class GroupByFieldEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -775,6 +789,7 @@ Public Class GroupByFieldEditor
                 If service.ShowDialog(ofrm) = System.Windows.Forms.DialogResult.OK Then
                     value = ofrm.SelecteFields
                 End If
+                ofrm.Dispose()
             Else
                 Return Nothing
             End If
@@ -790,7 +805,7 @@ Public Class GroupByFieldEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -815,7 +830,7 @@ Public Class HavingFieldEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -832,6 +847,7 @@ Public Class HavingFieldEditor
                 If service.ShowDialog(ofrm) = System.Windows.Forms.DialogResult.OK Then
                     value = ofrm.SelecteFields
                 End If
+                ofrm.Dispose()
             Else
                 Return Nothing
             End If
@@ -847,7 +863,7 @@ Public Class HavingFieldEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -871,7 +887,7 @@ Public Class JoinTableEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -889,6 +905,7 @@ Public Class JoinTableEditor
                 If service.ShowDialog(ofrm) = System.Windows.Forms.DialogResult.OK Then
                     value = ofrm.JoinList
                 End If
+                ofrm.Dispose()
             Else
                 Return Nothing
             End If
@@ -904,7 +921,7 @@ Public Class JoinTableEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -928,7 +945,7 @@ Public Class FilterFieldEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -945,6 +962,7 @@ Public Class FilterFieldEditor
                 If service.ShowDialog(ofrm) = System.Windows.Forms.DialogResult.OK Then
                     value = ofrm.SelecteFields
                 End If
+                ofrm.Dispose()
             Else
                 Return Nothing
             End If
@@ -960,7 +978,7 @@ Public Class FilterFieldEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -984,7 +1002,7 @@ Public Class SelectedFieldEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -1002,6 +1020,7 @@ Public Class SelectedFieldEditor
                 If service.ShowDialog(ofrm) = System.Windows.Forms.DialogResult.OK Then
                     value = ofrm.SelectedFields
                 End If
+                ofrm.Dispose()
             Else
                 Return Nothing
             End If
@@ -1017,7 +1036,7 @@ Public Class SelectedFieldEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -1041,7 +1060,7 @@ Public Class PageDetailRelationEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -1057,6 +1076,7 @@ Public Class PageDetailRelationEditor
                 If service.ShowDialog(ofrm) = System.Windows.Forms.DialogResult.OK Then
                     value = ofrm.RecordDetail
                 End If
+                ofrm.Dispose()
             Else
                 Return Nothing
             End If
@@ -1072,7 +1092,7 @@ Public Class PageDetailRelationEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -1097,7 +1117,7 @@ Public Class CustomCodeEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -1135,7 +1155,7 @@ Public Class CustomCodeEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -1159,7 +1179,7 @@ Public Class EventJSEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -1198,7 +1218,7 @@ Public Class EventJSEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -1223,7 +1243,7 @@ Public Class CustomHtmlEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -1260,7 +1280,7 @@ Public Class CustomHtmlEditor
     ByVal context As System.ComponentModel.ITypeDescriptorContext) _
     As System.Drawing.Design.UITypeEditorEditStyle
 
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
@@ -1286,7 +1306,7 @@ Public Class PaginationSettingEditor
         ' Check to see if there is control instance  
         ' and a callable editor service. If so, display the modal 
         ' Windows Form editor. 
-        If context IsNot Nothing And context.Instance IsNot Nothing And provider IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing AndAlso provider IsNot Nothing Then
 
             ' Access the UITypeEditor 
             ' through its IServiceProvider parameter. 
@@ -1305,6 +1325,7 @@ Public Class PaginationSettingEditor
                     ' SetValue is read back only on OK.
                     value = ofrm.SetValue
                 End If
+                ofrm.Dispose()
             Else
                 Return Nothing
             End If
@@ -1322,7 +1343,7 @@ Public Class PaginationSettingEditor
 
         ' Modal only when the context carries an Instance; otherwise the base editor's style,
         ' None, applies.
-        If context IsNot Nothing And context.Instance IsNot Nothing Then
+        If context IsNot Nothing AndAlso context.Instance IsNot Nothing Then
             Return System.Drawing.Design.UITypeEditorEditStyle.Modal
         Else
             Return MyBase.GetEditStyle(context)
