@@ -62,7 +62,9 @@ Public Class DBTable
                 db.Connect()
                 ' dr is typed Object, so FieldCount, GetName and GetDataTypeName are resolved
                 ' late, at run time.
-                Dim dr As Object = db.ExecuteReader(FormHome.ParseSqlQuery(CustomSqlText).GetQueryable())
+                Dim dr As Object = Nothing
+                Try
+                dr = db.ExecuteReader(FormHome.ParseSqlQuery(CustomSqlText).GetQueryable())
                 Dim ColCount As Integer = dr.FieldCount
                 ' Table fields are rebuilt from the query's columns on every run.
                 Fields = New List(Of TableField)
@@ -74,7 +76,10 @@ Public Class DBTable
 
                     Fields.Add(newfield)
                 Next
-                db.Close()
+                Finally
+                    If TypeOf dr Is IDisposable Then DirectCast(dr, IDisposable).Dispose()
+                    db.Close()
+                End Try
                 ' Page fields are only ever added here, never removed. A column dropped from the
                 ' query stays on the pages.
                 For Each actionpage In ActionPages
@@ -82,9 +87,9 @@ Public Class DBTable
                         If actionpage.Type.ToLower = "list" Then
                             If actionpage.ListFields.FindIndex(Function(d) d.FieldName = tablefield.FieldName) < 0 Then actionpage.ListFields.Add(New ActionListField(tablefield.FieldName, Me, actionpage, False, ""))
                         ElseIf actionpage.Type.ToLower = "view" Then
-                            If actionpage.ListFields.FindIndex(Function(d) d.FieldName = tablefield.FieldName) < 0 Then actionpage.ViewFields.Add(New ActionViewField(tablefield.FieldName, Me, actionpage, False, ""))
+                            If actionpage.ViewFields.FindIndex(Function(d) d.FieldName = tablefield.FieldName) < 0 Then actionpage.ViewFields.Add(New ActionViewField(tablefield.FieldName, Me, actionpage, False, ""))
                         ElseIf actionpage.Type.ToLower = "edit" Then
-                            If actionpage.ListFields.FindIndex(Function(d) d.FieldName = tablefield.FieldName) < 0 Then actionpage.FormFields.Add(New ActionFormField(tablefield.FieldName, tablefield.DataType, Me, tablefield.DefaultValue, tablefield.ExtraFieldInfo))
+                            If actionpage.FormFields.FindIndex(Function(d) d.FieldName = tablefield.FieldName) < 0 Then actionpage.FormFields.Add(New ActionFormField(tablefield.FieldName, tablefield.DataType, Me, tablefield.DefaultValue, tablefield.ExtraFieldInfo))
                         End If
                     Next
                 Next
@@ -185,7 +190,7 @@ End Class
     <TypeConverter(GetType(LoadIndicatorPositionList))>
     <DisplayName("IndicatorPosition"), Description("Postion of the indicator")>
     Public Property LoadIndicatorPosition As String = FormHome.AppSettings.LoadIndicatorPosition
-    <TypeConverter(GetType(LoadIndicatorPositionList))>
+    <TypeConverter(GetType(StringConverter))>
     <DisplayName("IndicatorText"), Description("Indicator text while loading")>
     Public Property LoadIndicatorText As String = FormHome.AppSettings.LoadIndicatorText
     Public Overrides Function toString() As String
