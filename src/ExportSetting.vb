@@ -290,7 +290,7 @@ End Class
             Return _pagebackground
         End Get
         Set(ByVal value As String)
-            If value <> "" Then
+            If value <> "" AndAlso Not value.StartsWith("background:", StringComparison.Ordinal) Then
                 _pagebackground = "background:url(assets/images/" & value & ")  fixed no-repeat;"
             Else
                 _pagebackground = value
