@@ -19,8 +19,8 @@ Friend Class FilteredImageFileNameEditor
 	Public Overrides Function EditValue(ByVal context As ITypeDescriptorContext, ByVal provider As IServiceProvider, ByVal value As Object) As Object
 
 		Dim ofd = New OpenFileDialog()
-		' value must not be Nothing, because ToString is called on it directly.
-		ofd.FileName = value.ToString()
+		' A value of Nothing becomes an empty file name.
+		ofd.FileName = Convert.ToString(value)
 		' Only the pattern after the bar filters files, and it also accepts BMP and JPEG.
 		ofd.Filter = "Image Files(*.ICO;*.JPG;*.GIF;*.SVG;*.PNG)|*.BMP;*.JPG;*.GIF;*.PNG;*.SVG;*.JPEG;*.ICO"
 		If ofd.ShowDialog() = DialogResult.OK Then
