@@ -90,7 +90,7 @@ Public Class FormAuditTrailLog
             ' PageLogActions entries are keyed by the lowercased table name.
             If Not ActiveLogScheme.PageLogActions.Exists(Function(d) d.Name = tablename) Then
                 'the log table itself only logs list actions
-                If tablename = ActiveLogScheme.DataBaseTableName Then
+                If String.Equals(tablename, ActiveLogScheme.DataBaseTableName, StringComparison.OrdinalIgnoreCase) Then
                     Dim newlogitem As New PageLogAction(tablename)
                     newlogitem.Add = False
                     newlogitem.Edit = False
@@ -201,7 +201,12 @@ Public Class FormAuditTrailLog
                     Dim logid As New TableField("log_id", "INT", dbtable, "", "auto_increment", "pri")
                     dbtable.Fields.Add(logid)
                 Else
-                    dbtable = DirectCast(activetable.Clone, DBTable)
+                    dbtable = updatelist.FirstOrDefault(Function(d) d.Name = activetable.Name)
+                    If dbtable Is Nothing Then
+                        dbtable = DirectCast(activetable.Clone, DBTable)
+                    Else
+                        updatelist.Remove(dbtable)
+                    End If
                 End If
 
                 Dim updatedb As Boolean = False
@@ -232,18 +237,20 @@ Public Class FormAuditTrailLog
 
                 Dim auditTrailTable = FormHome.ActiveTables.FirstOrDefault(Function(d) d.Name = ActiveLogScheme.DataBaseTableName)
 
-                ' With add, edit and delete pages removed, only list and view pages remain for the
-                ' log table.
-                auditTrailTable.ActionPages.RemoveAll(Function(d) d.Type.ToLower = "add" Or d.Type.ToLower = "edit" Or d.Type.ToLower = "delete")
+                If auditTrailTable IsNot Nothing Then
+                    ' With add, edit and delete pages removed, only list and view pages remain for the
+                    ' log table.
+                    auditTrailTable.ActionPages.RemoveAll(Function(d) d.Type.ToLower = "add" Or d.Type.ToLower = "edit" Or d.Type.ToLower = "delete")
 
-                Dim auditTrailTableListPage = auditTrailTable.ActionPages.FirstOrDefault(Function(d) d.Name.ToLower = "list")
-                If auditTrailTableListPage IsNot Nothing Then
-                    ' Import, inline edit and row checkboxes are turned off so the list page
-                    ' cannot change log rows either.
-                    auditTrailTableListPage.ListPageProperty.TableTemplateOptions.ImportCSVData.Enabled = False
-                    auditTrailTableListPage.ListPageProperty.TableTemplateOptions.ImportCSVData.JsonEnabled = False
-                    auditTrailTableListPage.ListPageProperty.TableTemplateOptions.InlineEdit = False
-                    auditTrailTableListPage.ListPageProperty.IncludeCheckbox = False
+                    Dim auditTrailTableListPage = auditTrailTable.ActionPages.FirstOrDefault(Function(d) d.Name.ToLower = "list")
+                    If auditTrailTableListPage IsNot Nothing Then
+                        ' Import, inline edit and row checkboxes are turned off so the list page
+                        ' cannot change log rows either.
+                        auditTrailTableListPage.ListPageProperty.TableTemplateOptions.ImportCSVData.Enabled = False
+                        auditTrailTableListPage.ListPageProperty.TableTemplateOptions.ImportCSVData.JsonEnabled = False
+                        auditTrailTableListPage.ListPageProperty.TableTemplateOptions.InlineEdit = False
+                        auditTrailTableListPage.ListPageProperty.IncludeCheckbox = False
+                    End If
                 End If
 
                 FormHome.UpdateActionPageDatSource()
@@ -256,6 +263,7 @@ Public Class FormAuditTrailLog
             End If
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error setting up audit configuration")
         End Try
     End Sub
