@@ -109,6 +109,7 @@ Public Class FormCodeEditor
                 nodedata = nodedata.Replace("inputid", "ctrl-" & actformfield)
                 ' The snippet is appended to the end of EditorCode, and then the whole editor text
                 ' is replaced with it.
+                GetEditorText()
                 EditorCode += nodedata
                 SetEditorText()
             End If
@@ -166,6 +167,7 @@ Public Class FormCodeEditor
 
     Private Sub WebBrowser1_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
         ' The text is pushed again once the editor page has loaded, together with any saved theme.
+        SetLanguage(CodeType)
         SetEditorText()
         ' An empty setting leaves the editor's own default theme in place.
         If My.Settings.SelectedEditorTheme <> "" Then
