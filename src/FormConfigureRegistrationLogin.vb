@@ -5,7 +5,7 @@
 ''' </summary>
 Public Class FormConfigureRegistrationLogin
     ''' <summary>
-    ''' Applies the chosen login table to the project. The outer Try swallows every exception and
+    ''' Applies the chosen login table to the project. The outer Try shows any exception in a message and
     ''' the dialog closes anyway, so a failure part way leaves the earlier steps applied and skips
     ''' the later ones.
     ''' </summary>
@@ -25,7 +25,7 @@ Public Class FormConfigureRegistrationLogin
                 End If
                 FormHome.LoginRegistrationConfig.isConfigured = True
 
-                FormHome.PageCombobox.Items.Add("Index")
+                If Not FormHome.PageCombobox.Items.Contains("Index") Then FormHome.PageCombobox.Items.Add("Index")
                 Dim LoginTable = FormHome.ActiveTables.FirstOrDefault(Function(d) d.Name = FormHome.LoginRegistrationConfig.LoginTable)
                 ' An error while building the account pages is shown in a message, and the
                 ' remaining steps still run.
@@ -112,7 +112,7 @@ Public Class FormConfigureRegistrationLogin
                         p.ViewFields.FirstOrDefault(Function(m) m.FieldName = FormHome.LoginRegistrationConfig.PasswordField).Output = False
                         If FormHome.LoginRegistrationConfig.PhotoField <> "" Then
                             p.ViewFields.FirstOrDefault(Function(m) m.FieldName = FormHome.LoginRegistrationConfig.PhotoField).ViewTagProperty.DisplayType = FieldDisplayStyle.Image
-                            p.ViewFields.FirstOrDefault(Function(m) m.FieldName = FormHome.LoginRegistrationConfig.PhotoField).Output = False
+                            p.ViewFields.FirstOrDefault(Function(m) m.FieldName = FormHome.LoginRegistrationConfig.PhotoField).Output = True
                         End If
                     End If
                 Next
@@ -125,8 +125,11 @@ Public Class FormConfigureRegistrationLogin
                     If Not PseudoFields.Contains(FormHome.LoginRegistrationConfig.LoginTable & "--login_session_key") Then
                         Dim DB = FormHome.GetSelectedDatabase
                         DB.Connect()
-                        DB.AddColumn(LoginTable.Name, "login_session_key", "VARCHAR(255) NULL")
-                        DB.Close()
+                        Try
+                            DB.AddColumn(LoginTable.Name, "login_session_key", "VARCHAR(255) NULL")
+                        Finally
+                            DB.Close()
+                        End Try
                     End If
                 Catch ex As Exception
                 End Try
@@ -135,8 +138,11 @@ Public Class FormConfigureRegistrationLogin
                         Dim DB = FormHome.GetSelectedDatabase
 
                         DB.Connect()
-                        DB.AddColumn(LoginTable.Name, "email_status", "VARCHAR(255) NULL")
-                        DB.Close()
+                        Try
+                            DB.AddColumn(LoginTable.Name, "email_status", "VARCHAR(255) NULL")
+                        Finally
+                            DB.Close()
+                        End Try
                     End If
                 Catch ex As Exception
                 End Try
@@ -149,23 +155,29 @@ Public Class FormConfigureRegistrationLogin
                         ' moment, and is not worked out per row. AddMonths clamps to the month
                         ' end, so day 31 can become day 28 to 30.
                         Dim DefaultPasswordExpiry = DateTime.Now.AddMonths(3).ToString("yyyy-MM-dd")
-                        DB.AddColumn(LoginTable.Name, "password_expire_date", $"DATETIME DEFAULT '{DefaultPasswordExpiry}'")
-                        DB.Close()
+                        Try
+                            DB.AddColumn(LoginTable.Name, "password_expire_date", $"DATETIME DEFAULT '{DefaultPasswordExpiry}'")
+                        Finally
+                            DB.Close()
+                        End Try
                     End If
                 Catch ex As Exception
                 End Try
                 Try
 
                     If JoinTablePasswordFormField IsNot Nothing Then
-                        If JoinTablePasswordFormField.MaxLength < "60" Then
+                        If Val(JoinTablePasswordFormField.MaxLength) < 60 Then
                             Dim DB = FormHome.GetSelectedDatabase
 
                             DB.Connect()
-                            DB.ModifyColumn(LoginTable.Name, FormHome.LoginRegistrationConfig.PasswordField, "VARCHAR(255) NULL")
-                            ' Keeps the field's MaxLength in step with the widened database
-                            ' column.
-                            JoinTablePasswordFormField.MaxLength = "255"
-                            DB.Close()
+                            Try
+                                DB.ModifyColumn(LoginTable.Name, FormHome.LoginRegistrationConfig.PasswordField, "VARCHAR(255) NULL")
+                                ' Keeps the field's MaxLength in step with the widened database
+                                ' column.
+                                JoinTablePasswordFormField.MaxLength = "255"
+                            Finally
+                                DB.Close()
+                            End Try
                         End If
                     End If
 
@@ -176,8 +188,11 @@ Public Class FormConfigureRegistrationLogin
                         Dim DB = FormHome.GetSelectedDatabase
 
                         DB.Connect()
-                        DB.AddColumn(LoginTable.Name, "password_reset_key", "VARCHAR(255) NULL")
-                        DB.Close()
+                        Try
+                            DB.AddColumn(LoginTable.Name, "password_reset_key", "VARCHAR(255) NULL")
+                        Finally
+                            DB.Close()
+                        End Try
                     End If
                 Catch ex As Exception
                 End Try
@@ -188,8 +203,11 @@ Public Class FormConfigureRegistrationLogin
                         If Not LoginTable.Fields.Exists(Function(d) d.FieldName.ToLower = "account_status") Then
                             Dim DB = FormHome.GetSelectedDatabase()
                             DB.Connect()
-                            DB.AddColumn(LoginTable.Name, "account_status", "VARCHAR(255) NULL DEFAULT 'Pending'")
-                            DB.Close()
+                            Try
+                                DB.AddColumn(LoginTable.Name, "account_status", "VARCHAR(255) NULL DEFAULT 'Pending'")
+                            Finally
+                                DB.Close()
+                            End Try
                             FormHome.SyncDataBase()
                         End If
                         If FormHome.LoginRegistrationConfig.AllowUserToRegister Then
@@ -266,6 +284,7 @@ Public Class FormConfigureRegistrationLogin
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         Me.Cursor = Cursors.Default
         Me.Close()
