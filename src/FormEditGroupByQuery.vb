@@ -16,10 +16,10 @@ Public Class FormEditGroupByQuery
             Dim orderbyfilds As List(Of String) = SelecteFields.Trim.Split(",").ToList
             For Each fld As String In orderbyfilds
                 If fld.Trim <> "" Then
-                    groupby.Add(New GroupByStatement(fld))
+                    groupby.Add(New GroupByStatement(fld.Trim))
                     ' Existing fields go into the list first, so fields not in the current table
                     ' still match a combo item. The loop at 211 skips any name already listed.
-                    ColumnList.Add(fld)
+                    ColumnList.Add(fld.Trim)
                 End If
             Next
         End If
