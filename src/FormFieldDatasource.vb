@@ -317,7 +317,13 @@ Public Class FormFieldDatasource
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         SetSrcQuery()
         ' src is overwritten here before Okay is pressed.
-        FormSqlEditor1.sqleditor_fctb.Text = src
+        If FormHome.IsSqlQuery(src) Then
+            Dim sql As SqlQuery = FormHome.ParseSqlQuery(src)
+            FormSqlEditor1.sqleditor_fctb.Text = sql.Text
+            FormSqlEditor1.SqlParamEditor.Text = sql.Params
+        Else
+            FormSqlEditor1.sqleditor_fctb.Text = src
+        End If
         RadioButton3.Checked = True
     End Sub
 End Class
