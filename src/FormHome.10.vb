@@ -160,11 +160,11 @@ Partial Public Class FormHome
         sfilter = ReplacePseudoCode(sfilter, "fieldname", Fieldname)
         sfilter = ReplacePseudoCode(sfilter, "filterfieldname", FilterName)
         sfilter = ReplacePseudoCode(sfilter, "operator", Operand)
-        If PHPCompApiFilterList.Exists(Function(e) e.Value.ToLower = Fieldname.ToLower) = False Then
+        If PHPCompApiFilterList.Exists(Function(e) e.Label.ToLower = Fieldname.ToLower) = False Then
             PHPCompApiFilterList.Add(New LabelValue(Fieldname, sfilter, ""))
         End If
         ' Entries with an empty FilterTag are never recorded.
-        If PHPFilterTagsList.Exists(Function(e) e.Value.ToLower = Fieldname.ToLower) = False And Not FilterTag = "" Then
+        If PHPFilterTagsList.Exists(Function(e) e.Label.ToLower = Fieldname.ToLower) = False And Not FilterTag = "" Then
             PHPFilterTagsList.Add(New LabelValue(Fieldname, FilterTag, FieldTag))
         End If
     End Sub
