@@ -167,7 +167,7 @@ Partial Public Class FormHome
             End If
             passwordmanagercontroller = ReplacePseudoCode(passwordmanagercontroller, "csrfcheckstatment", CodeActions("csrfcheckstatment"), False, False) 'check csrkf
 
-            Dim AccountEditPage = logintable.ActionPages.FirstOrDefault(Function(f) f.Name.ToLower = "accountedit")
+            Dim AccountEditPage = logintable?.ActionPages.FirstOrDefault(Function(f) f.Name.ToLower = "accountedit")
             If AccountEditPage IsNot Nothing Then
                 Dim eremovd = AccountEditPage.ControllerCode
                 ' The account edit code is moved into the account controller, so references to
@@ -176,7 +176,7 @@ Partial Public Class FormHome
                 accountclasscode = ReplacePseudoCode(accountclasscode, "editaccountfunction", eremovd, False, False)
             End If
 
-            Dim AccountViewPage = logintable.ActionPages.FirstOrDefault(Function(f) f.Name.ToLower = "accountview")
+            Dim AccountViewPage = logintable?.ActionPages.FirstOrDefault(Function(f) f.Name.ToLower = "accountview")
             If AccountViewPage IsNot Nothing Then
                 Dim vremove = AccountViewPage.ControllerCode
                 accountclasscode = ReplacePseudoCode(accountclasscode, "viewaccountfunction", vremove, False, False)
@@ -194,7 +194,7 @@ Partial Public Class FormHome
 
             ' One soft delete statement, using the login table's deleted field name and value, is
             ' shared by the account, index and password manager code.
-            If logintable.EnbleSoftDelete Then
+            If logintable IsNot Nothing AndAlso logintable.EnbleSoftDelete Then
                 Dim sodelstatement As String = CodeActions("softdeletestatement")
                 sodelstatement = ReplacePseudoCode(sodelstatement, "deletefieldname", logintable.DeletedFieldName, False, False)
                 sodelstatement = ReplacePseudoCode(sodelstatement, "deletevalue", logintable.DeletedFieldValue, False, False)
@@ -309,9 +309,9 @@ Partial Public Class FormHome
             ' Per controller, the order is: language placeholders first, then "_!!_" becomes "__",
             ' then blank lines are removed.
             accountclasscode = accountclasscode.Replace("_!!_", "__")
+            passwordmanagercontroller = ReplacePagePseudoHTMLLanguage(passwordmanagercontroller, False, True)
             passwordmanagercontroller = passwordmanagercontroller.Replace("_!!_", "__")
             ReplaceCodeMultiLines(accountclasscode)
-            passwordmanagercontroller = ReplacePagePseudoHTMLLanguage(passwordmanagercontroller, False, True)
             ReplaceCodeMultiLines(passwordmanagercontroller)
         Else
             indexclasscode = CodeActions("index_no_login_class_controller")
@@ -393,9 +393,9 @@ Partial Public Class FormHome
 
         indexclasscode = ReplacePagePseudoHTMLLanguage(indexclasscode, False, True)
         indexclasscode = indexclasscode.Replace("_!!_", "__")
-        homeclasscontroller = homeclasscontroller.Replace("_!!_", "__")
         ReplaceCodeMultiLines(indexclasscode)
         homeclasscontroller = ReplacePagePseudoHTMLLanguage(homeclasscontroller, False, True)
+        homeclasscontroller = homeclasscontroller.Replace("_!!_", "__")
         WriteProjectFile(ProjectDir & ControllerDir & "IndexController.php", "<?php " & vbNewLine & indexclasscode)
         WriteProjectFile(ProjectDir & ControllerDir & "HomeController.php", "<?php " & vbNewLine & homeclasscontroller)
 
