@@ -122,24 +122,24 @@ Partial Public Class FormHome
             Dim loginViewTheme = LoginRegistrationConfig.FormDesignStyle
             Dim fileLogin = System.IO.Path.Combine(AppComponentRootDir, "systemtemplates\loginformdesign\" + loginViewTheme + "\index.php")
             Try
-
-
-                ' The CSS path is taken from the chosen theme before the Default fallback below. A
-                ' missing theme therefore injects no CSS. A missing main_layout.php throws here
-                ' and is silently ignored.
-                Dim fileloginCss = fileLogin.Replace("index.php", "css.css")
-                If My.Computer.FileSystem.FileExists(fileloginCss) Then
-                    Dim mainPageLayout = ProjectLayoutCodes.Find(Function(d) d.Name = "main_layout.php")
-                    mainPageLayout.Code = ReplacePseudoCode(mainPageLayout.Code, "layoutcss", My.Computer.FileSystem.ReadAllText(fileloginCss))
-
+                If loginViewTheme = "" Or Not My.Computer.FileSystem.FileExists(fileLogin) Then
+                    fileLogin = System.IO.Path.Combine(AppComponentRootDir, "systemtemplates\loginformdesign\Default\index.php")
                 End If
             Catch ex As Exception
 
             End Try
 
             Try
-                If loginViewTheme = "" Or Not My.Computer.FileSystem.FileExists(fileLogin) Then
-                    fileLogin = System.IO.Path.Combine(AppComponentRootDir, "systemtemplates\loginformdesign\Default\index.php")
+
+
+                ' The CSS path is taken after the Default fallback above, so a missing theme uses
+                ' the Default CSS. A missing main_layout.php throws here
+                ' and is silently ignored.
+                Dim fileloginCss = fileLogin.Replace("index.php", "css.css")
+                If My.Computer.FileSystem.FileExists(fileloginCss) Then
+                    Dim mainPageLayout = ProjectLayoutCodes.Find(Function(d) d.Name = "main_layout.php")
+                    mainPageLayout.Code = ReplacePseudoCode(mainPageLayout.Code, "layoutcss", My.Computer.FileSystem.ReadAllText(fileloginCss))
+
                 End If
             Catch ex As Exception
 
@@ -219,12 +219,11 @@ Partial Public Class FormHome
             End Try
 
 
-            ' The login table must be among the active tables. Otherwise loginTable is Nothing and
-            ' the next line throws outside any Try, so no table, dashboard or master-detail pages
-            ' are written.
+            ' If the login table is not among the active tables, loginTable is Nothing and
+            ' editPage and viewPage are Nothing as well.
             Dim loginTable = ActiveTables.FirstOrDefault(Function(d) d.Name = LoginRegistrationConfig.LoginTable)
-            Dim editPage = loginTable.ActionPages.FirstOrDefault(Function(f) f.Type = "edit")
-            Dim viewPage = loginTable.ActionPages.FirstOrDefault(Function(f) f.Type = "view")
+            Dim editPage = loginTable?.ActionPages.FirstOrDefault(Function(f) f.Type = "edit")
+            Dim viewPage = loginTable?.ActionPages.FirstOrDefault(Function(f) f.Type = "view")
 
             Try
                 If Not Directory.Exists(Path.Combine(ProjectDir, ViewPagesDir, "passwordmanager")) Then
@@ -317,7 +316,7 @@ Partial Public Class FormHome
                         searchPageContent = ReplacePagePseudoHTMLLanguage(searchPageContent, True, True)
                         ReplaceCodeMultiLines(searchPageContent)
 
-                        WriteProjectFile(ProjectDir & ViewPagesDir & action.Table.Name.ToLower() & $"\ajax-{action.Name.ToLower}.php", IndentXML(searchPageContent))
+                        WriteProjectFile(ProjectDir & ViewPagesDir & tableName & $"\ajax-{action.Name.ToLower}.php", IndentXML(searchPageContent))
 
                     End If
 
