@@ -161,9 +161,8 @@ Partial Public Class FormHome
         End If
 
 
-        ' If the favicon copy throws, control jumps to the Catch and the logo block is skipped
-        ' too, leaving the sitelogo placeholder unfilled. Only the stack trace is logged, and
-        ' generation carries on.
+        ' If an image copy throws, the error is logged, that placeholder gets the default name,
+        ' and generation carries on.
         Try
             ' An empty or missing favicon path falls back to "favicon.png", and nothing is copied.
             If SystemConfig.Favicon = "" Or My.Computer.FileSystem.FileExists(SystemConfig.Favicon) = False Then
@@ -176,6 +175,12 @@ Partial Public Class FormHome
                 My.Computer.FileSystem.CopyFile(SystemConfig.Favicon, ProjectDir & ImGDir & "favicon" & ext, True)
                 ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "sitefavicon", "favicon" & ext, False, False)
             End If
+        Catch ex As Exception
+            SetPublishLog(ex.ToString)
+            ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "sitefavicon", "favicon.png", False, False)
+        End Try
+
+        Try
 
             If SystemConfig.SiteLogo = "" Or My.Computer.FileSystem.FileExists(SystemConfig.SiteLogo) = False Then
                 ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "sitelogo", "logo.png", False, False)
@@ -185,7 +190,8 @@ Partial Public Class FormHome
                 ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "sitelogo", "logo" & ext, False, False)
             End If
         Catch ex As Exception
-            SetPublishLog(ex.StackTrace)
+            SetPublishLog(ex.ToString)
+            ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "sitelogo", "logo.png", False, False)
         End Try
 
         If LoginRegistrationConfig.isConfigured Then
