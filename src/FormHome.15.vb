@@ -219,7 +219,7 @@ Partial Public Class FormHome
         ' Pages are keyed by master and detail table; master orders and detail items give
         ' "orders/items-pages.php".
         Dim PageName As String = String.Format("{0}/{1}-pages.php", MasterDetail.MasterTable, MasterDetail.DetailTable)
-        If Not AllMasterDetailPages.Exists(Function(d) d.Value = PageName) Then
+        If Not AllMasterDetailPages.Exists(Function(d) d.Label = PageName) Then
             Dim UserRoleCondition, UserRoleCondition_DetailView, RolePageAccessCondition As String
             UserRoleCondition = ""
             UserRoleCondition_DetailView = ""
