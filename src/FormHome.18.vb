@@ -152,6 +152,7 @@ Partial Public Class FormHome
     Public Sub UpdateActionPageDatSource()
         Try
             If ActActionPageIndex >= 0 Then
+                Dim SelectedPageIndex As Integer = ActActionPageIndex
                 DataGridViewActionPages.Columns.Clear()
                 DataGridViewActionPages.DataSource = Nothing
                 DataGridViewActionPages.DataSource = ActTable.ActionPages
@@ -169,6 +170,7 @@ Partial Public Class FormHome
                 ' The index is clamped to 0 when the newly bound table has fewer pages than the
                 ' old one. With no pages at all, Rows(0) throws, and the Catch leaves the grid
                 ' without a selection.
+                ActActionPageIndex = SelectedPageIndex
                 If ActActionPageIndex >= ActTable.ActionPages.Count Then
                     ActActionPageIndex = 0
                 End If
@@ -290,6 +292,7 @@ Partial Public Class FormHome
             Me.SetActActionFieldsDataSource()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -10,6 +10,7 @@ Public Class PageSettingTests
         Dim home = PublishTests.ShopProject("shop_pages", port, "INSERT INTO customers(name) VALUES ('Ada')",
                                             "INSERT INTO orders(customer_id, amount, status) VALUES (1, 1, 'new'), (1, 20, 'new'), (1, 30, 'paid'), (1, 40, 'new'), (1, 50, 'paid'), (1, 60, 'new'), (1, 70, 'paid'), (1, 80, 'new')")
         home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "orders")
+        home.DataGridViewActionPages.Rows(home.ActTable.ActionPages.FindIndex(Function(p) p.Type.ToLower = "list")).Selected = True
         Dim list = home.ActTable.ActionPages.First(Function(p) p.Type.ToLower = "list")
         Assert.Same(list, home.ActActionPage)
         ' The list page's properties, as its property grid sets them.
@@ -75,6 +76,7 @@ Public Class PageSettingTests
         Dim port = PublishTests.FreePort()
         Dim home = PublishTests.ShopProject("shop_join", port, "INSERT INTO customers(name) VALUES ('Ada')", "INSERT INTO orders(customer_id, amount, status) VALUES (1, 12, 'new'), (9, 47, 'new')")
         home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "orders")
+        home.DataGridViewActionPages.Rows(home.ActTable.ActionPages.FindIndex(Function(p) p.Type.ToLower = "list")).Selected = True
         Dim list = home.ActActionPage
         ' What the Join Tables editor of the list page's property grid does: the join dialog on the page's joins.
         Dim joins = If(list.ListPageProperty.Join, New List(Of JoinTableModel))
@@ -106,6 +108,7 @@ Public Class PageSettingTests
         Dim home = PublishTests.ShopProject("shop_dup", port, "INSERT INTO customers(name) VALUES ('Ada')")
         Dim folder = home.SystemConfig.SystemLocation
         home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "customers")
+        home.DataGridViewActionPages.Rows(home.ActTable.ActionPages.FindIndex(Function(p) p.Type.ToLower = "list")).Selected = True
         ' The page name is asked with an input box (a plain form).
         OnShown(Of Form)(Sub(f)
                              f.Controls.OfType(Of TextBox)().First().Text = "vip"
