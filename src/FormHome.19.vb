@@ -155,13 +155,17 @@ Partial Public Class FormHome
 
     Private Sub SetAsPrimaryKeyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetAsPrimaryKeyToolStripMenuItem.Click
         Try
-            ' The field node's position is used as the index into ActTable.Fields, so the tree
-            ' must list fields in the same order as the list.
-            Dim fld As TableField = ActTable.Fields.Item(RightClickDBTreenode.Index)
+            ' The field node's position is used as the index into the clicked table's Fields, so
+            ' the tree must list fields in the same order as the list.
+            Dim tbl As DBTable = ActiveTables.Where(Function(x) x.Name = RightClickDBTreenode.Parent.Text).FirstOrDefault
+            Dim fld As TableField = tbl.Fields.Item(RightClickDBTreenode.Index)
 
+            For Each f As TableField In tbl.Fields
+                f.PrimaryKey = False
+            Next
             fld.PrimaryKey = True
-            ActTable.PrimaryKey = fld.FieldName
-            ActTable.HasPrimaryKey = True
+            tbl.PrimaryKey = fld.FieldName
+            tbl.HasPrimaryKey = True
             Dim tablenodeindex As Integer = RightClickDBTreenode.Parent.Index
             ' Positions are captured before the tree is rebuilt, because the rebuild replaces
             ' every node and leaves RightClickDBTreenode detached. Re-expanding by position
@@ -171,7 +175,7 @@ Partial Public Class FormHome
             UpdateDatabaseTreeView()
             DatabaseTreeView.Nodes(parentindex).Nodes(tablenodeindex).ExpandAll()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -182,6 +186,9 @@ Partial Public Class FormHome
             ' NodeMouseClick fires for any mouse button, so the context-menu handlers act on the
             ' last node clicked.
             RightClickDBTreenode = e.Node
+            ' A right-clicked node is selected too, so the menu and its handlers act on the same
+            ' table.
+            If e.Button = MouseButtons.Right Then DatabaseTreeView.SelectedNode = e.Node
         Catch ex As Exception
 
         End Try
@@ -189,16 +196,17 @@ Partial Public Class FormHome
 
     Private Sub RemovePrimaryKeyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemovePrimaryKeyToolStripMenuItem.Click
         Try
-            ActTable.Fields.Item(RightClickDBTreenode.Index).PrimaryKey = False
-            ActTable.PrimaryKey = ""
-            ActTable.HasPrimaryKey = False
+            Dim tbl As DBTable = ActiveTables.Where(Function(x) x.Name = RightClickDBTreenode.Parent.Text).FirstOrDefault
+            tbl.Fields.Item(RightClickDBTreenode.Index).PrimaryKey = False
+            tbl.PrimaryKey = ""
+            tbl.HasPrimaryKey = False
             Dim tablenodeindex As Integer = RightClickDBTreenode.Parent.Index
             Dim parentindex As Integer = RightClickDBTreenode.Parent.Parent.Index
 
             UpdateDatabaseTreeView()
             DatabaseTreeView.Nodes(parentindex).Nodes(tablenodeindex).ExpandAll()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -265,9 +273,13 @@ Partial Public Class FormHome
             If newpasteObj.GetType = GetType(DashboardComponents) Then
                 Me.AddNewComponentToPageView(newpasteObj, False, "col-md-6")
             ElseIf newpasteObj.GetType = GetType(PageSectionsComponents) Then
-                ' Inserting at the selected node's index puts the pasted row ahead of the selected
-                ' one.
-                AllSectionComponents.Insert(SelectedNode.Index, newpasteObj)
+                ' Inserting at the index of the selected node's row puts the pasted row ahead of
+                ' that row.
+                Dim rownode As TreeNode = SelectedNode
+                Do While rownode.Parent IsNot Nothing
+                    rownode = rownode.Parent
+                Loop
+                AllSectionComponents.Insert(rownode.Index, newpasteObj)
                 UpdateComponentTreeView()
             ElseIf newpasteObj.GetType = GetType(SectionsColumnsComponents) Then
                 ' Climb to the level-0 row node, whichever level is selected. Its Tag holds the
@@ -405,9 +417,11 @@ Partial Public Class FormHome
                         trpages.Nodes.Add(treenv)
                         PageCombobox.Items.Add(treenv.Tag)
                     Else
-                        ' Pages that are not listed are stripped from ActiveEditingPage, so the
-                        ' FindString below cannot land on a page that is no longer offered.
-                        ActiveEditingPage = ActiveEditingPage.Replace(dbt.Name & "/" & ap.Name, "")
+                        ' A page that is not listed is cleared from ActiveEditingPage, so the
+                        ' FindStringExact below cannot land on a page that is no longer offered.
+                        If ActiveEditingPage = dbt.Name & "/" & ap.Name Then
+                            ActiveEditingPage = ""
+                        End If
                     End If
                 Next
             End If
@@ -418,10 +432,13 @@ Partial Public Class FormHome
                 Me.TreeViewComponents.Nodes("recordcounts").Nodes.Add(recordcountn)
             End If
         Next
-        ' FindString is a case-insensitive prefix match that returns -1 when nothing matches,
-        ' which clears the selection. Example: "orders/list" would also match an earlier
-        ' "orders/listall".
-        PageCombobox.SelectedIndex = PageCombobox.FindString(ActiveEditingPage)
+        ' FindStringExact is a case-insensitive whole-name match that returns -1 when nothing
+        ' matches, which clears the selection. With no page named, the first page is selected.
+        If ActiveEditingPage = "" Then
+            PageCombobox.SelectedIndex = If(PageCombobox.Items.Count > 0, 0, -1)
+        Else
+            PageCombobox.SelectedIndex = PageCombobox.FindStringExact(ActiveEditingPage)
+        End If
     End Sub
 
     Private Sub SetDesignerComponents()
@@ -453,7 +470,7 @@ Partial Public Class FormHome
         If ActiveEditingPage = "" Then
             PageCombobox.SelectedIndex = 0
         Else
-            PageCombobox.SelectedIndex = PageCombobox.FindString(ActiveEditingPage)
+            PageCombobox.SelectedIndex = PageCombobox.FindStringExact(ActiveEditingPage)
         End If
 
         ' Called directly because SelectedIndexChanged does not fire when the index is already at
