@@ -76,9 +76,10 @@ Partial Public Class FormHome
 
 
             UpdateDatabaseTreeView()
-            ' This needs at least one child under the first root node; otherwise it throws, and
-            ' the footer message, tab and save file name below are not set.
-            DatabaseTreeView.SelectedNode = DatabaseTreeView.Nodes(0).Nodes(0)
+            ' A node is only selected when the first root node has at least one child.
+            If DatabaseTreeView.Nodes(0).Nodes.Count > 0 Then
+                DatabaseTreeView.SelectedNode = DatabaseTreeView.Nodes(0).Nodes(0)
+            End If
 
             FlashFooterMsg("Project Connected Successfully")
             TabControlWholePage.SelectTab(0)
@@ -139,6 +140,9 @@ Partial Public Class FormHome
         ' The phrases must be loaded before the dashboard header and button texts are read through
         ' GetPhraseText.
         SetDefaultLanguagePhrases()
+        Dim prevDashboardPages = DashboardPages
+        Dim prevIndexPageSections = IndexPageSections
+        Dim prevLoginConfig = LoginRegistrationConfig
         DashboardPages = New List(Of DashboardPage)
         DashboardPages.Add(New DashboardPage("Home"))
         For Each page In DashboardPages
@@ -162,8 +166,8 @@ Partial Public Class FormHome
             ConnectedDatabaseLabel.Text = SystemConfig.DatabaseName
 
             ' The prompt only appears when tables are already loaded and the caller asked for it.
-            ' Declining keeps the current tables, but the dashboard pages and login settings above
-            ' have already been reset.
+            ' Declining keeps the current tables and restores the dashboard pages and login
+            ' settings that were reset above.
             If ActiveTables.Count > 0 And PromptNewConnection = True Then
                 If (MsgBox("Are Your Sure You Want to Disconnect This Database Connection With Another Database", MsgBoxStyle.YesNoCancel) = MsgBoxResult.Yes) Then
                     ActiveTables.Clear()
@@ -172,6 +176,10 @@ Partial Public Class FormHome
                     IsProjectPublished = False
                     IsProjectSavedFirstTime = False
                 Else
+                    DashboardPages = prevDashboardPages
+                    IndexPageSections = prevIndexPageSections
+                    LoginRegistrationConfig = prevLoginConfig
+                    ActiveDB.Close()
                     Me.Cursor = Cursors.Default
                     Exit Sub
                 End If
@@ -513,16 +521,16 @@ Partial Public Class FormHome
 
         Try
 
-            ActiveDB = GetSelectedDatabase()
-            ActiveDB.Connect()
-            tableField = ActiveDB.ExplainTablesFields(table)    ' GET RESULTS OF TABLE HERE 
+            Dim fieldsDB As iDB = GetSelectedDatabase()
+            fieldsDB.Connect()
+            tableField = fieldsDB.ExplainTablesFields(table)    ' GET RESULTS OF TABLE HERE 
             If tableField.Count = 0 Then
                 ' This also fires for a table that exists but has no columns.
                 MsgBox("No Fields In The Table " + table.Name) '//Will Be Used When a Fresh Database Is Used 
             End If
 
 
-            ActiveDB.Close()
+            fieldsDB.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
