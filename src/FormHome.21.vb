@@ -191,6 +191,7 @@ Partial Public Class FormHome
                         SetBrowsableProperty(Of TabPage)("ModalButtonClass", False)
                         SetBrowsableProperty(Of TabPage)("OpenByDefault", False)
                     ElseIf ActiveTabPageParent.DisplayAs = "TabPage" Then
+                        SetBrowsableProperty(Of TabPage)("SubmitToPage", False)
                         SetBrowsableProperty(Of TabPage)("SubmitOnNext", False)
                         SetBrowsableProperty(Of TabPage)("NextButtonText", False)
                         SetBrowsableProperty(Of TabPage)("AccordionWrapperClass", False)
@@ -201,6 +202,7 @@ Partial Public Class FormHome
                         SetBrowsableProperty(Of TabPage)("ModalButtonClass", False)
                         SetBrowsableProperty(Of TabPage)("OpenByDefault", False)
                     ElseIf ActiveTabPageParent.DisplayAs = "Modal" Then
+                        SetBrowsableProperty(Of TabPage)("SubmitToPage", False)
 
                         SetBrowsableProperty(Of TabPage)("SubmitOnNext", False)
                         SetBrowsableProperty(Of TabPage)("ButtonSubText", False)
@@ -213,6 +215,7 @@ Partial Public Class FormHome
                         SetBrowsableProperty(Of TabPage)("OpenByDefault", False)
 
                     ElseIf ActiveTabPageParent.DisplayAs = "Accordion" Then
+                        SetBrowsableProperty(Of TabPage)("SubmitToPage", False)
 
                         SetBrowsableProperty(Of TabPage)("SubmitOnNext", False)
                         SetBrowsableProperty(Of TabPage)("ButtonSubText", True)
