@@ -208,9 +208,9 @@ Partial Public Class FormHome
     End Sub
     Public Sub TreeViewComponents_ItemDrag(sender As Object, ByVal e As ItemDragEventArgs) Handles TreeViewComponents.ItemDrag
         Try
-            ' Top-level nodes of the palette cannot be dragged. The check uses the selected node,
-            ' not e.Item.
-            If TreeViewComponents.SelectedNode.Level > 0 Then
+            ' Top-level nodes of the palette cannot be dragged. The check uses the dragged node,
+            ' e.Item.
+            If DirectCast(e.Item, TreeNode).Level > 0 Then
                 DoDragDrop(e.Item, DragDropEffects.Move)
             End If
         Catch ex As Exception
@@ -255,13 +255,17 @@ Partial Public Class FormHome
                         ' The section is taken out of the list before the clone's Tag is put back
                         ' in, so the row moves rather than appearing twice.
                         Dim newsec As PageSectionsComponents = newNode.Tag
+                        Dim targetpos As Integer = targetNode.Index - 1
+                        If newNode.Parent Is targetNode.Parent AndAlso newNode.Index < targetNode.Index Then targetpos -= 1
                         AllSectionComponents.Remove(newsec)
                         Dim clonedsection As PageSectionsComponents = clonedNode.Tag
                         ' The tree insert above pushes the target down one place, so
                         ' targetNode.Index - 1 is where the clone now sits, just before the
-                        ' target. For example, with the target at 2 the clone goes in at 2, the
-                        ' target moves to 3, and the section is inserted into the list at 2.
-                        AllSectionComponents.Insert(targetNode.Index - 1, clonedsection)
+                        ' target. When the source sat before the target, its removal from the
+                        ' list moves the target up one place, so targetpos is one lower. For
+                        ' example, with the target at 2 and the source after it, the clone goes
+                        ' in at 2, the target moves to 3, and the section is inserted at 2.
+                        AllSectionComponents.Insert(targetpos, clonedsection)
                     End If
                     ' The source node is removed only after the clone is placed, so
                     ' targetNode.Index and the parent links read above still refer to the old
@@ -281,8 +285,10 @@ Partial Public Class FormHome
                         Dim clonedNode As TreeNode = newNode.Clone
                         DirectCast(newNode.Parent.Tag, PageSectionsComponents).Components.Remove(
                             DirectCast(newNode.Tag, SectionsColumnsComponents))
+                        Dim targetpos As Integer = targetNode.Index
+                        If newNode.Parent Is targetNode.Parent AndAlso newNode.Index < targetpos Then targetpos -= 1
                         DirectCast(targetNode.Parent.Tag, PageSectionsComponents).Components.Insert(
-                            targetNode.Index, DirectCast(clonedNode.Tag, SectionsColumnsComponents))
+                            targetpos, DirectCast(clonedNode.Tag, SectionsColumnsComponents))
                         targetNode.Parent.Nodes.Insert(targetNode.Index, clonedNode)
                     End If
                     newNode.Remove()
@@ -291,12 +297,14 @@ Partial Public Class FormHome
                     If targetNode.Parent.Tag.GetType = GetType(DashboardComponents) Then
                         ' Pages move only between tab components. The page is removed from its old
                         ' component before it is inserted at the target's index in the new one.
+                        Dim targetpos As Integer = targetNode.Index
+                        If newNode.Parent Is targetNode.Parent AndAlso newNode.Index < targetpos Then targetpos -= 1
                         DirectCast(
                             DirectCast(newNode.Parent.Tag, DashboardComponents).Component, TabPageComponent).Pages.Remove(
                             DirectCast(newNode.Tag, TabPage))
                         DirectCast(
                             DirectCast(targetNode.Parent.Tag, DashboardComponents).Component, TabPageComponent).Pages.Insert(
-                            targetNode.Index, DirectCast(newNode.Tag, TabPage))
+                            targetpos, DirectCast(newNode.Tag, TabPage))
                         targetNode.Parent.Nodes.Insert(targetNode.Index, newNode.Clone)
                         newNode.Remove()
                     End If
@@ -317,9 +325,12 @@ Partial Public Class FormHome
                                 DirectCast(newNode.Tag, DashboardComponents))
                         End If
                         Dim clonedNode As TreeNode = newNode.Clone
-                        ' The model insert and the tree insert both use the target's index, so the
-                        ' moved component lands just before the target in both.
-                        targetNode.Parent.Tag.Components.Insert(targetNode.Index, clonedNode.Tag)
+                        ' The tree insert uses the target's index and the model insert the same
+                        ' index, one lower when the source sat before the target in the same
+                        ' container, so the moved component lands just before the target in both.
+                        Dim targetpos As Integer = targetNode.Index
+                        If newNode.Parent Is targetNode.Parent AndAlso newNode.Index < targetpos Then targetpos -= 1
+                        targetNode.Parent.Tag.Components.Insert(targetpos, clonedNode.Tag)
                         targetNode.Parent.Nodes.Insert(targetNode.Index, clonedNode)
                     ElseIf TargetType = GetType(TabPage).ToString() Then
                         If newNode.Parent.Tag.GetType = GetType(TabPage) Then
@@ -345,6 +356,7 @@ Partial Public Class FormHome
                         DirectCast(newNode.Parent.Tag, SectionsColumnsComponents).Components.Remove(
                             DirectCast(newNode.Tag, DashboardComponents))
                         Dim newcomp As New SectionsColumnsComponents()
+                        clonedNode.Tag = newcomp
                         Dim movedcomp = DirectCast(newNode.Tag, DashboardComponents)
                         ' The new column keeps the width of the column the component came from.
                         ' This must be read before newNode.Remove() clears the parent.
