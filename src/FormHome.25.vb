@@ -43,8 +43,8 @@ Public Class SqlQuery
             ' quoted string starting with select and one space; only the first such string is
             ' kept.
             Dim beginIndex As Integer = q.ToLower.Replace(" ", "-").IndexOf("""select-")
-            Dim endIndex As Integer = q.IndexOf("""", beginIndex + 1)
-            q = q.Substring(beginIndex + 1, endIndex - beginIndex - 1)
+            Dim endIndex As Integer = If(beginIndex < 0, -1, q.IndexOf("""", beginIndex + 1))
+            If endIndex > beginIndex Then q = q.Substring(beginIndex + 1, endIndex - beginIndex - 1)
         End If
 
         If q.StartsWith("""") And q.EndsWith("""") Then
