@@ -74,7 +74,7 @@ Partial Public Class FormHome
                     End If
                     ButtonAddActionField.Enabled = True
                 ElseIf ActActionPage.Type.ToLower = "view" Then
-                    If ActActionFieldIndex > ActActionPage.ViewFields.Count - 1 Then
+                    If ActActionFieldIndex > ActActionPage.ViewFields.Count - 1 Or ActActionFieldIndex < 0 Then
                         ActActionFieldIndex = 0
                     End If
                     ActActionFieldName = ActActionPage.ViewFields(ActActionFieldIndex).FieldName
@@ -116,7 +116,7 @@ Partial Public Class FormHome
                     SetFieldTagProperties()
                 ElseIf ActActionPage.Type.ToLower = "edit" Then
                     If ActActionPage.isSubViewPage Then
-                        If ActActionFieldIndex > ActActionPage.FormFields.Count - 1 Then
+                        If ActActionFieldIndex > ActActionPage.FormFields.Count - 1 Or ActActionFieldIndex < 0 Then
                             ActActionFieldIndex = 0
                         End If
                         ActActionFieldName = ActActionPage.FormFields(ActActionFieldIndex).FieldName
@@ -127,7 +127,7 @@ Partial Public Class FormHome
                         ' here. Their fields come from the table's first "add" page whose name is
                         ' not "userregister", so the index is checked against that page's field
                         ' count.
-                        If ActActionPage.Table.ActionPages.FirstOrDefault(Function(d) d.Type.ToLower = "add" And d.Name.ToLower <> "userregister").FormFields.Count < ActActionFieldIndex Then
+                        If ActActionPage.Table.ActionPages.FirstOrDefault(Function(d) d.Type.ToLower = "add" And d.Name.ToLower <> "userregister").FormFields.Count - 1 < ActActionFieldIndex Or ActActionFieldIndex < 0 Then
                             ActActionFieldIndex = 0
                         End If
                         ActActionFieldName = ActActionPage.Table.ActionPages.FirstOrDefault(Function(d) d.Type.ToLower = "add" And d.Name.ToLower <> "userregister").FormFields(ActActionFieldIndex).FieldName
