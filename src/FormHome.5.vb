@@ -20,10 +20,13 @@ Partial Public Class FormHome
         ' stack trace and returns False.
         Me.Cursor = Cursors.WaitCursor
         Dim DbisSrynced As Boolean = False
+        Dim MainDBOpen As Boolean = False
+        Dim OpenTableDB As iDB = Nothing
         Try
             FlashFooterMsg("Syncing Database ...")
             ActiveDB = GetSelectedDatabase()
             ActiveDB.Connect()
+            MainDBOpen = True
             Dim DbTables = ActiveDB.ShowDataBaseTables
             ' Pseudo field names are rebuilt from empty on every sync.
             LoginRegistrationConfig.EvvaNexPseudoFields = New List(Of String)
@@ -66,6 +69,7 @@ Partial Public Class FormHome
                     ' listing is still being read from ActiveDB.
                     Dim db_ As iDB = GetSelectedDatabase()
                     db_.Connect()
+                    OpenTableDB = db_
                     Dim fields = db_.ExplainTablesFields(tble)
                     ' When a table reports no fields, its model fields and page fields are left
                     ' exactly as they were.
@@ -171,6 +175,7 @@ Partial Public Class FormHome
                         Next
                     End If
                     db_.Close()
+                    OpenTableDB = Nothing
                 End While
 
                 ' Custom views have no database table of their own, so they are never removed
@@ -205,6 +210,7 @@ Partial Public Class FormHome
                 MsgBox("Database has no tables. Please add tables to database to continue", MsgBoxStyle.Information, "No Database Tables")
             End If
             ActiveDB.Close()
+            MainDBOpen = False
             DbisSrynced = True
             ' The grid is unbound because the field objects it showed may have been removed.
             ActiveActionFieldsDataGridView.DataSource = Nothing
@@ -220,6 +226,12 @@ Partial Public Class FormHome
                 End If
             End If
         Catch ex As Exception
+            If OpenTableDB IsNot Nothing Then
+                OpenTableDB.Close()
+            End If
+            If MainDBOpen Then
+                ActiveDB.Close()
+            End If
             MsgBox(ex.StackTrace)
         End Try
         Me.Cursor = Cursors.Default
@@ -256,8 +268,12 @@ Partial Public Class FormHome
         ' Pages are found by combobox text, ignoring case. The first match is the one removed.
         If DashboardPages.FirstOrDefault(Function(d) d.Name.ToLower = PageCombobox.Text.ToLower) IsNot Nothing Then
             If MsgBox("Are you sure you want to remove this page", MsgBoxStyle.YesNo, "Remove Page") = MsgBoxResult.Yes Then
-                DashboardPages.Remove(DashboardPages.FirstOrDefault(Function(d) d.Name.ToLower = PageCombobox.Text.ToLower))
-                PageCombobox.SelectedIndex = 0
+                Dim removedPage As DashboardPage = DashboardPages.FirstOrDefault(Function(d) d.Name.ToLower = PageCombobox.Text.ToLower)
+                DashboardPages.Remove(removedPage)
+                PageCombobox.Items.Remove(removedPage.Name)
+                If PageCombobox.Items.Count > 0 Then
+                    PageCombobox.SelectedIndex = 0
+                End If
                 PageCombobox_SelectedIndexChanged()
             End If
         Else
