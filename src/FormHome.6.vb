@@ -52,7 +52,7 @@ Partial Public Class FormHome
                                 End If
 
                             End If
-                            If ActF.AutoIncrement <> DataF.AutoIncrement Then
+                            If ActF.AutoIncrement <> DataF.AutoIncrement And DataF.AutoIncrement = True Then
                                 AlterQuery &= " auto_increment "
                             End If
 
@@ -232,7 +232,7 @@ Partial Public Class FormHome
                                 If DataF.KeyType = "INDEX" Then
                                     ' Backtick quoting is kept here. It is removed in
                                     ' ExecuteNoneQuery before the statement is sent to PostgreSQL.
-                                    AllAlterCommand &= "ALTER TABLE `" + ActiveTb.Name + "` ADD  INDEX (`" & DataF.FieldName & "`);"
+                                    AllAlterCommand &= "CREATE INDEX ON `" + ActiveTb.Name + "` (`" & DataF.FieldName & "`);"
                                 ElseIf DataF.KeyType = "PRIMARY" Then
                                     If ActiveTb.HasPrimaryKey And ActiveTb.PrimaryKey <> "" Then
                                         AllAlterCommand &= "ALTER TABLE `" + ActiveTb.Name + "` DROP PRIMARY KEY; ALTER TABLE `" & ActiveTb.Name & "` Add PRIMARY KEY (" + DataF.FieldName + ");"
