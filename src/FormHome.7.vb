@@ -82,14 +82,18 @@ Partial Public Class FormHome
         If tb.Fields.FindAll(Function(g) g.FieldName <> "").Count > 0 Then
 
             myQuery = "CREATE TABLE " + tb.Name + " ("
+            Dim indexQuestions As String = ""
             Dim flist As List(Of TableField) = tb.Fields.FindAll(Function(g) g.FieldName <> "")
             For Each fd As TableField In flist
                 myQuery += fd.FieldName + " " + CreateDbTableFieldPostgre(fd) + ","
+                If fd.KeyType = "INDEX" Then
+                    indexQuestions += "CREATE INDEX ON " + tb.Name + " (" + fd.FieldName + ");"
+                End If
 
             Next fd
             ' Trim removes the comma left after the last column.
             myQuery = myQuery.Trim(",")
-            myQuery += ");"
+            myQuery += ");" + indexQuestions
         End If
         Return myQuery
 
@@ -126,7 +130,8 @@ Partial Public Class FormHome
 
         If fd.KeyType <> "" Then
             If fd.KeyType = "INDEX" Then
-                sqlQuery += " , INDEX (`" + fd.FieldName + "`) "
+                ' PostgreSQL has no inline INDEX clause; CreateDbTablePostgre adds a CREATE INDEX statement.
+                sqlQuery += " "
             ElseIf fd.KeyType = "PRIMARY" Then
                 sqlQuery += " PRIMARY KEY "
             ElseIf fd.KeyType = "UNIQUE" Then
@@ -534,10 +539,10 @@ Partial Public Class FormHome
 
     Private Sub ToolStripButton22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton22.Click
 
+        Dim DestinpathDirectory As String = ""
         Try
             If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-                Dim DestinpathDirectory As String = ""
                 ' The destination is the folder of the selected file, else the selected folder,
                 ' else the project root.
                 If File.Exists(LabelProjectCurrentPath.Text) Then
@@ -553,7 +558,7 @@ Partial Public Class FormHome
                 For Each FilePath As String In OpenFileDialog1.FileNames
                     Dim destPath As String = IO.Path.Combine(DestinpathDirectory, IO.Path.GetFileName(FilePath))
                     If File.Exists(destPath) Then
-                        If MsgBox("""" + FilePath + """ already exit." + vbCrLf + vbCrLf + "Do you want to overwrite file") = MsgBoxResult.Ok Then
+                        If MsgBox("""" + FilePath + """ already exit." + vbCrLf + vbCrLf + "Do you want to overwrite file", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
                             ' With AllDialogs, Windows shows its own replace prompt, and
                             ' cancelling it does nothing.
@@ -577,7 +582,10 @@ Partial Public Class FormHome
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            If DestinpathDirectory <> "" AndAlso Directory.Exists(DestinpathDirectory) Then
+                LoadExplorerItems(New DirectoryInfo(DestinpathDirectory))
+            End If
         End Try
 
     End Sub
