@@ -197,13 +197,17 @@ Partial Public Class FormHome
 
                 If MsgBox("Are Your Sure You Want to Disconnect The Current Project", vbYesNoCancel) = vbYes Then
                     If Not IsProjectSavedFirstTime Then
-                        If MsgBox("Do You Want To Save Project ?", vbYesNoCancel, "Save Project") = vbYes Then
+                        Dim saveAnswer As MsgBoxResult = MsgBox("Do You Want To Save Project ?", vbYesNoCancel, "Save Project")
+                        If saveAnswer = vbCancel Then Return False
+                        If saveAnswer = vbYes Then
                             If Me.DailogSaveProject.ShowDialog() = DialogResult.OK Then
-                                SaveProjectObject(Me.DailogSaveProject.FileName)
+                                If Not SaveProjectObject(Me.DailogSaveProject.FileName) Then Return False
+                            Else
+                                Return False
                             End If
                         End If
                     Else
-                        SaveProjectObject(Me.ProjectObjectFilePath)
+                        If Not SaveProjectObject(Me.ProjectObjectFilePath) Then Return False
                     End If
                     ActiveTables.Clear()
                     ProjectMenuCollection.Clear()
@@ -376,7 +380,7 @@ Partial Public Class FormHome
     End Function
 
     Public Function CheckIfFunctionExitInSharedController(FuncName As String) As Boolean
-        Return SharedControllerFunctions.Contains("function " & FuncName)
+        Return Regex.IsMatch(SharedControllerFunctions, "function " & Regex.Escape(FuncName) & "(?!\w)")
     End Function
 
     Public Sub AddComponentModelCountFunction(ByRef recount As RecordCountComponent)
@@ -390,6 +394,7 @@ Partial Public Class FormHome
             Dim countdup As Integer = Me.ComponentModelFunctionsList.FindAll(Function(m) m.Key.StartsWith(fname)).Count
             countdup += 1
             fname = fname & "_" & countdup
+            Me.ComponentModelFunctionsList.Add(New KeyValuePair(Of String, String)(fname, recount.Sql))
             recount.Name = fname
             If Not CheckIfFunctionExitInSharedController(fname) Then
                 Dim CustomFunc As String = CodeActions("custom_class_function_custom_query_value")
@@ -432,6 +437,7 @@ Partial Public Class FormHome
                 Dim countdup As Integer = Me.ComponentModelFunctionsList.FindAll(Function(m) m.Key.StartsWith(fname)).Count
                 countdup += 1
                 fname = fname & "_" & countdup
+                Me.ComponentModelFunctionsList.Add(New KeyValuePair(Of String, String)(fname, sqltext))
             Else
                 Me.ComponentModelFunctionsList.Add(New KeyValuePair(Of String, String)(fname, sqltext)) 'the function at the controller
             End If
@@ -462,6 +468,7 @@ Partial Public Class FormHome
                 Dim countdup As Integer = Me.ComponentModelFunctionsList.FindAll(Function(m) m.Key.StartsWith(fname)).Count
                 countdup += 1
                 fname = fname & "_" & countdup
+                Me.ComponentModelFunctionsList.Add(New KeyValuePair(Of String, String)(fname, sqltext))
             Else
                 Me.ComponentModelFunctionsList.Add(New KeyValuePair(Of String, String)(fname, sqltext))
             End If
