@@ -157,9 +157,11 @@ Partial Public Class FormHome
                 If dres = Windows.Forms.DialogResult.Yes Then
                     If DailogSaveProject.ShowDialog = Windows.Forms.DialogResult.OK Then
                         If SaveProjectObject(DailogSaveProject.FileName) = False Then
-                            e.Cancel = False
+                            e.Cancel = True
                             Return
                         End If
+                    Else
+                        e.Cancel = True
                     End If
                 ElseIf dres = Windows.Forms.DialogResult.Cancel Then
                     e.Cancel = True
