@@ -96,7 +96,7 @@ Public Class FormImportProject
     End Sub
     ''' <summary>
     ''' This runs on MouseClick. The list is fetched only once per dialog. If no rows come back,
-    ''' hasloadedDB stays False so a later click tries again. Any exception is swallowed.
+    ''' hasloadedDB stays False so a later click tries again. Any exception is shown in a message box.
     ''' </summary>
     Private Sub TxtDatabaseName_GotFocus(sender As Object, e As EventArgs) Handles TxtDatabaseName.MouseClick, TxtDatabaseName.DropDown
         Try
@@ -129,7 +129,11 @@ Public Class FormImportProject
                 Me.Cursor = Cursors.Default
             End If
         Catch ex As Exception
-
+            Me.Cursor = Cursors.Default
+            MsgBox(ex.Message)
+            If ActiveDB IsNot Nothing Then
+                ActiveDB.Close()
+            End If
         End Try
 
     End Sub
@@ -155,7 +159,7 @@ Public Class FormImportProject
         If SelectedDatabase = DBType.SQLITE Then
             If overwrite = True Then
                 Dim db = ConnectSqliteDB(TxtSqliteFile.Text)
-                ' An empty result means no file was chosen or creation was declined, so
+                ' An empty result means no file was chosen or creation was declined or failed, so
                 ' DialogResult is left unset.
                 If db <> "" Then
                     ProjectObject.SystemConfig.DatabaseType = SelectedDatabase
@@ -197,7 +201,7 @@ Public Class FormImportProject
         Return My.Computer.FileSystem.DirectoryExists(TxtProjectLocation.Text)
     End Function
     ''' <summary>
-    ''' Returns "" when no path is given or the user declines to create the file. Otherwise it
+    ''' Returns "" when no path is given, the user declines to create the file, or creating it fails. Otherwise it
     ''' returns whatever TxtSqliteFile holds at the end.
     ''' </summary>
     Private Function ConnectSqliteDB(dbpath As String) As String
@@ -270,6 +274,7 @@ Public Class FormImportProject
                     Catch e As Exception
 
                         MsgBox(e.Message)
+                        Return ""
                     End Try
 
 
@@ -280,6 +285,7 @@ Public Class FormImportProject
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return ""
         End Try
         Return Me.TxtSqliteFile.Text
     End Function
