@@ -198,7 +198,7 @@ Public Class FormJoinTableModel
         Dim FieldToRemove As New List(Of ActionViewField)
         For Each field As ActionViewField In FormHome.ActActionPage.ViewFields
             If field.ParentJoinTableName <> "" Then
-                Dim HasListField As Boolean = JoinList.Exists(Function(d) field.FieldName.StartsWith(d.TableAlias + "_"))
+                Dim HasListField As Boolean = JoinList.Exists(Function(d) field.FieldName.StartsWith(If(d.TableAlias <> "", d.TableAlias, d.Table) + "_"))
                 Dim HasListJoin As Boolean = JoinList.Exists(Function(d) d.Table = field.ParentJoinTableName)
                 If Not HasListJoin Then
                     FieldToRemove.Add(field)
@@ -219,7 +219,7 @@ Public Class FormJoinTableModel
                     FieldName = jT.TableAlias
                 End If
 
-                Dim HasListField As Boolean = FormHome.ActActionPage.ListFields.Exists(Function(l) l.FieldName = FieldName + "_" + col.FieldName)
+                Dim HasListField As Boolean = FormHome.ActActionPage.ViewFields.Exists(Function(l) l.FieldName = FieldName + "_" + col.FieldName)
                 Dim ListFieldName As String = col.FieldName
                 If Not HasListField Then
                     ListFieldName = FieldName + "_" + ListFieldName
@@ -247,7 +247,7 @@ Public Class FormJoinTableModel
         Dim FieldToRemove As New List(Of ActionListField)
         For Each field As ActionListField In FormHome.ActActionPage.ListFields
             If field.ParentJoinTableName <> "" Then
-                Dim HasListField As Boolean = JoinList.Exists(Function(d) field.FieldName.StartsWith(d.TableAlias + "_"))
+                Dim HasListField As Boolean = JoinList.Exists(Function(d) field.FieldName.StartsWith(If(d.TableAlias <> "", d.TableAlias, d.Table) + "_"))
                 Dim HasListJoin As Boolean = JoinList.Exists(Function(d) d.Table = field.ParentJoinTableName)
                 If Not HasListJoin Then
                     FieldToRemove.Add(field)
@@ -286,7 +286,7 @@ Public Class FormJoinTableModel
                     FormHome.ActActionPage.ListFields.Add(newListField)
 
                     If Not ViewField Is Nothing Then
-                        Dim newViewField As New ActionViewField(ListFieldName, JoinTable, ViewField, False, "")
+                        Dim newViewField As New ActionViewField(ListFieldName, JoinTable, ViewField, False, JoinTable.Name)
                         newViewField.FieldExpression = FieldName + "." + col.FieldName
                         ViewField.ViewFields.Add(newViewField)
                     End If
