@@ -9,6 +9,7 @@ Public Class FormManageDb
     Public Acttable As DBTable
     Private DataType As List(Of String), KeyType As List(Of String)
     Private ReconnectProject As Boolean = False
+    Private OriginalNames As New Dictionary(Of DBTable, String)
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Me.DialogResult = DialogResult.Cancel
@@ -42,6 +43,7 @@ Public Class FormManageDb
                     ' Records each field's name as loaded, before the user can rename it.
                     field.OldFieldName = field.FieldName
                 Next
+                OriginalNames(copy) = table.Name
                 AllTables.Add(copy)
             Next
 
@@ -186,8 +188,14 @@ Public Class FormManageDb
     Private Sub AddNewTable() Handles ToolStripButton1.Click
         ' Add new Table
         Try
-            ' The name comes from the table count, e.g. 3 tables give "table4".
+            ' The name starts from the table count, e.g. 3 tables give "table4", and moves up
+            ' until it is unused.
             Dim tblname As String = "table" + CStr(AllTables.Count + 1)
+            Dim n As Integer = AllTables.Count + 1
+            While AllTables.Exists(Function(t) t.Name.ToLower = tblname.ToLower)
+                n += 1
+                tblname = "table" + CStr(n)
+            End While
             Dim copy = New DBTable(tblname, "base table")
             AllTables.Add(copy)
             SelectedTreeIndex = AllTables.Count - 1
@@ -207,6 +215,12 @@ Public Class FormManageDb
                 If (SelectedTreeIndex > 0) Then SelectedTreeIndex -= 1 Else SelectedTreeIndex = 0
 
                 UpdateTreeView()
+                If AllTables.Count = 0 Then
+                    Acttable = Nothing
+                    TreeViewComponents.Nodes("Tables").Nodes.Clear()
+                    ActiveFieldsDataGridView.DataSource = Nothing
+                    DBnameTextbox.Text = ""
+                End If
                 UpdateActiveFieldsDatagridView()
             End If
 
@@ -221,6 +235,9 @@ Public Class FormManageDb
             ' Counts every table whose name starts with the source name, including the source.
             ' With "users" and "users2" present, the copy is named "users3".
             Dim countsimilar As Integer = AllTables.FindAll(Function(j) j.Name.StartsWith(copy.Name)).Count + 1
+            Do While AllTables.Exists(Function(j) j.Name.ToLower = (copy.Name + CStr(countsimilar)).ToLower)
+                countsimilar += 1
+            Loop
             copy.Name = copy.Name + CStr(countsimilar)
             AllTables.Add(copy)
             UpdateTreeView()
@@ -240,14 +257,14 @@ Public Class FormManageDb
                 Acttable.Name = Newname
             Else
                 'Check if it already has table for that ame
-                If (FormHome.ActiveTables.Exists(Function(g) g.Name.ToLower = Newname.ToLower)) Then
+                If (FormHome.ActiveTables.Exists(Function(g) g.Name.ToLower = Newname.ToLower)) OrElse AllTables.Exists(Function(g) g IsNot Acttable AndAlso g.Name.ToLower = Newname.ToLower) Then
                     MsgBox("The database already has a table or view with this name '" + Newname + "'. Enter a different name", MsgBoxStyle.Exclamation, "Duplicate Database Table Name")
                     DBnameTextbox.Text = Acttable.Name
                 Else
                     'Add or overwrite to the rename list
-                    If FormHome.ActiveTables.Exists(Function(g) g.Name.ToLower = Acttable.Name.ToLower) Then
-                        FormHome.Renametablelist.RemoveAll(Function(g) g.Label = Acttable.Name)
-                        FormHome.Renametablelist.Add(New LabelValue(Acttable.Name, Newname, ""))
+                    If OriginalNames.ContainsKey(Acttable) Then
+                        FormHome.Renametablelist.RemoveAll(Function(g) g.Label = OriginalNames(Acttable))
+                        FormHome.Renametablelist.Add(New LabelValue(OriginalNames(Acttable), Newname, ""))
                     End If
                     Acttable.Name = Newname
                     UpdateTreeView()
