@@ -114,7 +114,12 @@ Public Class FormManagePermissions
             ' assigns to those roles.
             FormHome.SyncRoleTablesToDatabase()
             SyncRolesToDB()
-            SyncRolesPermissionsToDB()
+            Try
+                SyncRolesPermissionsToDB()
+            Catch ex As Exception
+                Me.Cursor = Cursors.Default
+                Return
+            End Try
 
 
             Dim LoginTbl As DBTable = FormHome.ActiveTables.FirstOrDefault(Function(d) d.Name = FormHome.LoginRegistrationConfig.LoginTable)
@@ -134,7 +139,7 @@ Public Class FormManagePermissions
                     End If
                 End If
             Next
-            ' The cursor is reset only when the sync returns normally.
+            ' The cursor is reset here, or before returning when the permission sync fails.
             Me.Cursor = Cursors.Default
         End If
         Me.DialogResult = DialogResult.OK
@@ -143,7 +148,7 @@ Public Class FormManagePermissions
     ''' <summary>
     ''' Replaces the stored permissions of the project's roles. It reads "id=name" pairs, deletes
     ''' those ids' permission rows, then inserts one row per ticked permission in a single batch.
-    ''' Failures are swallowed silently.
+    ''' Failures are shown to the user and rethrown.
     ''' </summary>
     Private Sub SyncRolesPermissionsToDB()
         Try
@@ -162,9 +167,9 @@ Public Class FormManagePermissions
 
             Dim addRolePermSqlQ = ""
             For Each v In FormHome.ProjectUsersRoles
-                Dim rd = roleDBDataLs.FirstOrDefault(Function(d) d.ToLower.Contains("=" & v.RoleID.ToLower))
+                Dim rd = roleDBDataLs.FirstOrDefault(Function(d) d.Substring(d.IndexOf("=") + 1).ToLower = v.RoleID.ToLower)
                 If rd IsNot Nothing Then
-                    rd = rd.Replace("=" & v.RoleID, "")
+                    rd = rd.Substring(0, rd.IndexOf("="))
                     For Each p In v.Permissions
                         If p.Permision Then
                             ' An edit permission also grants an "editfield" action on the same
@@ -183,7 +188,8 @@ Public Class FormManagePermissions
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            Throw
         End Try
     End Sub
 
@@ -266,7 +272,7 @@ Public Class FormManagePermissions
     Private Sub TreeView1_AfterLabelEdit(sender As Object, e As NodeLabelEditEventArgs) Handles TreeView1.AfterLabelEdit
         Try
             If e.Node.Level = 1 Then
-                If e.Node.Text = "" Then
+                If e.Label IsNot Nothing AndAlso e.Label = "" Then
                     If MsgBox("User role name cannot be empty. Do you want to remove user role ?", vbYesNo) = vbYes Then
                         FormHome.ProjectUsersRoles.RemoveAt(e.Node.Index)
                         ' Cancelling before Remove stops the label from being applied to a node
