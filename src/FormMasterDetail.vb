@@ -69,7 +69,7 @@ Public Class FormMasterDetail
         WriteBindings(TxtDetailTable)
         Dim detail_table As String = Me.RecordDetail.DetailTable
         If detail_table <> "" Then
-            Dim detail_table_obj As DBTable = (From d As DBTable In FormHome.ActiveTables Where d.Name.ToLower = detail_table).FirstOrDefault
+            Dim detail_table_obj As DBTable = (From d As DBTable In FormHome.ActiveTables Where d.Name.ToLower = detail_table.ToLower).FirstOrDefault
             Me.TxtDetailTableField.Items.Clear()
             Me.TxtDetailTableField.Items.Add("")
             Me.DataGridViewPageFieldProps.DataSource = Nothing
@@ -93,6 +93,8 @@ Public Class FormMasterDetail
             ' Pages named Delete, accountview, accountedit or userregister are never offered as
             ' detail pages.
             Dim aps As List(Of ActionPage) = detail_table_obj.ActionPages.FindAll(Function(d) d.Name <> "Delete" And d.Name.ToLower <> "accountview" And d.Name.ToLower <> "accountedit" And d.Name.ToLower <> "userregister")
+            ' Pages that the detail table does not offer are dropped from the list.
+            Me.RecordDetail.DetailPage.RemoveAll(Function(d) aps.Exists(Function(a) a.Name = d.PageName) = False)
 
             For Each ap As ActionPage In aps
                 ' Pages already listed keep their stored order and settings. Only pages new to the
@@ -107,6 +109,7 @@ Public Class FormMasterDetail
 
             Next
 
+            Me.ActiveActionPagesDataGridView.DataSource = Nothing
             Me.ActiveActionPagesDataGridView.DataSource = Me.RecordDetail.DetailPage
             Me.ActiveActionPagesDataGridView.Refresh()
         Else
@@ -124,7 +127,7 @@ Public Class FormMasterDetail
     End Sub
 
     Private Sub SetSampleRelation()
-        If Me.TxtDetailTableField.Text <> "" And Me.TxtDetailTableField.Text <> "" Then
+        If Me.TxtMasterTableField.Text <> "" And Me.TxtDetailTableField.Text <> "" Then
             Me.LblSampleRelation.Text = Me.TxtMasterTable.Text & " . " & Me.RecordDetail.MasterField & " = " & Me.TxtDetailTable.Text & " . " & Me.TxtDetailTableField.Text
             Me.LblSampleRelation.ForeColor = Color.Green
         Else
@@ -157,12 +160,13 @@ Public Class FormMasterDetail
                         ' throws and dsql stays the key field.
                         Try
 
-                            ' Reduces a display token to a bare name, e.g. "[customers_name]"
-                            ' becomes "customers_name". An empty display text is contained in
+                            ' Reduces a display token to a bare field name, e.g. "[customers_name]"
+                            ' becomes "name". An empty display text is contained in
                             ' every field name, so the first field is taken.
-                            Dim txt_display As String = Me.RecordDetail.RecordDisplayText.Replace("$data", "").Replace("[", "").Replace("]", "").Replace("'", "").Replace(Chr(34), "")
+                            Dim txt_display As String = Me.RecordDetail.RecordDisplayText.Replace("$data", "").Replace("[" & Me.RecordDetail.DetailTable & "_", "").Replace("[", "").Replace("]", "").Replace("'", "").Replace(Chr(34), "").ToLower
                             ' check for title, name and extrack fro txt-display
-                            For Each f As TableField In (From d As DBTable In FormHome.ActiveTables Where d.Name = RecordDetail.DetailTable).FirstOrDefault.Fields
+                            ' A field named exactly as the token comes first.
+                            For Each f As TableField In (From d As DBTable In FormHome.ActiveTables Where d.Name = RecordDetail.DetailTable).FirstOrDefault.Fields.OrderBy(Function(d) d.FieldName.ToLower <> txt_display)
                                 If f.FieldName.ToLower.Contains(txt_display) Or f.FieldName.ToLower.Contains("name") Or f.FieldName.ToLower.Contains("title") Then
                                     dsql = f.FieldName
                                     Exit For
@@ -198,7 +202,7 @@ Public Class FormMasterDetail
 
                 ' Add Page Fields
 
-                Dim detail_table_obj As DBTable = (From d As DBTable In FormHome.ActiveTables Where d.Name.ToLower = Me.RecordDetail.DetailTable).FirstOrDefault
+                Dim detail_table_obj As DBTable = (From d As DBTable In FormHome.ActiveTables Where d.Name.ToLower = Me.RecordDetail.DetailTable.ToLower).FirstOrDefault
                 Dim page_obj_type As String = (From p As ActionPage In detail_table_obj.ActionPages Where p.Name = master_detail_page.PageName).FirstOrDefault.Type
 
 
