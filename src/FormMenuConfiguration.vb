@@ -103,8 +103,9 @@ Public Class FormMenuConfiguration
             ' AfterSelect disabling this button.
             If SelectedIndex >= 0 Then
                 ActiveMenuList.Remove(ActiveMenu)
+                Dim siblingNode As TreeNode = If(ActiveTreeNode.PrevNode, ActiveTreeNode.NextNode)
                 ActiveTreeNode.Remove()
-                If Not ActiveTreeNode.NextNode Is Nothing Then MenuTreeView.SelectedNode = ActiveTreeNode.PrevNode
+                If Not siblingNode Is Nothing Then MenuTreeView.SelectedNode = siblingNode
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -193,7 +194,7 @@ Public Class FormMenuConfiguration
                 ' The first child added under a dropdown gets an extra Index entry that repeats
                 ' the parent's label and icon. It has no tree node until the tree is rebuilt.
                 ' TotalRow was read before it, so the visible child is still "Menu 1".
-                If ((FormHome.SystemConfig.SelectedMenuStyle.SubMenuStyle.ToLower = "dropdown") Or (TxtSubMenuStyle.SelectedItem.ToString.ToLower = "dropdown")) And (ActiveMenu.submenu.Count = 0) Then
+                If ((FormHome.SystemConfig.SelectedMenuStyle.SubMenuStyle.ToLower = "dropdown") Or (Convert.ToString(TxtSubMenuStyle.SelectedItem).ToLower = "dropdown")) And (ActiveMenu.submenu.Count = 0) Then
                     'Automatic add index to the dropdown
                     Dim mMenu0 As ProjectMenu = New ProjectMenu(ActiveMenu.path & "/Index", ActiveMenu.label)
                     mMenu0.icon = ActiveMenu.icon
@@ -210,6 +211,7 @@ Public Class FormMenuConfiguration
                 ActiveTreeNode.ExpandAll()
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
 
@@ -304,6 +306,7 @@ Public Class FormMenuConfiguration
 
                 'Retrieve the node that was dragged. 
                 myTreeNodeDrag = CType(e.Data.GetData("System.Windows.Forms.TreeNode"), TreeNode)
+                If IsSameOrDescendant(TnNodeDestination, myTreeNodeDrag) Then Exit Sub
 
                 'Insert the node in the new location (The clone) 
                 TnNodeDestination.Nodes.Add(myTreeNodeDrag.Clone())
@@ -340,6 +343,14 @@ Public Class FormMenuConfiguration
         End Try
 
     End Sub
+
+    Private Function IsSameOrDescendant(ByVal node As TreeNode, ByVal ancestor As TreeNode) As Boolean
+        While node IsNot Nothing
+            If node Is ancestor Then Return True
+            node = node.Parent
+        End While
+        Return False
+    End Function
 
     Private Function GetMenuListByKey(ByVal key As String) As List(Of ProjectMenu)
         ' A missing or excluded key makes FirstOrDefault return Nothing, and reading MenuList then
