@@ -210,7 +210,7 @@ Public Class FormNewProject
     ''' <summary>
     ''' This handles MouseClick, despite its name. The database list is fetched once and cached
     ''' through hasloadedDB, which is set only when rows come back, so an empty server is queried
-    ''' again on every click. An empty server name skips the lookup, and any exception is discarded.
+    ''' again on every click. An empty server name skips the lookup, and any exception is shown to the user.
     ''' </summary>
     Private Sub TxtDatabaseName_GotFocus(sender As Object, e As EventArgs) Handles TxtDatabaseName.MouseClick, TxtDatabaseName.DropDown
         Try
@@ -222,6 +222,7 @@ Public Class FormNewProject
                 ActiveDB = GetSelectedDatabase()
 
                 ActiveDB.Connect()
+                Try
                 Dim reader = ActiveDB.ShowDatabases()
 
                 If reader IsNot Nothing Then
@@ -239,11 +240,15 @@ Public Class FormNewProject
                     End If
                 End If
 
-                ActiveDB.Close()
+                Finally
+                    ActiveDB.Close()
+                End Try
 
                 Me.Cursor = Cursors.Default
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            MsgBox("Error Message:" + vbCrLf + ex.Message, MsgBoxStyle.Exclamation, "Error Loading Databases")
         End Try
 
     End Sub
@@ -283,14 +288,18 @@ Public Class FormNewProject
                 Me.Cursor = Cursors.AppStarting
                 Dim currentDb = GetSelectedDatabase()
                 currentDb.Connect()
-                currentDb.CreateDatabase(DbName)
-                TxtDatabaseName.Items.Add(DbName)
-                TxtDatabaseName.Text = DbName
-                currentDb.Close()
+                Try
+                    currentDb.CreateDatabase(DbName)
+                    TxtDatabaseName.Items.Add(DbName)
+                    TxtDatabaseName.Text = DbName
+                Finally
+                    currentDb.Close()
+                End Try
                 Me.Cursor = Cursors.Default
 
                 MsgBox("New Database '" & DbName & "' Created. Click on Create Project to Continue", MsgBoxStyle.Information)
             Catch ex As Exception
+                Me.Cursor = Cursors.Default
                 MsgBox("Error Message:" + vbCrLf + ex.Message, MsgBoxStyle.Exclamation, "Error Creating Database")
             End Try
 
@@ -363,7 +372,7 @@ Public Class FormNewProject
     ''' This returns "" when the path is empty or the user declines to create the file; otherwise it
     ''' returns the final path. A relative name is resolved against the project folder, and
     ''' ".sqlite" is added when there is no extension: "shop" becomes "&lt;project
-    ''' folder&gt;\shop.sqlite". After a caught error it still returns whatever TxtSqliteFile holds.
+    ''' folder&gt;\shop.sqlite". A failed file creation returns ""; after any other caught error it still returns whatever TxtSqliteFile holds.
     ''' </summary>
     Public Function ConnectSqliteDB(dbpath As String) As String
 
@@ -425,6 +434,7 @@ Public Class FormNewProject
                         MsgBox("New Database created: [" + dbpath + "]", MsgBoxStyle.Information)
                     Catch ex As Exception
                         MsgBox(ex.Message)
+                        Return ""
                     End Try
                 Else
                     Return ""
@@ -432,6 +442,7 @@ Public Class FormNewProject
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return ""
         End Try
         Return TxtSqliteFile.Text
 
