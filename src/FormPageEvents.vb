@@ -177,7 +177,7 @@ Public Class FormPageEvents
             Dim lbltitle As String = ""
             ' Levels count from the "Pages" root at 0: table nodes are 1, action nodes 2 and their
             ' event nodes 3. The login events sit one level higher, directly under "Index".
-            If sel.Level = 3 Or (sel.Level = 2 And sel.Parent.Text = "Index") Then
+            If sel.Level = 3 OrElse (sel.Level = 2 AndAlso sel.Parent.Text = "Index") Then
 
 
                 sqleditor_fctb.Enabled = True
