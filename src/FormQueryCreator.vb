@@ -38,7 +38,7 @@ Public Class FormQueryCreator
             ' Any text containing "limit" in any case, even inside a name, stops the row cap from
             ' being added.
             If (Not strQuery.ToLower.Contains("limit")) Then
-                strQuery = strQuery.Trim.Trim(Chr(34))
+                strQuery = strQuery.Trim.Trim(Chr(34)).TrimEnd(";"c)
                 ' "SELECT a FROM t" becomes "SELECT a FROM t LIMIT 0 ,100", the first 100 rows.
                 strQuery &= " LIMIT 0 ,100"
             End If
@@ -58,6 +58,7 @@ Public Class FormQueryCreator
                     gdb.Close()
                 Catch ex As Exception
                     ResultDataGridView.DataSource = Nothing
+                    MessageBox.Show(ex.Message)
                 End Try
 
             End If
@@ -245,7 +246,7 @@ Public Class FormQueryCreator
 
                     If field.OrderBy <> "" Then
                         ' Sort keys are encoded as "position-direction-name", e.g. "1-ASC-c.name",
-                        ' and sorted as plain strings, so "10-..." comes before "2-...". A name
+                        ' and sorted by the number before the first hyphen. A name
                         ' containing a hyphen is cut at that hyphen when split back.
                         OrderList.Add(field.OrderPosition & "-" & field.OrderBy & "-" & field.FieldName)
                     End If
@@ -254,7 +255,7 @@ Public Class FormQueryCreator
             Next
 
             '        ORDER BY column1, column2, ... ASC|DESC;
-            For Each order As String In From i In OrderList Order By i
+            For Each order As String In From i In OrderList Order By Val(i.Split("-"c)(0))
 
                 Dim orditems = order.Split("-")
                 OrderByStatement &= orditems(2) & " " & orditems(1) & ", "
@@ -294,7 +295,7 @@ Public Class FormQueryCreator
                             End If
 
                         Else
-                            linetext = where.Comparator & fname
+                            linetext = where.Comparator & " " & fname
                         End If
 
                     End If
@@ -391,7 +392,7 @@ Public Class FormQueryCreator
 
                     For Each tbl In Builder.Tables
                         If Not jointables.Contains(tbl.TableName) Then
-                            JoinTableConstrain &= " JOIN " & SetTableAlias(tbl.TableName, tbl.TableAlias) & ", "
+                            JoinTableConstrain &= " JOIN " & SetTableAlias(tbl.TableName, tbl.TableAlias) & " "
                         End If
                     Next
 
@@ -408,7 +409,7 @@ Public Class FormQueryCreator
                 JoinTableConstrain = JoinTableConstrain.TrimEnd.Trim(",")
 
 
-                ' Clauses are appended in the fixed order FROM, JOIN, WHERE, HAVING, GROUP BY,
+                ' Clauses are appended in the fixed order FROM, JOIN, WHERE, GROUP BY, HAVING,
                 ' ORDER BY.
                 CodeStatement &= FieldStatement & " FROM " & TableStatement
 
@@ -420,12 +421,12 @@ Public Class FormQueryCreator
                     CodeStatement &= WhereStatement
                 End If
 
-                If HavingStatement <> "" Then
-                    CodeStatement &= HavingStatement
-                End If
-
                 If GroupByStatement <> "" Then
                     CodeStatement &= GroupByStatement
+                End If
+
+                If HavingStatement <> "" Then
+                    CodeStatement &= HavingStatement
                 End If
 
                 If OrderByStatement <> "" Then
@@ -510,7 +511,7 @@ Public Class FormQueryCreator
     End Sub
 
     ''' <summary>
-    ''' Removes up to two join lines touching the table; the second lookup runs after the first
+    ''' Removes every join line touching the table; each lookup runs after the previous
     ''' graph has left the list, so it finds a different one.
     ''' </summary>
     Public Sub DeleteJoinGraph(ByVal tablename As Object)
@@ -535,7 +536,7 @@ Public Class FormQueryCreator
 
             Dim ExistingGraphJoin As TableJoinGraph = JoinGraphList.FirstOrDefault(Function(m) (m.JoinTable.Name = FormHome.SanitizeString(tablename)) Or (m.FromTable.Name = FormHome.SanitizeString(tablename)))
 
-            If Not (IsNothing(ExistingGraphJoin)) Then
+            Do While Not (IsNothing(ExistingGraphJoin))
                 '   remove shape
                 ShapeCan.Shapes.Remove(ExistingGraphJoin.GraphImg)
 
@@ -548,7 +549,8 @@ Public Class FormQueryCreator
                 'remove join graph
                 JoinGraphList.Remove(ExistingGraphJoin)
 
-            End If
+                ExistingGraphJoin = JoinGraphList.FirstOrDefault(Function(m) (m.JoinTable.Name = FormHome.SanitizeString(tablename)) Or (m.FromTable.Name = FormHome.SanitizeString(tablename)))
+            Loop
 
             UpdateLineDraw()
 
@@ -1096,6 +1098,9 @@ Public Class FormQueryCreator
             If count > 0 Then
 
                 count += 1
+                Do While Builder.Tables.Exists(Function(l) l.TableAlias = nalias & CStr(count))
+                    count += 1
+                Loop
                 nalias &= CStr(count)
             End If
 
@@ -1160,7 +1165,7 @@ Public Class FormQueryCreator
 
                     frm.BringToFront()
                     frm.Show()
-                    TableList.Remove(tname)
+                    TableList.Remove(selectedt.Name)
                     UpdateTableList()
                     SetStatement()
 
@@ -1212,9 +1217,17 @@ Public Class FormQueryCreator
                     End If
                 Next
                 If Val = "" Then
+                    ' The rows sorted after the removed one move up one place.
+                    Dim removedPos As Integer
+                    If Integer.TryParse(FldObj.OrderPosition, removedPos) Then
+                        For Each fld As QueryFieldExpression In Builder.Fields
+                            Dim p As Integer
+                            If fld IsNot FldObj AndAlso Integer.TryParse(fld.OrderPosition, p) AndAlso p > removedPos Then fld.OrderPosition = CStr(p - 1)
+                        Next
+                    End If
                     FldObj.OrderPosition = ""
 
-                Else
+                ElseIf FldObj.OrderPosition = "" Then
 
                     FldObj.OrderPosition = CStr(Ind)
                 End If
