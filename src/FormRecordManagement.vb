@@ -20,12 +20,12 @@ Public Class FormRecordManagement
             Dim TbCount As Integer = 0
             TreeView1.Nodes("tables").Nodes.Clear()
             For Each item As DBTable In FormHome.ActiveTables
-                TbCount = TbCount + 1
                 If Not item.Type.Contains("custom") Then
+                    TbCount = TbCount + 1
                     Dim tbnode = New TreeNode(item.Name) With {.Tag = item}
                     TreeView1.Nodes("tables").Nodes.Add(tbnode)
-                    ' TbCount also counts custom tables, so nothing is preselected when the first
-                    ' table in ActiveTables is custom.
+                    ' TbCount counts only non-custom tables, so the first listed table is
+                    ' preselected.
                     If TbCount = 1 Then
                         ActiveTb = item
                         ' Setting SelectedNode raises AfterSelect, which binds the editors to this
@@ -41,6 +41,7 @@ Public Class FormRecordManagement
                 PanelNoRoles.Visible = True
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -78,6 +79,7 @@ Public Class FormRecordManagement
                 BindDG()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
