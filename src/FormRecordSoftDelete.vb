@@ -86,6 +86,7 @@ Public Class FormRecordSoftDelete
 #Region "Enable Record Soft Delete"
 
     Private Sub CheckBoxSoftDeleteEnabled_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxSoftDeleteEnabled.CheckedChanged
+        If ActiveTb Is Nothing Then Return
         ActiveTb.EnbleSoftDelete = CheckBoxSoftDeleteEnabled.Checked
         ' Switching tables changes Checked through the binding, so the group box follows each
         ' table's own setting.
@@ -131,9 +132,9 @@ Public Class FormRecordSoftDelete
             'create fields if soft delete enabled
             If tb.EnbleSoftDelete Then
 
-                If tb.TimeStampDeletedFieldName <> "" Then
+                If timestampfield <> "" Then
                     ' The name match is exact and case-sensitive.
-                    If Not tb.Fields.Exists(Function(f) f.FieldName = tb.TimeStampDeletedFieldName) Then
+                    If Not tb.Fields.Exists(Function(f) f.FieldName = timestampfield) Then
                         'Create New Table Field
                         Dim newtf As New TableField(timestampfield, "DATETIME", tb, "", "", "")
                         ' The new column allows nulls, so existing rows need no value.
@@ -142,8 +143,8 @@ Public Class FormRecordSoftDelete
                         NeedsUpdateNewFields = True
                     End If
                 End If
-                If tb.DeletedFieldName <> "" Then
-                    If Not tb.Fields.Exists(Function(f) f.FieldName = tb.DeletedFieldName) Then
+                If deletedfieldname <> "" Then
+                    If Not tb.Fields.Exists(Function(f) f.FieldName = deletedfieldname) Then
                         'Create New FLAG Field
                         Dim newtf As New TableField(deletedfieldname, "VARCHAR", tb, "", "", "")
                         ' The flag column is VARCHAR(50), so a flag value must fit in 50
