@@ -73,6 +73,7 @@ Public Class FormRecordTimeStamp
     End Sub
 
     Private Sub CheckboxEnableTimeStamp_CheckedChanged(sender As Object, e As EventArgs) Handles CheckboxEnableTimeStamp.CheckedChanged
+        If ActiveTb Is Nothing Then Return
         ActiveTb.EnbleTimeStamp = CheckboxEnableTimeStamp.Checked
         If ActiveTb.EnbleTimeStamp Then
             GroupBox1.Enabled = True
@@ -107,14 +108,14 @@ Public Class FormRecordTimeStamp
             ' are added and nothing is copied back to FormHome.
             If createdat <> updatedat Then
                 If tablee.EnbleTimeStamp Then
-                    If Not tablee.Fields.Exists(Function(f) f.FieldName = tablee.TimeStampCreatedFieldName) Then
+                    If createdat <> "" AndAlso Not tablee.Fields.Exists(Function(f) f.FieldName = createdat) Then
                         Dim npf = New TableField(createdat, "DATETIME", tablee, "", "", "")
                         ' New DATETIME columns are nullable, so existing rows need no value.
                         npf.Null = True
                         tablee.Fields.Add(npf)
                         changestable = True
                     End If
-                    If Not tablee.Fields.Exists(Function(f) f.FieldName = tablee.TimeStampUpdatedFieldName) Then
+                    If updatedat <> "" AndAlso Not tablee.Fields.Exists(Function(f) f.FieldName = updatedat) Then
                         Dim npf = New TableField(updatedat, "DATETIME", tablee, "", "", "")
                         npf.Null = True
                         tablee.Fields.Add(npf)
