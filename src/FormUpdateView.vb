@@ -10,15 +10,16 @@ Public Class FormUpdateView
             FormSqlEditor1.SqlParamEditor.Text = Acttable.CustomSqlParams
         Else
             Try
-                Dim sqlConnection As New MySqlConnection(FormHome.SystemConfig.ConnectionString)
+                Using sqlConnection As New MySqlConnection(FormHome.SystemConfig.ConnectionString)
                 sqlConnection.Open()
-                Dim vdbreader As MySqlDataReader = New MySqlCommand("show CREATE VIEW `" & Acttable.Name.Replace("`", "``") & "`", sqlConnection).ExecuteReader
+                Using vdbreader As MySqlDataReader = New MySqlCommand("show CREATE VIEW `" & Acttable.Name.Replace("`", "``") & "`", sqlConnection).ExecuteReader
 
                 While vdbreader.Read()
                     ' Column 1 holds the CREATE VIEW text; with several rows, the last one is
                     ' kept.
                     vsql = vdbreader.GetValue(1)
                 End While
+                End Using
 
                 If vsql.Trim.ToLower.StartsWith("create algorithm") Then
                     ' The SHOW CREATE VIEW text starts with the ALGORITHM/DEFINER header, so
@@ -28,6 +29,7 @@ Public Class FormUpdateView
                 End If
 
                 sqlConnection.Close()
+                End Using
                 Acttable.CustomSqlText = vsql
                 FormSqlEditor1.sqleditor_fctb.Text = Acttable.CustomSqlText
             Catch ex As Exception
@@ -56,6 +58,39 @@ Public Class FormUpdateView
             MsgBox("Table | View With Name '" & vtbl_name & "' Already Exit")
             Exit Sub
         End If
+        '======save table
+        If viewtype = "customview" Then
+            '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+            'save custom view
+            ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+            Acttable.CustomSqlText = FormSqlEditor1.sqleditor_fctb.Text
+            Acttable.CustomSqlParams = FormSqlEditor1.SqlParamEditor.Text
+        ElseIf vtbl_name <> Acttable.Name Or vsql <> FormSqlEditor1.sqleditor_fctb.Text Then
+            '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+            'generate and save data view
+            ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+            Try
+                Acttable.CustomSqlText = FormSqlEditor1.sqleditor_fctb.Text
+                If Acttable.CustomSqlText <> "" Then
+                    Using sqlConnection As New MySqlConnection(FormHome.SystemConfig.ConnectionString)
+                    sqlConnection.Open()
+
+                    ' The new view is created first; the old name is dropped afterwards when the view
+                    ' was renamed, so a renamed view does not leave its old copy behind.
+                    Call New MySqlCommand("CREATE OR REPLACE VIEW `" & vtbl_name.Replace("`", "``") & "` AS " & Acttable.CustomSqlText, sqlConnection).ExecuteNonQuery()
+                    If Not String.Equals(vtbl_name, Acttable.Name, StringComparison.OrdinalIgnoreCase) Then Call New MySqlCommand("DROP VIEW `" & Acttable.Name.Replace("`", "``") & "`", sqlConnection).ExecuteNonQuery()
+
+                    sqlConnection.Close()
+                    End Using
+                End If
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                Exit Sub
+            End Try
+        Else
+            'nothing changed not updating db
+
+        End If
         'check table/views list
         If FormHome.ProjectMenuList.FindIndex(Function(d) d.path = vtbl_name) < 0 Then
             ' The old menu entry is removed only when an entry for the new name was missing.
@@ -78,42 +113,11 @@ Public Class FormUpdateView
                     End If
                 Next
                 'remove unwanted table from permission
-                vr.Permissions.RemoveAll(Function(d As TablePermissions) d.PageName = Acttable.Name)
+                If vtbl_name <> Acttable.Name Then vr.Permissions.RemoveAll(Function(d As TablePermissions) d.PageName = Acttable.Name)
             End If
         Next
 
 
-        '======save table
-        If viewtype = "customview" Then
-            '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-            'save custom view
-            ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-            Acttable.CustomSqlText = FormSqlEditor1.sqleditor_fctb.Text
-            Acttable.CustomSqlParams = FormSqlEditor1.SqlParamEditor.Text
-        ElseIf vtbl_name <> Acttable.Name Or vsql <> FormSqlEditor1.sqleditor_fctb.Text Then
-            '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-            'generate and save data view
-            ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-            Try
-                Acttable.CustomSqlText = FormSqlEditor1.sqleditor_fctb.Text
-                If Acttable.CustomSqlText <> "" Then
-                    Dim sqlConnection As New MySqlConnection(FormHome.SystemConfig.ConnectionString)
-                    sqlConnection.Open()
-
-                    ' The old name is dropped first so a renamed view does not leave its old copy
-                    ' behind.
-                    Call New MySqlCommand("DROP VIEW `" & Acttable.Name.Replace("`", "``") & "`", sqlConnection).ExecuteNonQuery()
-                    Call New MySqlCommand("CREATE OR REPLACE VIEW `" & vtbl_name.Replace("`", "``") & "` AS " & Acttable.CustomSqlText, sqlConnection).ExecuteNonQuery()
-
-                    sqlConnection.Close()
-                End If
-            Catch ex As Exception
-                MsgBox(ex.Message)
-            End Try
-        Else
-            'nothing changed not updating db
-
-        End If
         ' The rename is applied last because the DROP, menu and permission steps above still need
         ' the old name.
         Acttable.Name = vtbl_name
