@@ -148,19 +148,21 @@ Public Class DynamicMenuComponent
             Return _dsource
         End Get
         Set(value As String)
+            Dim d As iDB = Nothing
+            Dim re As Object = Nothing
             Try
                 If value <> "" Then
                     ' Runs the query only to read its column names. An empty value skips this, so
                     ' clearing the source keeps the previously derived FieldName, TableName and
                     ' labels.
-                    Dim d As iDB = FormHome.GetSelectedDatabase
+                    d = FormHome.GetSelectedDatabase
                     d.Connect()
-                    Dim re As Object = d.ExecuteReader(FormHome.ParseSqlQuery(value).GetQueryable())
+                    re = d.ExecuteReader(FormHome.ParseSqlQuery(value).GetQueryable())
                     ' FieldName must be set before FilterPage below, because the FilterPage setter
                     ' clears FieldName when the table has no such field.
                     FieldName = re.GetName(0)
                     TableName = getTablename(value)
-                    Dim fieldtype As String = re.GetName(1)
+                    Dim fieldtype As String = If(re.FieldCount > 1, re.GetName(1), FieldName)
                     If fieldtype = "num" Then
                         Fieldlabel = FieldName
                     Else
@@ -186,6 +188,8 @@ Public Class DynamicMenuComponent
                 ' Only the message is shown. Properties assigned before the failure keep their new
                 ' values, and the source text is still stored below.
                 MsgBox(ex.Message)
+                If re IsNot Nothing Then re.Close()
+                If d IsNot Nothing Then d.Close()
             End Try
             _dsource = value
 
