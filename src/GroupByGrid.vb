@@ -11,7 +11,7 @@ Public Class GroupByGrid
         MyBase.OnCellFormatting(args)
 
         ' Row 0 has no row above it. Column 2 is always shown in full.
-        If args.RowIndex <> 0 And args.ColumnIndex <> 2 Then
+        If args.RowIndex >= 1 AndAlso args.ColumnIndex >= 0 AndAlso args.ColumnIndex <> 2 Then
             If (IsRepeatedCellValue(args.RowIndex, args.ColumnIndex)) Then
                 args.Value = String.Empty
                 args.FormattingApplied = True
