@@ -255,7 +255,7 @@ Public Class PageComponent
             ' Only Link is trimmed; SubPage keeps any surrounding spaces from the input.
             Link = msubpage.ToLower().Trim()
 
-            Dim parts As String() = _subpage.Split("/"c)
+            Dim parts As String() = Link.Split("/"c)
             TableName = CStr(parts.GetValue(0))
             PageName = CStr(parts.GetValue(1))
 
