@@ -83,11 +83,15 @@ Public Class MSSqlDB
     Public Function CreateDBViewQuery(Viewname As String, sql As String) Implements iDB.CreateDBViewQuery
         Dim DBConnection2 As New SqlConnection(ConnectionString)
         DBConnection2.Open()
-        Dim createviewsql As String = "CREATE  OR REPLACE VIEW " & Viewname & " AS " & sql
-        Dim cmd As New SqlCommand(createviewsql, DBConnection2)
-        Dim r As Integer = cmd.ExecuteNonQuery()
-        DBConnection2.Close()
-        Return r
+        Try
+            Dim createviewsql As String = "CREATE OR ALTER VIEW " & Viewname & " AS " & sql
+            Dim cmd As New SqlCommand(createviewsql, DBConnection2)
+            Dim r As Integer = cmd.ExecuteNonQuery()
+            DBConnection2.Close()
+            Return r
+        Finally
+            DBConnection2.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Returns columns in ordinal order. KeyType is 'PRI' to match MySQL's Key column. On error the
@@ -95,6 +99,7 @@ Public Class MSSqlDB
     ''' </summary>
     Public Function ExplainTablesFields(Table As DBTable) As List(Of TableField) Implements iDB.ExplainTablesFields
         Dim Fields As New List(Of TableField)
+        Dim dr As SqlDataReader = Nothing
         Try
             Dim query As String = "SELECT c.COLUMN_NAME,c.DATA_TYPE, c.column_default, c.character_maximum_length, c.is_nullable," &
                 "CASE WHEN pk.COLUMN_NAME IS NOT NULL THEN 'PRI' ELSE '' END AS KeyType," &
@@ -107,7 +112,7 @@ Public Class MSSqlDB
                 "AND c.COLUMN_NAME = pk.COLUMN_NAME WHERE c.TABLE_NAME=@TableName ORDER BY c.TABLE_SCHEMA,c.TABLE_NAME, c.ORDINAL_POSITION"
             Dim cmd As New SqlCommand(query, DBConnection)
             cmd.Parameters.AddWithValue("@TableName", Table.Name)
-            Dim dr As SqlDataReader = cmd.ExecuteReader
+            dr = cmd.ExecuteReader
             If dr.HasRows Then
                 While dr.Read()
                     Dim fname As String = dr(0).ToString()
@@ -122,7 +127,7 @@ Public Class MSSqlDB
                         Dim Extra As String = dr(6).ToString
                         ' IsIdentity 1 is mapped to MySQL's "auto_increment" Extra value, so both
                         ' back ends report the same text.
-                        If Extra = 1 Then
+                        If Extra = "1" Then
                             Extra = "auto_increment"
                         End If
                         Dim key As String = dr(5).ToString
@@ -142,6 +147,8 @@ Public Class MSSqlDB
             End If
         Catch e As Exception
             MsgBox(e.Message)
+        Finally
+            If dr IsNot Nothing Then dr.Close()
         End Try
         Return Fields
 
@@ -155,46 +162,59 @@ Public Class MSSqlDB
 
     End Function
     Public Function ShowDBViewQuery(Viewname As String) Implements iDB.ShowDBViewQuery
-        Dim cmd As New SqlCommand("SHOW CREATE VIEW " & Viewname, DBConnection)
+        Dim cmd As New SqlCommand("SELECT @ViewName AS [View], OBJECT_DEFINITION(OBJECT_ID(@ViewName)) AS [Create View]", DBConnection)
+        cmd.Parameters.AddWithValue("@ViewName", Viewname)
         Return cmd.ExecuteReader
     End Function
     Public Function DropDatabseView(ViewName As String) Implements iDB.DropDatabseView
         Dim DBConnection2 As New SqlConnection(ConnectionString)
         DBConnection2.Open()
-        Dim commandstring As String = "Drop View " & ViewName
-        Dim cmd As SqlCommand = New SqlCommand(commandstring, DBConnection2)
-        Dim r As Integer = cmd.ExecuteNonQuery()
-        DBConnection2.Close()
-        Return r
+        Try
+            Dim commandstring As String = "Drop View " & ViewName
+            Dim cmd As SqlCommand = New SqlCommand(commandstring, DBConnection2)
+            Dim r As Integer = cmd.ExecuteNonQuery()
+            DBConnection2.Close()
+            Return r
+        Finally
+            DBConnection2.Close()
+        End Try
     End Function
     Public Function ExecuteNonReader(CommandText As String) Implements iDB.ExecuteNonReader
         ' A separate connection means a reader left open on the shared connection does not block
         ' this command.
         Dim DBConnection2 As New SqlConnection(ConnectionString)
         DBConnection2.Open()
-        Dim cmd As SqlCommand = New SqlCommand(CommandText, DBConnection2)
-        Dim r As Integer = cmd.ExecuteNonQuery()
-        DBConnection2.Close()
-        Return r
+        Try
+            Dim cmd As SqlCommand = New SqlCommand(CommandText, DBConnection2)
+            Dim r As Integer = cmd.ExecuteNonQuery()
+            DBConnection2.Close()
+            Return r
+        Finally
+            DBConnection2.Close()
+        End Try
     End Function
     Public Function ListTableFieldValue(CommandText As String, field As String) As List(Of String) Implements iDB.ListTableFieldValue
 
         Dim Dbconnection2 As New SqlConnection(ConnectionString)
         Dbconnection2.Open()
-        Dim cmd As SqlCommand = New SqlCommand(CommandText, Dbconnection2)
-        Dim dr As SqlDataReader = cmd.ExecuteReader
-        Dim values As New List(Of String)
-        If dr.HasRows Then
+        Try
+            Dim cmd As SqlCommand = New SqlCommand(CommandText, Dbconnection2)
+            Dim dr As SqlDataReader = cmd.ExecuteReader
+            Dim values As New List(Of String)
+            If dr.HasRows Then
 
-            While dr.Read()
-                ' A NULL value becomes an empty string. No rows gives an empty list.
-                values.Add(dr(field).ToString())
-            End While
+                While dr.Read()
+                    ' A NULL value becomes an empty string. No rows gives an empty list.
+                    values.Add(dr(field).ToString())
+                End While
+                Dbconnection2.Close()
+                Return values
+            Else
+                Dbconnection2.Close()
+                Return values
+            End If
+        Finally
             Dbconnection2.Close()
-            Return values
-        Else
-            Dbconnection2.Close()
-            Return values
-        End If
+        End Try
     End Function
 End Class
