@@ -72,20 +72,21 @@ Public Class MySqlDB
 
 
     Public Function CreateDBViewQuery(Viewname As String, sql As String) Implements iDB.CreateDBViewQuery
-        Dim DBConnection2 As New MySqlConnection(ConnectionString)
+        Using DBConnection2 As New MySqlConnection(ConnectionString)
         DBConnection2.Open()
         Dim createviewsql As String = "CREATE  OR REPLACE VIEW " & Viewname & " AS " & sql
         Dim cmd As New MySqlCommand(createviewsql, DBConnection2)
         Dim r As Integer = cmd.ExecuteNonQuery()
         DBConnection2.Close()
         Return r
+        End Using
     End Function
     Public Function ExplainTablesFields(Table As DBTable) As List(Of TableField) Implements iDB.ExplainTablesFields
         ' Columns are Field, Type, Null, Key, Default and Extra. Default, at index 4, is read with
         ' GetValue because it can be NULL, which GetString would reject.
         Dim sql As String = "EXPLAIN `" & Table.Name.Replace("`", "``") & "`"
         Dim cmd As New MySqlCommand(sql, DBConnection)
-        Dim dr As MySqlDataReader = cmd.ExecuteReader
+        Using dr As MySqlDataReader = cmd.ExecuteReader
         Dim Fields As New List(Of TableField)
         If dr.HasRows Then
 
@@ -108,6 +109,7 @@ Public Class MySqlDB
             End While
         End If
         Return Fields
+        End Using
     End Function
 
 
@@ -119,28 +121,30 @@ Public Class MySqlDB
         Return New MySqlCommand("SHOW CREATE VIEW " & Viewname, DBConnection).ExecuteReader()
     End Function
     Public Function DropDatabseView(ViewName As String) Implements iDB.DropDatabseView
-        Dim DBConnection2 As New MySqlConnection(ConnectionString)
+        Using DBConnection2 As New MySqlConnection(ConnectionString)
         DBConnection2.Open()
         Dim commandstring As String = "Drop View " & ViewName
         Dim cmd As MySqlCommand = New MySqlCommand(commandstring, DBConnection2)
         Dim r As Integer = cmd.ExecuteNonQuery()
         DBConnection2.Close()
         Return r
+        End Using
     End Function
     Public Function ExecuteNonReader(CommandText As String) Implements iDB.ExecuteNonReader
-        Dim DBConnection2 As New MySqlConnection(ConnectionString)
+        Using DBConnection2 As New MySqlConnection(ConnectionString)
         DBConnection2.Open()
         Dim cmd As MySqlCommand = New MySqlCommand(CommandText, DBConnection2)
         Dim r As Integer = cmd.ExecuteNonQuery()
         DBConnection2.Close()
         Return r
+        End Using
     End Function
     Public Function ListTableFieldValue(CommandText As String, field As String) As List(Of String) Implements iDB.ListTableFieldValue
 
-        Dim Dbconnection2 As New MySqlConnection(ConnectionString)
+        Using Dbconnection2 As New MySqlConnection(ConnectionString)
         Dbconnection2.Open()
         Dim cmd As MySqlCommand = New MySqlCommand(CommandText, Dbconnection2)
-        Dim dr As MySqlDataReader = cmd.ExecuteReader
+        Using dr As MySqlDataReader = cmd.ExecuteReader
         Dim values As New List(Of String)
         ' No rows gives an empty list. The connection is closed on both paths.
         If dr.HasRows Then
@@ -152,5 +156,7 @@ Public Class MySqlDB
         End If
         Dbconnection2.Close()
         Return values
+        End Using
+        End Using
     End Function
 End Class
