@@ -138,7 +138,7 @@ Public Class QueryFieldExpression
             ' skipped.
             If value <> "" And FieldName <> "" Then
                 FieldAlias = value.Trim.ToLower & "_of_" & FormQueryCreator.CompareField(FieldName)
-            ElseIf FieldAlias.Contains(m_aggre & "_of_") Then
+            ElseIf FieldAlias.Contains(LCase(Trim(m_aggre)) & "_of_") Then
                 FieldAlias = ""
             End If
             m_aggre = value
