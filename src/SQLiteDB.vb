@@ -103,10 +103,12 @@ Public Class SqliteDB
                             End If
                         End While
                     End If
+                    Rt.Close()
                     IndexConnection.Close()
                 End If
             End While
         End If
+        R.Close()
         Return UniqueKeyName
     End Function
 
@@ -157,6 +159,7 @@ Public Class SqliteDB
                 End If
             End While
         End If
+        t.Close()
         Return Fields
     End Function
 
@@ -181,8 +184,12 @@ Public Class SqliteDB
         IndexConnection.Open()
         ' Dropping first lets an existing view of the same name be replaced in one command.
         Dim q As String = "DROP VIEW IF EXISTS " & Viewname & ";" & "CREATE VIEW " & Viewname & " AS " & sql
-        Dim r As Integer = New SQLiteCommand(q, IndexConnection).ExecuteNonQuery
-        IndexConnection.Close()
+        Dim r As Integer
+        Try
+            r = New SQLiteCommand(q, IndexConnection).ExecuteNonQuery
+        Finally
+            IndexConnection.Close()
+        End Try
         Return r
     End Function
 
@@ -191,8 +198,12 @@ Public Class SqliteDB
         IndexConnection = New SQLiteConnection(ConnectionString)
         IndexConnection.Open()
         Dim q As String = "Drop View " & ViewName
-        Dim r As Integer = New SQLiteCommand(q, IndexConnection).ExecuteNonQuery
-        IndexConnection.Close()
+        Dim r As Integer
+        Try
+            r = New SQLiteCommand(q, IndexConnection).ExecuteNonQuery
+        Finally
+            IndexConnection.Close()
+        End Try
         Return r
     End Function
 
@@ -203,8 +214,12 @@ Public Class SqliteDB
         Dim IndexConnection As SQLiteConnection
         IndexConnection = New SQLiteConnection(ConnectionString)
         IndexConnection.Open()
-        Dim r As Integer = New SQLiteCommand(CommandText, IndexConnection).ExecuteNonQuery
-        IndexConnection.Close()
+        Dim r As Integer
+        Try
+            r = New SQLiteCommand(CommandText, IndexConnection).ExecuteNonQuery
+        Finally
+            IndexConnection.Close()
+        End Try
         Return r
     End Function
 
@@ -216,18 +231,24 @@ Public Class SqliteDB
         Dim IndexConnection As SQLiteConnection
         IndexConnection = New SQLiteConnection(ConnectionString)
         IndexConnection.Open()
-        Dim r As SQLiteDataReader = New SQLiteCommand(CommandText, IndexConnection).ExecuteReader
+        Dim r As SQLiteDataReader = Nothing
         Dim records As New List(Of String)
-        If r.HasRows Then
-            Do While r.Read
-                records.Add(r(field).ToString)
-            Loop
-            r.Close()
+        Try
+            r = New SQLiteCommand(CommandText, IndexConnection).ExecuteReader
+            If r.HasRows Then
+                Do While r.Read
+                    records.Add(r(field).ToString)
+                Loop
+                r.Close()
+                IndexConnection.Close()
+                Return records
+            Else
+                IndexConnection.Close()
+                Return records
+            End If
+        Finally
+            If r IsNot Nothing Then r.Close()
             IndexConnection.Close()
-            Return records
-        Else
-            IndexConnection.Close()
-            Return records
-        End If
+        End Try
     End Function
 End Class
