@@ -43,11 +43,11 @@ Imports System.Runtime.Serialization.Formatters.Binary
         _fieldtb = fieldtb
         ' Letters give the type and the first digit run gives the size. For example,
         ' "varchar(100)" gives VARCHAR with size "100", and "decimal(10,2)" gives DECIMAL with
-        ' size "10".
+        ' size "10,2".
         Dim ftype As String = Regex.Replace(_datatype, "[^a-zA-Z]", "").Trim.ToUpper
         _fieldtype = ftype
         If Regex.IsMatch(_datatype, "\d+") = True Then
-            _size = Regex.Match(_datatype, "\d+").Value
+            _size = Regex.Match(_datatype, "\d+(,\d+)?").Value
         End If
 
         ' Only the first "pri" field claims the table's PrimaryKey name. Later ones still get the
@@ -71,12 +71,12 @@ Imports System.Runtime.Serialization.Formatters.Binary
             _keytype = "INDEX"
         End If
         If _fieldinfo.ToLower = "auto_increment" Then
-            ' The setter keeps the flag only for types containing INT. It still gives a column
-            ' with no key the PRIMARY key type.
-            AutoIncrement = True
+            ' The setter keeps the flag only for types containing INT. A column with no key
+            ' gets INDEX first, so the setter leaves its key type alone.
             If KeyType = "" Then
                 KeyType = "INDEX"
             End If
+            AutoIncrement = True
         End If
 
         ' Date and time types carry no size.
@@ -102,10 +102,10 @@ Imports System.Runtime.Serialization.Formatters.Binary
             Return _defaultvalue
         End Get
         Set(ByVal value As String)
-            ' Numeric types accept only IsNumeric values. Anything else, including an empty
-            ' string, clears the default and shows a warning.
+            ' Numeric types accept only IsNumeric values or an empty string. Anything else
+            ' clears the default and shows a warning.
             If Me.FieldType = "INT" Or Me.FieldType = "INTEGER" Or Me.FieldType = "DECIMAL" Then
-                If IsNumeric(value) = False Then
+                If value <> "" And IsNumeric(value) = False Then
                     _defaultvalue = ""
                     MsgBox("Value Not a Numeric Value. Table Field Accept Only Numeric Values")
                 Else
@@ -136,7 +136,7 @@ Imports System.Runtime.Serialization.Formatters.Binary
             ' and the field exists in FormManageDb.Acttable. An empty value is still stored.
             If value <> "" Then
                 Dim istbexit = FormHome.ActiveTables.Exists(Function(g) g.Name.ToLower = FieldTable.Name.ToLower) 'check for table if exist first before calling to fexist, so as to avoid type error during field edition in manage base
-                Dim isfieldexist = FormManageDb.Acttable.Fields.Exists(Function(g) g.FieldName.ToLower = _field) 'check for field if exist first before calling to fexist, so as to avoid type error during field edition in manage base
+                Dim isfieldexist = FormManageDb.Acttable.Fields.Exists(Function(g) g.FieldName.ToLower = _field.ToLower) 'check for field if exist first before calling to fexist, so as to avoid type error during field edition in manage base
 
                 If _field <> value And _field <> "" Then
                     If istbexit = True And isfieldexist = True Then
@@ -175,6 +175,8 @@ Imports System.Runtime.Serialization.Formatters.Binary
                 ' is replaced. For example, "8" becomes "8,2" and "15" becomes "10,2".
                 If Me.Size = "" Then
                     Me.Size = "10,2"
+                ElseIf Regex.IsMatch(Me.Size, "^\d+,\d+$") Then
+                    ' Precision and scale are already given, as read from the database.
                 ElseIf Me.Size.Contains(",") = False And IsNumeric(Me.Size) = True Then
                     If CInt(Me.Size) > 12 Then
                         Me.Size = "10,2"
@@ -189,7 +191,7 @@ Imports System.Runtime.Serialization.Formatters.Binary
                 End If
 
             ElseIf value = "INT" Or value = "INTEGER" Then
-                If Me.Size = "" Or value > "11" Then
+                If Not Regex.IsMatch(_size, "^\d+$") OrElse Val(_size) > 11 Then
                     Me.Size = "11"
                 End If
             ElseIf value = "TEXT" Then
@@ -262,8 +264,8 @@ Imports System.Runtime.Serialization.Formatters.Binary
 
                 End If
                 ' Enabling auto-increment on a column with no key sets PRIMARY through KeyType.
-                ' That removes the table's other PRIMARY-typed fields, even when the flag itself
-                ' was refused.
+                ' That clears the key of the table's other PRIMARY-typed fields, even when the
+                ' flag itself was refused.
                 If Me.KeyType = "" Then
                     Me.KeyType = "PRIMARY"
                 End If
@@ -282,10 +284,7 @@ Imports System.Runtime.Serialization.Formatters.Binary
             If value = True Then
                 If (KeyType = "INDEX") Or (KeyType = "UNIQUE") Or (KeyType = "PRIMARY") Then
                     _null = False
-                Else
-                    _null = value
-                End If
-                If AutoIncrement = True Then
+                ElseIf AutoIncrement = True Then
                     _null = False
                 Else
                     _null = value
@@ -350,9 +349,13 @@ Imports System.Runtime.Serialization.Formatters.Binary
             If value <> "" Then
                 _null = 0
                 If value = "PRIMARY" Then
-                    ' Every field in FieldTable.Fields whose key type is PRIMARY is removed before
-                    ' this one takes it. Clearing the key later does not bring them back.
-                    FieldTable.Fields.RemoveAll(Function(g) g.KeyType.ToUpper() = "PRIMARY")
+                    ' Every other field in FieldTable.Fields whose key type is PRIMARY loses its key
+                    ' before this one takes it. Clearing the key later does not restore theirs.
+                    For Each g As TableField In FieldTable.Fields
+                        If g IsNot Me AndAlso g.KeyType.ToUpper() = "PRIMARY" Then
+                            g.KeyType = ""
+                        End If
+                    Next
                 End If
                 _keytype = value
 
