@@ -29,6 +29,7 @@ Public Class RecordDeleteSettingEditor
             ' Assign the value returned by the form to the return object
             value = myEditor.DelSettings
         End If
+        myEditor.Dispose()
 
         Return value
     End Function
@@ -63,6 +64,7 @@ Public Class SendMailActionEditor
             ' Assign the value returned by the form to the return object
             value = myEditor.MailSettings
         End If
+        myEditor.Dispose()
 
         Return value
     End Function
@@ -96,6 +98,7 @@ Public Class MenuDataSourceEditor
             ' Assign the value returned by the form to the return object
             value = myEditor.SqlText
         End If
+        myEditor.Dispose()
 
         Return value
     End Function
@@ -128,6 +131,7 @@ Public Class MenuItemsEditor
             ' Assign the value returned by the form to the return object
             value = myEditor.MenuList
         End If
+        myEditor.Dispose()
 
         Return value
     End Function
@@ -160,6 +164,7 @@ Public Class EmailSettingsEditor
             ' Assign the value returned by the form to the return object
             value = myEditor.EmailSettings
         End If
+        myEditor.Dispose()
 
         Return value
     End Function
@@ -193,6 +198,7 @@ Public Class ModelActionEditor
             ' Assign the value returned by the form to the return object
             value = myEditor.Statement
         End If
+        myEditor.Dispose()
 
         Return value
     End Function
