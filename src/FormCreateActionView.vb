@@ -110,10 +110,13 @@ Public Class FormCreateActionView
                 Dim tbl As New DataTable
                 Dim db = FormHome.GetSelectedDatabase()
                 db.Connect()
-                Dim rd = db.ExecuteReader(s)
-                tbl.Load(rd)
-                DataGridView1.DataSource = tbl
-                db.Close()
+                Try
+                    Dim rd = db.ExecuteReader(s)
+                    tbl.Load(rd)
+                    DataGridView1.DataSource = tbl
+                Finally
+                    db.Close()
+                End Try
             End If
 
         Catch ex As Exception

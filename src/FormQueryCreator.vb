@@ -44,9 +44,9 @@ Public Class FormQueryCreator
             End If
 
             If FormHome.IsSqlQuery(strQuery) Then
+                Dim gdb As iDB = FormHome.GetSelectedDatabase
                 Try
 
-                    Dim gdb As iDB = FormHome.GetSelectedDatabase
                     gdb.Connect()
 
                     Dim iReader = gdb.ExecuteReader(strQuery)
@@ -55,10 +55,11 @@ Public Class FormQueryCreator
 
                     ResultDataGridView.DataSource = dt
 
-                    gdb.Close()
                 Catch ex As Exception
                     ResultDataGridView.DataSource = Nothing
                     MessageBox.Show(ex.Message)
+                Finally
+                    gdb.Close()
                 End Try
 
             End If
