@@ -92,13 +92,13 @@ Public Class PostgreDB
 
 
     Public Function CreateDBViewQuery(Viewname As String, sql As String) Implements iDB.CreateDBViewQuery
-        Dim DBConnection2 As New NpgsqlConnection(PgConnectionString())
+        Using DBConnection2 As New NpgsqlConnection(PgConnectionString())
         DBConnection2.Open()
         Dim createviewsql As String = "CREATE OR REPLACE VIEW " & Viewname & " AS " & sql
         Dim cmd As New NpgsqlCommand(createviewsql, DBConnection2)
         Dim r As Integer = cmd.ExecuteNonQuery()
-        DBConnection2.Close()
         Return r
+        End Using
     End Function
     ''' <summary>
     ''' Columns in ordinal order with type (with its length, e.g. character varying(100)),
@@ -108,6 +108,7 @@ Public Class PostgreDB
     ''' </summary>
     Public Function ExplainTablesFields(Table As DBTable) As List(Of TableField) Implements iDB.ExplainTablesFields
         Dim Fields As New List(Of TableField)
+        Dim dr As NpgsqlDataReader = Nothing
         Try
             Dim query As String = "SELECT a.attname::text, format_type(a.atttypid, a.atttypmod), " &
                 "COALESCE(pg_get_expr(d.adbin, d.adrelid), ''), NOT a.attnotnull, " &
@@ -118,7 +119,7 @@ Public Class PostgreDB
                 "WHERE a.attrelid = to_regclass(quote_ident(@TableName)) AND a.attnum > 0 AND NOT a.attisdropped ORDER BY a.attnum"
             Dim cmd As New NpgsqlCommand(query, DBConnection)
             cmd.Parameters.AddWithValue("@TableName", Table.Name)
-            Dim dr As NpgsqlDataReader = cmd.ExecuteReader
+            dr = cmd.ExecuteReader
             While dr.Read()
                 Dim fname As String = dr.GetString(0)
                 If AppConst.DBExcludeFields.Contains(fname.ToLower) = False Then
@@ -143,9 +144,10 @@ Public Class PostgreDB
                     FormHome.LoginRegistrationConfig.EvvaNexPseudoFields.Add(Table.Name & "--" & fname.ToLower)
                 End If
             End While
-            dr.Close()
         Catch e As Exception
             MsgBox(e.Message)
+        Finally
+            If dr IsNot Nothing Then dr.Close()
         End Try
         Return Fields
 
@@ -166,24 +168,24 @@ Public Class PostgreDB
         Return cmd.ExecuteReader()
     End Function
     Public Function DropDatabseView(ViewName As String) Implements iDB.DropDatabseView
-        Dim DBConnection2 As New NpgsqlConnection(PgConnectionString())
+        Using DBConnection2 As New NpgsqlConnection(PgConnectionString())
         DBConnection2.Open()
         Dim cmd As New NpgsqlCommand("DROP VIEW " & ViewName, DBConnection2)
         Dim r As Integer = cmd.ExecuteNonQuery()
-        DBConnection2.Close()
         Return r
+        End Using
     End Function
     Public Function ExecuteNonReader(CommandText As String) Implements iDB.ExecuteNonReader
-        Dim DBConnection2 As New NpgsqlConnection(PgConnectionString())
+        Using DBConnection2 As New NpgsqlConnection(PgConnectionString())
         DBConnection2.Open()
         Dim cmd As New NpgsqlCommand(CommandText, DBConnection2)
         Dim r As Integer = cmd.ExecuteNonQuery()
-        DBConnection2.Close()
         Return r
+        End Using
     End Function
     Public Function ListTableFieldValue(CommandText As String, field As String) As List(Of String) Implements iDB.ListTableFieldValue
 
-        Dim Dbconnection2 As New NpgsqlConnection(PgConnectionString())
+        Using Dbconnection2 As New NpgsqlConnection(PgConnectionString())
         Dbconnection2.Open()
         Dim cmd As New NpgsqlCommand(CommandText, Dbconnection2)
         Dim dr As NpgsqlDataReader = cmd.ExecuteReader
@@ -192,7 +194,7 @@ Public Class PostgreDB
         While dr.Read()
             values.Add(dr(field).ToString())
         End While
-        Dbconnection2.Close()
         Return values
+        End Using
     End Function
 End Class
