@@ -74,8 +74,11 @@ Public Class FormChangeDataBaseConnection
                 Me.Cursor = Cursors.Default
             End If
         Catch ex As Exception
-
-
+            Me.Cursor = Cursors.Default
+            MsgBox(ex.Message)
+            If ActiveDB IsNot Nothing Then
+                ActiveDB.Close()
+            End If
         End Try
 
 
