@@ -16,8 +16,8 @@ Public Class FormQueryTable
                     FormQueryCreator.Builder.Fields.RemoveAt(i)
                 End If
             Next
-            ' The closed table's name goes back into TableList.
-            FormQueryCreator.TableList.Add(Table.TableName)
+            ' The closed table's name goes back into TableList, without the quotes that Builder uses.
+            FormQueryCreator.TableList.Add(Table.TableName.Trim("`"c))
             FormQueryCreator.UpdateTableList()
             FormQueryCreator.DeleteJoinGraph(Table.TableName)
         Catch ex As Exception
