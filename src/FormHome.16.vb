@@ -139,7 +139,7 @@ Partial Public Class FormHome
             End If
 
             For Each t As DBTable In ActiveTables
-                Dim DirName = t.Name.ToLower
+                Dim DirName = SanitizeStringVariable(t.Name, "_").ToLower
                 For Each p As ActionPage In t.ActionPages
                     ' Pages with empty ViewCode produce no view file, so they get no entry.
                     If p.ViewCode <> "" Then
