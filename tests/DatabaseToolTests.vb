@@ -99,6 +99,17 @@ Public Class DatabaseToolTests
         Assert.DoesNotContain("email", cols)
         Assert.Equal("text", ColumnTypes(engine, database, file, "customers")("name"))
         Assert.Equal(1, CountRows(engine, database, file, "SELECT COUNT(*) FROM customers WHERE name = 'Ada' AND mobile IS NULL"))
+
+        ' A default given to amount keeps its two decimals, and syncing it again raises no size warning.
+        OnShown(Of FormManageDb)(
+            Sub(f)
+                ClickNode(f.TreeViewComponents.Nodes("Tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "orders"))
+                f.Acttable.Fields.First(Function(x) x.FieldName = "amount").DefaultValue = "0"
+                f.Button2.PerformClick()
+            End Sub)
+        home.BtnManageDB.PerformClick()
+        If engine = "mysql" Then Assert.Equal("decimal(10,2)", ColumnTypes(engine, database, file, "orders")("amount")) ' SQLite columns are written without sizes
+        Assert.DoesNotContain(Messages, Function(m) m.StartsWith("Value Must Be"))
     End Sub
 
     <Fact>
@@ -143,6 +154,23 @@ Public Class DatabaseToolTests
         ClickNode(idnode, MouseButtons.Right)
         home.RemovePrimaryKeyToolStripMenuItem.PerformClick()
         Assert.False(view.HasPrimaryKey)
+        ' A right click on its id sets the key while a field of customers is still selected.
+        home.DatabaseTreeView.SelectedNode = TableNode(home, "tables", "customers").Nodes(0)
+        ClickNode(TableNode(home, "views", "v_orders").Nodes.Cast(Of TreeNode).First(Function(n) n.Text.StartsWith("id")), MouseButtons.Right)
+        home.SetAsPrimaryKeyToolStripMenuItem.PerformClick()
+        Assert.Equal("id", view.PrimaryKey)
+
+        ' A statement that the database refuses leaves the view and its name as they were.
+        home.DatabaseTreeView.SelectedNode = TableNode(home, "views", "v_orders")
+        OnShown(Of FormUpdateView)(Sub(f)
+                                       f.TextBox1.Text = "v_broken"
+                                       f.FormSqlEditor1.sqleditor_fctb.Text = "SELECT missing FROM orders"
+                                       f.Button1.PerformClick()
+                                       f.DialogResult = DialogResult.Cancel
+                                   End Sub)
+        home.UpdateDatabaseView.PerformClick()
+        Assert.Equal(1, CountRows("mysql", "shop_views", "", "SELECT COUNT(*) FROM information_schema.VIEWS WHERE TABLE_SCHEMA = 'shop_views' AND TABLE_NAME = 'v_orders'"))
+        Assert.DoesNotContain(home.ProjectMenuList, Function(m) m.path = "v_broken")
 
         ' Renamed, then dropped.
         home.DatabaseTreeView.SelectedNode = TableNode(home, "views", "v_orders")
