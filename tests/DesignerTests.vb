@@ -86,6 +86,12 @@ Public Class DesignerTests
         ' The page's own header goes.
         SelectNode(home, "Header")
         home.ButtonDeletePageComponent.PerformClick()
+        ' With rows added, the first row dragged onto the last one stands in the page where the tree shows it.
+        DoubleClickPalette(home, Palette(home, "layout", "Row"))
+        DoubleClickPalette(home, Palette(home, "layout", "Row"))
+        Dim rows = home.TreeViewPageComponents.Nodes
+        Drop(home, rows(0), rows(rows.Count - 1))
+        Assert.Equal(rows.Cast(Of TreeNode).Select(Function(n) n.Tag), home.DashboardPages.First(Function(d) d.Name.ToLower = "home").PageSection)
         home.TabControlWholePage.SelectedIndex = 0
         PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,
