@@ -148,6 +148,7 @@ Public Class DesignerTests
         home.BtnRemoveDashboard.PerformClick()
         Assert.Contains("Are you sure you want to remove this page", Messages)
         Assert.DoesNotContain("manager", home.DashboardPages.Select(Function(d) d.Name))
+        Assert.DoesNotContain("manager", home.PageCombobox.Items.Cast(Of Object).Select(Function(i) i.ToString()))
         ' A duplicated page is a sub-view page: it can be removed (its menu entries stay, as the code says).
         home.TabControlWholePage.SelectedIndex = 0
         home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "customers")
