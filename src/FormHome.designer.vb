@@ -3,7 +3,7 @@ Partial Class FormHome
     Inherits System.Windows.Forms.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer.
-    '`components` is declared in FormHome.10.vb and disposed by the Dispose override in FormHome.23.vb.
+    '`components` is declared in FormHome.ComponentTags.vb and disposed by the Dispose override in FormHome.ToolbarHandlers.vb.
     'Controls that no code uses and that have no natural place (SplitContainer6, SplitContainerPageControlProperties,
     'RichTextBox1, Panel11, Panel15, Panel16, ActActionPageInlineEditPanel, two separators) are created but not placed.
     <System.Diagnostics.DebuggerStepThrough()>
@@ -398,7 +398,7 @@ Partial Class FormHome
         Me.ConnectedDatabaseLabel.Dock = DockStyle.Fill
         Me.ConnectedDatabaseLabel.TextAlign = ContentAlignment.MiddleLeft
         '
-        'DatabaseTreeView: roots looked up by Name (FormHome.2.vb UpdateDatabaseTreeView)
+        'DatabaseTreeView: roots looked up by Name (FormHome.ProjectConnect.vb UpdateDatabaseTreeView)
         '
         Me.DatabaseTreeView.CheckBoxes = True
         Me.DatabaseTreeView.ContextMenuStrip = Me.DBTreeViewContextMenu
@@ -549,7 +549,7 @@ Partial Class FormHome
         Me.ToolStrip6.Items.AddRange(New ToolStripItem() {Me.ToolStripButton17})
         Me.ToolStripButton17.Text = "Master Detail"
         '
-        'TabControlPageControlProperties: pages selected by Name (FormHome.3.vb SetActActionFieldsDataSource)
+        'TabControlPageControlProperties: pages selected by Name (FormHome.FieldProperties.vb SetActActionFieldsDataSource)
         '
         Me.TabControlPageControlProperties.Controls.Add(Me.TabPageFormTag)
         Me.TabControlPageControlProperties.Controls.Add(Me.TabPageListTag)
@@ -573,7 +573,7 @@ Partial Class FormHome
         Me.FlowLayoutPanel1.Dock = DockStyle.Top
         Me.Label8.AutoSize = True
         Me.Label8.Text = "Form Control:"
-        ' The caption of a radio button is stored as the field's FormTag (FormHome.4.vb).
+        ' The caption of a radio button is stored as the field's FormTag (FormHome.PageProperties.vb).
         Me.RadioButtonTextboxField.AutoSize = True
         Me.RadioButtonTextboxField.Text = "Textbox"
         Me.RadioButtonSelectField.AutoSize = True
@@ -620,7 +620,7 @@ Partial Class FormHome
         Me.Label18.Dock = DockStyle.Fill
         Me.Label18.Text = "Components"
         Me.Label18.TextAlign = ContentAlignment.MiddleLeft
-        ' Palette: the root Name is the category, the Tag of a child the component (FormHome.21.vb CreateNewDashboardComponentNode).
+        ' Palette: the root Name is the category, the Tag of a child the component (FormHome.PageTreeSelection.vb CreateNewDashboardComponentNode).
         Me.TreeViewComponents.Dock = DockStyle.Fill
         Me.TreeViewComponents.HideSelection = False
         Me.TreeViewComponents.ImageList = Me.ImageList2
