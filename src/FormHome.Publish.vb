@@ -186,8 +186,8 @@ Partial Public Class FormHome
                 Dim plugincss = CodeViews("smartwizardplugincss")
                 col.Code = ReplacePseudoCode(col.Code, "smartwizardpluginjs", pluginjs, False, False)
                 col.Code = ReplacePseudoCode(col.Code, "smartwizardplugincss", plugincss, False, False)
-                Dim dateplugininitjs As String = CodeViews("smartwizardplugininitjs")
-                CustomJsHelperCode = ReplacePseudoCode(CustomJsHelperCode, "smartwizardplugininitjs", dateplugininitjs, False, False)
+                Dim wizardplugininitjs As String = CodeViews("smartwizardplugininitjs")
+                CustomJsHelperCode = ReplacePseudoCode(CustomJsHelperCode, "smartwizardplugininitjs", wizardplugininitjs, False, False)
             End If
 
             If IncludeRangeSliderPlugin Then
@@ -201,10 +201,10 @@ Partial Public Class FormHome
 
             If Includeselectizeditor Then
                 'includes selectize dropdown
-                Dim selectizepluginjs = CodeViews("selectizeplugincss")
-                Dim selectizeplugincss = CodeViews("selectizepluginjs")
-                col.Code = ReplacePseudoCode(col.Code, "selectizeplugincss", selectizepluginjs, False, False)
-                col.Code = ReplacePseudoCode(col.Code, "selectizepluginjs", selectizeplugincss, False, False)
+                Dim selectizeplugincss = CodeViews("selectizeplugincss")
+                Dim selectizepluginjs = CodeViews("selectizepluginjs")
+                col.Code = ReplacePseudoCode(col.Code, "selectizeplugincss", selectizeplugincss, False, False)
+                col.Code = ReplacePseudoCode(col.Code, "selectizepluginjs", selectizepluginjs, False, False)
                 CustomJsHelperCode = ReplacePseudoCode(CustomJsHelperCode, "selectizeplugininit", CodeViews("selectizeplugininit"), False, False)
             End If
 

@@ -55,29 +55,29 @@ Partial Public Class FormHome
 
         MenuName = SanitizeStringVariable(MenuName, "_")
         Dim menuString As New List(Of String)
-        Dim lbl = ""
-        Dim val = ""
+        Dim optionValue = ""
+        Dim optionLabel = ""
         Dim ix = 0
         For Each opt In menuItems
             ix += 1
-            lbl = opt.ToString.Trim
-            val = lbl
+            optionValue = opt.ToString.Trim
+            optionLabel = optionValue
 
             ' Only the first two colon-separated parts are used, so "a:b:c" keeps "a" and "b". If
             ' one side is empty it takes the other side's text.
-            If lbl.Contains(":") Then
-                Dim optA = lbl.Split(":")
-                val = optA(1)
-                lbl = optA(0)
+            If optionValue.Contains(":") Then
+                Dim optA = optionValue.Split(":")
+                optionLabel = optA(1)
+                optionValue = optA(0)
 
-                If lbl <> "" And val = "" Then
-                    val = lbl
-                ElseIf lbl = "" And val <> "" Then
-                    lbl = val
+                If optionValue <> "" And optionLabel = "" Then
+                    optionLabel = optionValue
+                ElseIf optionValue = "" And optionLabel <> "" Then
+                    optionValue = optionLabel
                 End If
             End If
 
-            If lbl <> "" And val <> "" Then
+            If optionValue <> "" And optionLabel <> "" Then
 
 
                 ' The text before the colon fills the value placeholder and the text after it
@@ -85,8 +85,8 @@ Partial Public Class FormHome
                 ' empty after trimming are skipped.
                 Dim menuOptionTemplate As String = CodeSys("menuoptionconstruct")
 
-                menuOptionTemplate = ReplacePseudoCode(menuOptionTemplate, "label", val)
-                menuOptionTemplate = ReplacePseudoCode(menuOptionTemplate, "value", lbl)
+                menuOptionTemplate = ReplacePseudoCode(menuOptionTemplate, "label", optionLabel)
+                menuOptionTemplate = ReplacePseudoCode(menuOptionTemplate, "value", optionValue)
                 menuString.Add(menuOptionTemplate)
             End If
         Next
@@ -493,10 +493,10 @@ Partial Public Class FormHome
                 ' missing marker makes IndexOf return -1 and Substring throw, which skips the
                 ' whole master page in the caller.
                 Dim fStartIx = xHtml.IndexOf("<!--[main-form-start]-->")
-                Dim fEndIx = xHtml.IndexOf("<!--[main-form-end]-->") - fStartIx
+                Dim formLength = xHtml.IndexOf("<!--[main-form-end]-->") - fStartIx
 
                 Dim formPanelCode As String = CodeViews("subformwrapper")
-                formPanelCode = ReplacePseudoCode(formPanelCode, "formcomponents", xHtml.Substring(fStartIx, fEndIx))
+                formPanelCode = ReplacePseudoCode(formPanelCode, "formcomponents", xHtml.Substring(fStartIx, formLength))
                 formPanelCode = ReplacePseudoCode(formPanelCode, "formtitle", AddPage.AddPageProperty.PageTitle)
                 If AddPage.AddPageProperty.FormLayoutType = FormLayoutType.DynamicTableRow Then
                     ' Child form fields are renamed to arrays keyed by table, so name="title"
@@ -518,8 +518,8 @@ Partial Public Class FormHome
                     ' The row template runs from "<template " up to, but not including, the
                     ' closing row-template comment.
                     fStartIx = xHtml.IndexOf("<template ")
-                    fEndIx = xHtml.IndexOf("<!--[/table row template]-->") - fStartIx
-                    rTemp = xHtml.Substring(fStartIx, fEndIx)
+                    formLength = xHtml.IndexOf("<!--[/table row template]-->") - fStartIx
+                    rTemp = xHtml.Substring(fStartIx, formLength)
                     If AddPage.AddPageProperty.FormLayoutType = FormLayoutType.DynamicTableRow Then
                         rTemp = Regex.Replace(rTemp, "\sname=\""(.*?\?>)(.*?)\""", $" name=""{AddPage.Table.Name.ToLower()}[$1]$2""")
 
