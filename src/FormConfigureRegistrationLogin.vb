@@ -71,7 +71,7 @@ Public Class FormConfigureRegistrationLogin
                 Catch ex As System.Exception
                     MsgBox(ex.Message)
                 End Try
-                Dim JoinTablePasswordFormField As ActionFormField = Nothing
+                Dim LoginPasswordFormField As ActionFormField = Nothing
                 ' Page types are compared in lower case, so "Add" and "add" are treated the same.
                 For Each p In LoginTable.ActionPages
                     If p.Type.ToLower = "add" Then
@@ -82,7 +82,7 @@ Public Class FormConfigureRegistrationLogin
                         p.FormFields.FirstOrDefault(Function(m) m.FieldName = FormHome.LoginRegistrationConfig.PasswordField).TextBoxPasswordProperties.PasswordConfirmation = True
                         ' Holds the password field of the last "add" page visited; its length is
                         ' checked further down.
-                        JoinTablePasswordFormField = p.FormFields.FirstOrDefault(Function(m) m.FieldName = FormHome.LoginRegistrationConfig.PasswordField)
+                        LoginPasswordFormField = p.FormFields.FirstOrDefault(Function(m) m.FieldName = FormHome.LoginRegistrationConfig.PasswordField)
                         If FormHome.LoginRegistrationConfig.EmailField <> "" Then
 
                             p.FormFields.FirstOrDefault(Function(m) m.FieldName = FormHome.LoginRegistrationConfig.EmailField).FormTag = "Textbox"
@@ -165,8 +165,8 @@ Public Class FormConfigureRegistrationLogin
                 End Try
                 Try
 
-                    If JoinTablePasswordFormField IsNot Nothing Then
-                        If Val(JoinTablePasswordFormField.MaxLength) < 60 Then
+                    If LoginPasswordFormField IsNot Nothing Then
+                        If Val(LoginPasswordFormField.MaxLength) < 60 Then
                             Dim DB = FormHome.GetSelectedDatabase
 
                             DB.Connect()
@@ -174,7 +174,7 @@ Public Class FormConfigureRegistrationLogin
                                 DB.ModifyColumn(LoginTable.Name, FormHome.LoginRegistrationConfig.PasswordField, "VARCHAR(255) NULL")
                                 ' Keeps the field's MaxLength in step with the widened database
                                 ' column.
-                                JoinTablePasswordFormField.MaxLength = "255"
+                                LoginPasswordFormField.MaxLength = "255"
                             Finally
                                 DB.Close()
                             End Try
@@ -270,10 +270,10 @@ Public Class FormConfigureRegistrationLogin
 
                     Dim sidebar = New MainPageComponent("Index", "Login")
                     sidebar.WrapperClass = "bg-light p-3"
-                    Dim Accordion = New SectionsColumnsComponents
-                    Accordion.ColumnWidth = "col-md-4"
-                    Accordion.Components.Add(New DashboardComponents(sidebar, "MainPage"))
-                    FormHome.IndexPageSections.First.Components.Add(Accordion)
+                    Dim loginColumn = New SectionsColumnsComponents
+                    loginColumn.ColumnWidth = "col-md-4"
+                    loginColumn.Components.Add(New DashboardComponents(sidebar, "MainPage"))
+                    FormHome.IndexPageSections.First.Components.Add(loginColumn)
                 End If
                 ' Rebuilt from the checked items on every confirm. Entries are lower-case
                 ' "table/page" keys, as built in Load.

@@ -19,7 +19,7 @@ Partial Public Class FormHome
         ' Returns True only when the whole pass runs without an exception. Any error shows its
         ' stack trace and returns False.
         Me.Cursor = Cursors.WaitCursor
-        Dim DbisSrynced As Boolean = False
+        Dim dbIsSynced As Boolean = False
         Dim MainDBOpen As Boolean = False
         Dim OpenTableDB As iDB = Nothing
         Try
@@ -211,7 +211,7 @@ Partial Public Class FormHome
             End If
             ActiveDB.Close()
             MainDBOpen = False
-            DbisSrynced = True
+            dbIsSynced = True
             ' The grid is unbound because the field objects it showed may have been removed.
             ActiveActionFieldsDataGridView.DataSource = Nothing
             FlashFooterMsg("Database Syncing Completed Successfully !")
@@ -235,7 +235,7 @@ Partial Public Class FormHome
             MsgBox(ex.StackTrace)
         End Try
         Me.Cursor = Cursors.Default
-        Return DbisSrynced
+        Return dbIsSynced
     End Function
 
     Private Sub BtnAddDashboard_Click(sender As Object, e As EventArgs) Handles BtnAddDashboard.Click

@@ -105,9 +105,9 @@ Partial Public Class FormHome
                     For Each cdf In ActiveTb.Fields
                         ' A live column is kept when the design table or the field rename list has
                         ' a field of that name. Otherwise it is dropped.
-                        Dim ii As Boolean = UNT.Fields.Exists(Function(g) g.FieldName = cdf.FieldName)
-                        Dim imre As Boolean = Renamefieldlist.Exists(Function(g) g.OldFieldName = cdf.FieldName)
-                        If ii = False And imre = False Then
+                        Dim inDesign As Boolean = UNT.Fields.Exists(Function(g) g.FieldName = cdf.FieldName)
+                        Dim isRenamed As Boolean = Renamefieldlist.Exists(Function(g) g.OldFieldName = cdf.FieldName)
+                        If inDesign = False And isRenamed = False Then
                             AllDropTableFieldCommand &= DropDBTableFIeld(cdf)
                         End If
                     Next
@@ -129,11 +129,11 @@ Partial Public Class FormHome
                 ' Only entries whose type text contains "table" (any case) can be dropped. All
                 ' other entries are never dropped.
                 If df.Type.ToLower.Contains("table") Then
-                    Dim dumy = UnSyncTbs.FirstOrDefault(Function(gds) gds.Name = df.Name)
+                    Dim designTable = UnSyncTbs.FirstOrDefault(Function(gds) gds.Name = df.Name)
                     ' Label is the current name and Value the new name, as in the RENAME
                     ' statements below. A table that is about to be renamed is not dropped.
-                    Dim imre As Boolean = Renametablelist.Exists(Function(g) g.Label = df.Name)
-                    If dumy Is Nothing And imre = False Then
+                    Dim isRenamed As Boolean = Renametablelist.Exists(Function(g) g.Label = df.Name)
+                    If designTable Is Nothing And isRenamed = False Then
                         'drop the table from database as it is removed from project too
                         AllDropTableCommand &= DropDBTable(df)
                     End If
@@ -271,9 +271,9 @@ Partial Public Class FormHome
 
                     'check fields to drop from table 
                     For Each cdf In ActiveTb.Fields
-                        Dim ii As Boolean = UNT.Fields.Exists(Function(g) g.FieldName = cdf.FieldName)
-                        Dim imre As Boolean = Renamefieldlist.Exists(Function(g) g.OldFieldName = cdf.FieldName)
-                        If ii = False And imre = False Then
+                        Dim inDesign As Boolean = UNT.Fields.Exists(Function(g) g.FieldName = cdf.FieldName)
+                        Dim isRenamed As Boolean = Renamefieldlist.Exists(Function(g) g.OldFieldName = cdf.FieldName)
+                        If inDesign = False And isRenamed = False Then
                             AllDropTableFieldCommand &= DropDBTableFIeldPostgre(cdf)
                         End If
                     Next
@@ -294,9 +294,9 @@ Partial Public Class FormHome
             'check for table to drop 
             For Each df In ActiveTables
                 If df.Type.ToLower.Contains("table") Then
-                    Dim dumy = UnSyncTbs.FirstOrDefault(Function(gds) gds.Name = df.Name)
-                    Dim imre As Boolean = Renametablelist.Exists(Function(g) g.Label = df.Name)
-                    If dumy Is Nothing And imre = False Then
+                    Dim designTable = UnSyncTbs.FirstOrDefault(Function(gds) gds.Name = df.Name)
+                    Dim isRenamed As Boolean = Renametablelist.Exists(Function(g) g.Label = df.Name)
+                    If designTable Is Nothing And isRenamed = False Then
                         'drop the table from database as it is removed from project too
                         AllDropTableCommand &= DropDBTablePostgre(df)
                     End If
@@ -408,9 +408,9 @@ Partial Public Class FormHome
 
                     'check fields to drop from table 
                     For Each cdf In ActiveTb.Fields
-                        Dim ii As Boolean = UNT.Fields.Exists(Function(g) g.FieldName = cdf.FieldName)
-                        Dim imre As Boolean = Renamefieldlist.Exists(Function(g) g.OldFieldName = cdf.FieldName)
-                        If ii = False And imre = False Then
+                        Dim inDesign As Boolean = UNT.Fields.Exists(Function(g) g.FieldName = cdf.FieldName)
+                        Dim isRenamed As Boolean = Renamefieldlist.Exists(Function(g) g.OldFieldName = cdf.FieldName)
+                        If inDesign = False And isRenamed = False Then
                             AreRecreating = True
                             Exit For
                         End If
@@ -475,9 +475,9 @@ Partial Public Class FormHome
             'check for table to drop 
             For Each df In ActiveTables
                 If df.Type.ToLower.Contains("table") Then
-                    Dim dumy = UnSyncTbs.FirstOrDefault(Function(gds) gds.Name = df.Name)
-                    Dim imre As Boolean = Renametablelist.Exists(Function(g) g.Label = df.Name)
-                    If dumy Is Nothing And imre = False Then
+                    Dim designTable = UnSyncTbs.FirstOrDefault(Function(gds) gds.Name = df.Name)
+                    Dim isRenamed As Boolean = Renametablelist.Exists(Function(g) g.Label = df.Name)
+                    If designTable Is Nothing And isRenamed = False Then
                         'drop the table from database as it is removed from project too
                         AllDropTableCommand &= DropDBTableSqlite(df)
                     End If

@@ -313,10 +313,10 @@ Partial Public Class FormHome
     End Sub
 
     Public Function SetComponentShowCondition(Pcode As String, Varname As String) As String
-        Dim JoinCond As String = CodeViews("componentshowcondition")
+        Dim showCondition As String = CodeViews("componentshowcondition")
         ' The caller passes the variable name without "$"; "can_edit" becomes "$can_edit".
-        JoinCond = ReplacePseudoCode(JoinCond, "varname", "$" & Varname, False, False)
-        Return JoinCond & Pcode & CodeViews("componentshowconditionclose")
+        showCondition = ReplacePseudoCode(showCondition, "varname", "$" & Varname, False, False)
+        Return showCondition & Pcode & CodeViews("componentshowconditionclose")
     End Function
 
     ''' <summary>

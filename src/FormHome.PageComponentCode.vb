@@ -379,10 +379,10 @@ Partial Public Class FormHome
         ' When soft delete is off the placeholder is still replaced with an empty string, so no
         ' soft delete statement is emitted.
         If dbtb.EnbleSoftDelete Then
-            Dim idelted As String = CodeActions("softdeletestatement")
-            idelted = ReplacePseudoCode(idelted, "deletefieldname", dbtb.DeletedFieldName, False, False)
-            idelted = ReplacePseudoCode(idelted, "deletevalue", dbtb.DeletedFieldValue, False, False)
-            classCode = ReplacePseudoCode(classCode, "softdeletestatement", idelted, False, False)
+            Dim softDeleteStatement As String = CodeActions("softdeletestatement")
+            softDeleteStatement = ReplacePseudoCode(softDeleteStatement, "deletefieldname", dbtb.DeletedFieldName, False, False)
+            softDeleteStatement = ReplacePseudoCode(softDeleteStatement, "deletevalue", dbtb.DeletedFieldValue, False, False)
+            classCode = ReplacePseudoCode(classCode, "softdeletestatement", softDeleteStatement, False, False)
         Else
             classCode = ReplacePseudoCode(classCode, "softdeletestatement", "", False, False)
         End If

@@ -240,14 +240,14 @@ Partial Public Class FormHome
 
                     ' True when this column holds the MainPage component. The column is then
                     ' locked against deletion.
-                    Dim CanAddMainPage = False
+                    Dim holdsMainPage = False
                     For Each pcomp As DashboardComponents In ActiveComp.Components
                         If pcomp.CompType = "MainPage" Then
-                            CanAddMainPage = True
+                            holdsMainPage = True
                             Exit For
                         End If
                     Next
-                    If CanAddMainPage = True Then
+                    If holdsMainPage = True Then
 
                         ButtonDeletePageComponent.Enabled = False
                         MenuDeleteComponent.Enabled = False
@@ -386,7 +386,7 @@ Partial Public Class FormHome
                         Dim activetab = GetCurrentDesignTable()
                         ' IsPageComp becomes True only when the current table resolves.
                         If activetab IsNot Nothing Then
-                            Dim activeform = AppFunc.SanitizeStringVariable(activetab.Name, "_").ToLower
+                            Dim sanitizedTableName = AppFunc.SanitizeStringVariable(activetab.Name, "_").ToLower
                             If node.Tag = "SearchField" Then
                                 Dim searchcomp As New SearchComponent
                                 ' The search component stores the full "table/pagetype" link,
@@ -395,23 +395,23 @@ Partial Public Class FormHome
                                 dcomp = New DashboardComponents(searchcomp, "SearchField")
                             ElseIf node.Tag = "SelectField" Then
                                 Dim selectfield As New SelectFieldComponent
-                                selectfield.TableName = activeform
+                                selectfield.TableName = sanitizedTableName
                                 dcomp = New DashboardComponents(selectfield, "SelectField")
                             ElseIf node.Tag = "MultiChoiceField" Then
                                 Dim newfield As New MultiChoiceListComponent
-                                newfield.TableName = activeform
+                                newfield.TableName = sanitizedTableName
                                 dcomp = New DashboardComponents(newfield, "MultiChoiceField")
                             ElseIf node.Tag = "SingleChoiceField" Then
                                 Dim newfield As New SingleChoiceListComponent
-                                newfield.TableName = activeform
+                                newfield.TableName = sanitizedTableName
                                 dcomp = New DashboardComponents(newfield, "SingleChoiceField")
                             ElseIf node.Tag = "DropDownMenuField" Then
                                 Dim newfield As New DropDownMenuListComponent
-                                newfield.TableName = activeform
+                                newfield.TableName = sanitizedTableName
                                 dcomp = New DashboardComponents(newfield, "DropDownMenuField")
                             ElseIf node.Tag = "NavMenuField" Then
                                 Dim newfield As New NavMenuListComponent
-                                newfield.TableName = activeform
+                                newfield.TableName = sanitizedTableName
                                 dcomp = New DashboardComponents(newfield, "NavMenuField")
                             ElseIf node.Tag = "RangeField" Then
                                 Dim newfield As New RangeFieldComponent

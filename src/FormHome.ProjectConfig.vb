@@ -8,13 +8,13 @@ Partial Public Class FormHome
     ''' excluded login pages, the CSRF check and the page access manager.
     ''' </summary>
     Private Sub SetProjectSystemController()
-        Dim allrestrictedpages As String = ""
+        Dim openPages As String = ""
         For Each pagename As String In LoginRegistrationConfig.ExcludeAuthList
-            allrestrictedpages &= String.Format("'{0}', ", pagename)
+            openPages &= String.Format("'{0}', ", pagename)
         Next
         ' Trim removes the space after the last comma, then Trim(",") removes the comma. For
         ' example, index and login give 'index', 'login'. An empty list gives "".
-        allrestrictedpages = allrestrictedpages.Trim().Trim(",")
+        openPages = openPages.Trim().Trim(",")
 
         Dim allfileuploadsettings As String = ""
         If AllFormFilesSettings.Count > 0 Then
@@ -69,7 +69,7 @@ Partial Public Class FormHome
         ProjectSystemControllerCode = ReplacePseudoCode(ProjectSystemControllerCode, "allfileuploadsettings", allfileuploadsettings, False, False)
         ProjectSystemControllerCode = ReplacePseudoCode(ProjectSystemControllerCode, "auditlogcode", auditlogcode, False, False)
 
-        ProjectSystemSecureControllerCode = ReplacePseudoCode(ProjectSystemSecureControllerCode, "allpageexclude", allrestrictedpages, False, False)
+        ProjectSystemSecureControllerCode = ReplacePseudoCode(ProjectSystemSecureControllerCode, "allpageexclude", openPages, False, False)
         ProjectSystemControllerCode = ReplacePseudoCode(ProjectSystemControllerCode, "csrfcheckstatment", CodeActions("csrfcheckstatment"), False, False)
 
         'set project page access manager code filter
@@ -100,11 +100,11 @@ Partial Public Class FormHome
         ' Cloudinary config is added only when both ApiKey and CloudName are set. Otherwise its
         ' placeholder is removed at the end of this method.
         If SystemConfig.CloudinarySettings.ApiKey <> "" And SystemConfig.CloudinarySettings.CloudName <> "" Then
-            Dim clodunarycodeactions As String = CodeSys("cloudinaryconfig")
-            clodunarycodeactions = ReplacePseudoCode(clodunarycodeactions, "cloudinarycloudname", SystemConfig.CloudinarySettings.CloudName, False, False)
-            clodunarycodeactions = ReplacePseudoCode(clodunarycodeactions, "cloudinaryapikey", SystemConfig.CloudinarySettings.ApiKey, False, False)
-            clodunarycodeactions = ReplacePseudoCode(clodunarycodeactions, "cloudinaryappsecret", SystemConfig.CloudinarySettings.AppSecret, False, False)
-            ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "cloudinaryconfig", clodunarycodeactions, False, False)
+            Dim cloudinaryConfigCode As String = CodeSys("cloudinaryconfig")
+            cloudinaryConfigCode = ReplacePseudoCode(cloudinaryConfigCode, "cloudinarycloudname", SystemConfig.CloudinarySettings.CloudName, False, False)
+            cloudinaryConfigCode = ReplacePseudoCode(cloudinaryConfigCode, "cloudinaryapikey", SystemConfig.CloudinarySettings.ApiKey, False, False)
+            cloudinaryConfigCode = ReplacePseudoCode(cloudinaryConfigCode, "cloudinaryappsecret", SystemConfig.CloudinarySettings.AppSecret, False, False)
+            ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "cloudinaryconfig", cloudinaryConfigCode, False, False)
         End If
 
         ' SMTP is switched on only when both host and username are set.

@@ -82,18 +82,18 @@ Partial Public Class FormHome
         If tb.Fields.FindAll(Function(g) g.FieldName <> "").Count > 0 Then
 
             myQuery = "CREATE TABLE " + tb.Name + " ("
-            Dim indexQuestions As String = ""
+            Dim indexStatements As String = ""
             Dim flist As List(Of TableField) = tb.Fields.FindAll(Function(g) g.FieldName <> "")
             For Each fd As TableField In flist
                 myQuery += fd.FieldName + " " + CreateDbTableFieldPostgre(fd) + ","
                 If fd.KeyType = "INDEX" Then
-                    indexQuestions += "CREATE INDEX ON " + tb.Name + " (" + fd.FieldName + ");"
+                    indexStatements += "CREATE INDEX ON " + tb.Name + " (" + fd.FieldName + ");"
                 End If
 
             Next fd
             ' Trim removes the comma left after the last column.
             myQuery = myQuery.Trim(",")
-            myQuery += ");" + indexQuestions
+            myQuery += ");" + indexStatements
         End If
         Return myQuery
 
@@ -164,7 +164,7 @@ Partial Public Class FormHome
 
     Public Function AlterTableFieldsSqlite(ByVal tb As DBTable) As String
         Dim myQuery As String = ""
-        Dim indexQuestions As String = ""
+        Dim indexStatements As String = ""
         If tb.Fields.FindAll(Function(g) g.FieldName <> "").Count > 0 Then
 
             myQuery = "CREATE TABLE `" + tb.Name + "` ("
@@ -174,14 +174,14 @@ Partial Public Class FormHome
 
             Next fd
             myQuery = myQuery.Trim(",")
-            myQuery += ");" + indexQuestions
+            myQuery += ");" + indexStatements
         End If
         Return myQuery
 
     End Function
     Public Function CreateDbTableSqlite(ByVal tb As DBTable) As String
         Dim myQuery As String = ""
-        Dim indexQuestions As String = ""
+        Dim indexStatements As String = ""
         ' Fields with an empty name are skipped. If none are left, an empty string is returned.
         If tb.Fields.FindAll(Function(g) g.FieldName <> "").Count > 0 Then
 
@@ -192,16 +192,16 @@ Partial Public Class FormHome
                 ' Every field first drops "<field>_unique" with IF EXISTS, so the script can run
                 ' again on a database that already has that index. Only UNIQUE fields create it
                 ' again.
-                indexQuestions += "DROP INDEX IF EXISTS `" & fd.FieldName & "_unique`;"
+                indexStatements += "DROP INDEX IF EXISTS `" & fd.FieldName & "_unique`;"
 
                 If fd.KeyType = "UNIQUE" Then
-                    indexQuestions += "CREATE UNIQUE INDEX `" & fd.FieldName & "_unique` ON " + tb.Name + "  (`" & fd.FieldName & "`);"
+                    indexStatements += "CREATE UNIQUE INDEX `" & fd.FieldName & "_unique` ON " + tb.Name + "  (`" & fd.FieldName & "`);"
                 End If
             Next fd
             myQuery = myQuery.Trim(",")
             ' The index statements follow the closing ");" because they need the table to exist
             ' first.
-            myQuery += ");" + indexQuestions
+            myQuery += ");" + indexStatements
         End If
 
         Return myQuery

@@ -196,8 +196,8 @@ Public Class FormManageDb
                 n += 1
                 tblname = "table" + CStr(n)
             End While
-            Dim copy = New DBTable(tblname, "base table")
-            AllTables.Add(copy)
+            Dim newTable = New DBTable(tblname, "base table")
+            AllTables.Add(newTable)
             SelectedTreeIndex = AllTables.Count - 1
             UpdateTreeView()
             UpdateActiveFieldsDatagridView()

@@ -96,8 +96,8 @@ Public Class FormManagePermissions
                 ElseIf pg.Type.ToLower = "edit" Then
                     ' Edit pages change the role field on the table's first add page not named
                     ' userregister, not on the edit page itself.
-                    Dim RegPage = pg.Table.ActionPages.FirstOrDefault(Function(d) d.Type.ToLower = "add" And d.Name.ToLower <> "userregister").FormFields
-                    Dim LoginRoleField As ActionFormField = RegPage.FirstOrDefault(Function(m) m.FieldName = FormHome.LoginRegistrationConfig.RoleField)
+                    Dim AddPageFields = pg.Table.ActionPages.FirstOrDefault(Function(d) d.Type.ToLower = "add" And d.Name.ToLower <> "userregister").FormFields
+                    Dim LoginRoleField As ActionFormField = AddPageFields.FirstOrDefault(Function(m) m.FieldName = FormHome.LoginRegistrationConfig.RoleField)
                     If LoginRoleField IsNot Nothing Then
                         LoginRoleField.FormTag = "Select"
                         LoginRoleField.DataSource = UserRolesStr
@@ -131,8 +131,8 @@ Public Class FormManagePermissions
                         LoginField.DataSource = $"SELECT {RoleTbls.RoleID} AS value, {RoleTbls.RoleName} AS label FROM {RoleTbls.RoleTable}"
                     End If
                 ElseIf pg.Type.ToLower = "edit" Then
-                    Dim RegPage = pg.Table.ActionPages.FirstOrDefault(Function(d) d.Type.ToLower = "add" And d.Name.ToLower <> "userregister").FormFields
-                    Dim LoginField As ActionFormField = RegPage.FirstOrDefault(Function(m) m.FieldName = RoleTbls.UserRoleID)
+                    Dim AddPageFields = pg.Table.ActionPages.FirstOrDefault(Function(d) d.Type.ToLower = "add" And d.Name.ToLower <> "userregister").FormFields
+                    Dim LoginField As ActionFormField = AddPageFields.FirstOrDefault(Function(m) m.FieldName = RoleTbls.UserRoleID)
                     If LoginField IsNot Nothing Then
                         LoginField.FormTag = "Select"
                         LoginField.DataSource = $"SELECT {RoleTbls.RoleID} AS value, {RoleTbls.RoleName} AS label FROM {RoleTbls.RoleTable}"

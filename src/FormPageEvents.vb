@@ -13,17 +13,17 @@ Public Class FormPageEvents
     End Sub
 
     Sub LoadSnippets()
-        Dim tablesnd As TreeNode = Me.TreeViewCodeSnippets.Nodes(0)
+        Dim snippetsRoot As TreeNode = Me.TreeViewCodeSnippets.Nodes(0)
 
-        tablesnd.Nodes.Clear()
+        snippetsRoot.Nodes.Clear()
         ' Each snippet shows its Label and keeps its code in Tag for the double-click handler.
         For Each lbl In FormHome.CodeServerEvents
             Dim table As New TreeNode(lbl.Label)
             table.Tag = lbl.Value
-            tablesnd.Nodes.Add(table)
+            snippetsRoot.Nodes.Add(table)
         Next
 
-        tablesnd.ExpandAll()
+        snippetsRoot.ExpandAll()
 
     End Sub
 
@@ -190,71 +190,71 @@ Public Class FormPageEvents
                 ' Binding "Text" a second time without clearing throws. Clearing also stops the
                 ' editor from writing into the previously selected event's property.
                 sqleditor_fctb.DataBindings.Clear()
-                Dim query
+                Dim boundObject
 
 
                 If item = "BeforeAdd" Then
-                    query = action.AddPageProperty
+                    boundObject = action.AddPageProperty
                     lbltitle = "Php Statment to Execute Before Adding the Record"
                 ElseIf item = "AfterAdd" Then
                     lbltitle = "Php Statment to Execute After Adding the Record"
-                    query = action.AddPageProperty
+                    boundObject = action.AddPageProperty
 
                 ElseIf item = "BeforeUpdate" Then
-                    query = action.EditPageProperty
+                    boundObject = action.EditPageProperty
                     lbltitle = "Php Statment to Execute Before Updating the Record"
                 ElseIf item = "AfterUpdate" Then
-                    query = action.EditPageProperty
+                    boundObject = action.EditPageProperty
                     lbltitle = "Php Statment to Execute After Updating the Record"
 
                 ElseIf item = "BeforeDelete" Then
-                    query = action.DeletePageProperty
+                    boundObject = action.DeletePageProperty
                     lbltitle = "Php Statment to Execute Before Deleting the Record"
                 ElseIf item = "AfterDelete" Then
-                    query = action.DeletePageProperty
+                    boundObject = action.DeletePageProperty
                     lbltitle = "Php Statment to Execute After Deleting the Record"
 
                 ElseIf item = "BeforeView" Then
-                    query = action.ViewPageProperty
+                    boundObject = action.ViewPageProperty
                     lbltitle = "Php Statment to Execute Before Viewing the Record"
                 ElseIf item = "AfterView" Then
-                    query = action.ViewPageProperty
+                    boundObject = action.ViewPageProperty
                     lbltitle = "Php Statment to Execute After Viewing the Record"
 
                 ElseIf item = "BeforeList" Then
-                    query = action.ListPageProperty
+                    boundObject = action.ListPageProperty
                     lbltitle = "Php Statment to Execute Before Listing Records"
                 ElseIf item = "AfterList" Then
-                    query = action.ListPageProperty
+                    boundObject = action.ListPageProperty
                     lbltitle = "Php Statment to Execute After Listing Records"
 
                 ElseIf item = "AfterSearch" Then
-                    query = action.ListPageProperty
+                    boundObject = action.ListPageProperty
                     lbltitle = "Php Statment to Execute Before Searching Records"
 
                 ElseIf item = "BeforeSearch" Then
-                    query = action.ListPageProperty
+                    boundObject = action.ListPageProperty
                     lbltitle = "Php Statment to Execute Before Searching Records"
 
 
                 ElseIf item = "BeforeLogin" Then
-                    query = FormHome.LoginRegistrationConfig
+                    boundObject = FormHome.LoginRegistrationConfig
                     lbltitle = "Php Statment to Execute Before User Login"
 
                 ElseIf item = "AfterLogin" Then
-                    query = FormHome.LoginRegistrationConfig
+                    boundObject = FormHome.LoginRegistrationConfig
                     lbltitle = "Php Statment to Execute After User Login"
 
                 ElseIf item = "BeforeLogout" Then
-                    query = FormHome.LoginRegistrationConfig
+                    boundObject = FormHome.LoginRegistrationConfig
                     lbltitle = "Php Statment to Execute Before User Logout"
 
                 ElseIf item = "AfterLogout" Then
-                    query = FormHome.LoginRegistrationConfig
+                    boundObject = FormHome.LoginRegistrationConfig
                     lbltitle = "Php Statment to Execute After User Logout"
 
                 Else
-                    query = Nothing
+                    boundObject = Nothing
 
                 End If
                 If item <> "" Then
@@ -266,13 +266,13 @@ Public Class FormPageEvents
                     Me.WebBrowser1.DocumentText = fullform
                 End If
                 LabelActionTitle.Text = lbltitle
-                ' When query is Nothing the editor stays enabled but is bound to nothing, so typed
+                ' When boundObject is Nothing the editor stays enabled but is bound to nothing, so typed
                 ' text is not stored.
-                If Not query Is Nothing Then
+                If Not boundObject Is Nothing Then
                     ' The bound object must expose a property named "Action" plus the node text.
                     ' For example, "BeforeAdd" binds to ActionBeforeAdd on AddPageProperty.
                     Dim bindingMember = "Action" & item
-                    Me.sqleditor_fctb.DataBindings.Add("Text", query, bindingMember)
+                    Me.sqleditor_fctb.DataBindings.Add("Text", boundObject, bindingMember)
                 End If
 
             Else

@@ -271,9 +271,9 @@ Public Class FormQueryCreator
                 If where.Field <> "" Then
                     ' An empty Value becomes the literal '' for the comparison forms; the LIKE
                     ' forms use Value directly and give '%%'.
-                    Dim fname As String = "''"
+                    Dim compareValue As String = "''"
                     If where.Value <> "" Then
-                        fname = where.Value
+                        compareValue = where.Value
                     End If
                     Dim linetext As String = ""
 
@@ -290,13 +290,13 @@ Public Class FormQueryCreator
                             ' otherwise it is wrapped as "IN ( 1,2 )". With an empty value the
                             ' list is ( '' ).
                             If where.Value.Trim.StartsWith("(") Then
-                                linetext = " " & where.Comparator & " " & fname
+                                linetext = " " & where.Comparator & " " & compareValue
                             Else
-                                linetext = where.Comparator & " ( " & fname & " )"
+                                linetext = where.Comparator & " ( " & compareValue & " )"
                             End If
 
                         Else
-                            linetext = where.Comparator & " " & fname
+                            linetext = where.Comparator & " " & compareValue
                         End If
 
                     End If
@@ -494,14 +494,14 @@ Public Class FormQueryCreator
             LineShape.Parent = ShapeCan
             AddHandler LineShape.KeyUp, AddressOf RemoveRelationship
 
-            Dim Newjointbgrap As New TableJoinGraph(mfrm, jfrm, FromFieldIndex, ToFieldIndex, LineShape)
+            Dim newJoinGraph As New TableJoinGraph(mfrm, jfrm, FromFieldIndex, ToFieldIndex, LineShape)
             ' The Tag carries the graph so the Delete-key handler can find what to remove.
-            LineShape.Tag = Newjointbgrap
-            Newjointbgrap.MainTable = MainTable
-            Newjointbgrap.LeftTable = JoinTable
-            Newjointbgrap.FromField = MainField
-            Newjointbgrap.JoinField = JoinField
-            JoinGraphList.Add(Newjointbgrap)
+            LineShape.Tag = newJoinGraph
+            newJoinGraph.MainTable = MainTable
+            newJoinGraph.LeftTable = JoinTable
+            newJoinGraph.FromField = MainField
+            newJoinGraph.JoinField = JoinField
+            JoinGraphList.Add(newJoinGraph)
 
             UpdateLineDraw()
 
@@ -671,38 +671,38 @@ Public Class FormQueryCreator
     End Sub
 
     Function CheckFieldExit(ByVal fieldname As String) As Boolean
-        Dim feild As Boolean = False
+        Dim found As Boolean = False
         Try
 
             For Each sfield As QueryFieldExpression In Builder.Fields
                 If sfield.FieldName = fieldname Then
-                    feild = True
+                    found = True
                     Exit For
                 End If
             Next
         Catch ex As Exception
 
         End Try
-        Return feild
+        Return found
     End Function
 
     ''' <summary>
     ''' Compares without table prefixes, so "c.id" and "o.id" count as the same field.
     ''' </summary>
     Function CheckFieldExitFieldOnly(ByVal fieldname As String) As Boolean
-        Dim feild As Boolean = False
+        Dim found As Boolean = False
         Try
 
             For Each sfield As QueryFieldExpression In Builder.Fields
                 If CompareField(sfield.FieldName) = CompareField(fieldname) Then
-                    feild = True
+                    found = True
                     Exit For
                 End If
             Next
         Catch ex As Exception
 
         End Try
-        Return feild
+        Return found
     End Function
 
 

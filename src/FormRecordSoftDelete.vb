@@ -160,12 +160,12 @@ Public Class FormRecordSoftDelete
 
 
             'Apply the settings to the active table.
-            Dim pdite As DBTable = FormHome.ActiveTables.FirstOrDefault(Function(d) d.Name = tb.Name)
+            Dim liveTable As DBTable = FormHome.ActiveTables.FirstOrDefault(Function(d) d.Name = tb.Name)
             ' AllTables was cloned from FormHome.ActiveTables, so each table is found by its name.
-            pdite.EnbleSoftDelete = tb.EnbleSoftDelete
-            pdite.TimeStampDeletedFieldName = timestampfield
-            pdite.DeletedFieldName = deletedfieldname
-            pdite.DeletedFieldValue = deletedfieldvalue
+            liveTable.EnbleSoftDelete = tb.EnbleSoftDelete
+            liveTable.TimeStampDeletedFieldName = timestampfield
+            liveTable.DeletedFieldName = deletedfieldname
+            liveTable.DeletedFieldValue = deletedfieldvalue
 
 
         Next
@@ -180,33 +180,33 @@ Public Class FormRecordSoftDelete
                 ' The page type is lowercased before the compare, so "List" also matches.
                 For Each apg In tb.ActionPages.FindAll(Function(d) d.Type.ToLower = "list")
                     ' hide the soft delete fields on the page
-                    Dim latiume = apg.ListFields.FirstOrDefault(Function(d) d.FieldName = tb.TimeStampDeletedFieldName)
-                    If latiume IsNot Nothing Then latiume.Output = False
-                    Dim ladflag = apg.ListFields.FirstOrDefault(Function(d) d.FieldName = tb.DeletedFieldName)
-                    If ladflag IsNot Nothing Then ladflag.Output = False
+                    Dim deletedDateField = apg.ListFields.FirstOrDefault(Function(d) d.FieldName = tb.TimeStampDeletedFieldName)
+                    If deletedDateField IsNot Nothing Then deletedDateField.Output = False
+                    Dim deletedFlagField = apg.ListFields.FirstOrDefault(Function(d) d.FieldName = tb.DeletedFieldName)
+                    If deletedFlagField IsNot Nothing Then deletedFlagField.Output = False
                 Next
                 For Each apg In tb.ActionPages.FindAll(Function(d) d.Type.ToLower = "view")
                     ' hide the soft delete fields on the page
-                    Dim latiume = apg.ViewFields.FirstOrDefault(Function(d) d.FieldName = tb.TimeStampDeletedFieldName)
-                    If latiume IsNot Nothing Then latiume.Output = False
-                    Dim ladflag = apg.ViewFields.FirstOrDefault(Function(d) d.FieldName = tb.DeletedFieldName)
-                    If ladflag IsNot Nothing Then ladflag.Output = False
+                    Dim deletedDateField = apg.ViewFields.FirstOrDefault(Function(d) d.FieldName = tb.TimeStampDeletedFieldName)
+                    If deletedDateField IsNot Nothing Then deletedDateField.Output = False
+                    Dim deletedFlagField = apg.ViewFields.FirstOrDefault(Function(d) d.FieldName = tb.DeletedFieldName)
+                    If deletedFlagField IsNot Nothing Then deletedFlagField.Output = False
 
                 Next
                 ' Add pages hold the form fields for both the add and the edit page, so both flags
                 ' are cleared.
                 For Each apg In tb.ActionPages.FindAll(Function(d) d.Type.ToLower = "add")
                     ' hide the soft delete fields on the page
-                    Dim latiume = apg.FormFields.FirstOrDefault(Function(d) d.FieldName = tb.TimeStampDeletedFieldName)
-                    If latiume IsNot Nothing Then
-                        latiume.EditPage = False
-                        latiume.AddPage = False
+                    Dim deletedDateField = apg.FormFields.FirstOrDefault(Function(d) d.FieldName = tb.TimeStampDeletedFieldName)
+                    If deletedDateField IsNot Nothing Then
+                        deletedDateField.EditPage = False
+                        deletedDateField.AddPage = False
                     End If
 
-                    Dim ladflag = apg.FormFields.FirstOrDefault(Function(d) d.FieldName = tb.DeletedFieldName)
-                    If ladflag IsNot Nothing Then
-                        ladflag.EditPage = False
-                        ladflag.AddPage = False
+                    Dim deletedFlagField = apg.FormFields.FirstOrDefault(Function(d) d.FieldName = tb.DeletedFieldName)
+                    If deletedFlagField IsNot Nothing Then
+                        deletedFlagField.EditPage = False
+                        deletedFlagField.AddPage = False
                     End If
                 Next
 

@@ -45,10 +45,10 @@ Public Class JoinTableControl
 
     Private Sub txtjoin_SelectedIndexChanged(sender As Object, e As EventArgs) Handles txtjoin.SelectedIndexChanged
         If txtjoin.Text <> "" Then
-            Dim HA_JoinedTable As DBTable = FormHome.ActiveTables.FirstOrDefault(Function(h) h.Name = txtjoin.Text)
-            If HA_JoinedTable IsNot Nothing Then
+            Dim joinedTable As DBTable = FormHome.ActiveTables.FirstOrDefault(Function(h) h.Name = txtjoin.Text)
+            If joinedTable IsNot Nothing Then
                 txtrightfield.Items.Clear()
-                For Each field In HA_JoinedTable.Fields
+                For Each field In joinedTable.Fields
                     ' Entries read "table.field", e.g. "orders.id".
                     txtrightfield.Items.Add(txtjoin.Text & "." & field.FieldName)
                 Next
