@@ -214,18 +214,18 @@ Public Class FormJoinTableModel
         For Each jT As JoinTableModel In JoinList
             Dim JoinTable As DBTable = FormHome.ActiveTables.FirstOrDefault(Function(l) l.Name = jT.Table)
             For Each col In JoinTable.Fields
-                Dim FieldName As String = JoinTable.Name
+                Dim tableQualifier As String = JoinTable.Name
                 If Not jT.TableAlias = "" Then
-                    FieldName = jT.TableAlias
+                    tableQualifier = jT.TableAlias
                 End If
 
-                Dim HasListField As Boolean = FormHome.ActActionPage.ViewFields.Exists(Function(l) l.FieldName = FieldName + "_" + col.FieldName)
+                Dim HasListField As Boolean = FormHome.ActActionPage.ViewFields.Exists(Function(l) l.FieldName = tableQualifier + "_" + col.FieldName)
                 Dim ListFieldName As String = col.FieldName
                 If Not HasListField Then
-                    ListFieldName = FieldName + "_" + ListFieldName
+                    ListFieldName = tableQualifier + "_" + ListFieldName
 
                     Dim newViewField As New ActionViewField(ListFieldName, JoinTable, FormHome.ActActionPage, False, JoinTable.Name)
-                    newViewField.FieldExpression = FieldName + "." + col.FieldName
+                    newViewField.FieldExpression = tableQualifier + "." + col.FieldName
                     newViewField.FieldAlias = ListFieldName
                     FormHome.ActActionPage.ViewFields.Add(newViewField)
                 End If
@@ -243,7 +243,7 @@ Public Class FormJoinTableModel
     ''' table's first "view" page, if one exists.
     ''' </summary>
     Private Sub JoinActListPage()
-        Dim ViewField As ActionPage
+        Dim viewPage As ActionPage
         Dim FieldToRemove As New List(Of ActionListField)
         For Each field As ActionListField In FormHome.ActActionPage.ListFields
             If field.ParentJoinTableName <> "" Then
@@ -256,39 +256,39 @@ Public Class FormJoinTableModel
                 End If
             End If
         Next
-        ViewField = FormHome.ActTable.ActionPages.FirstOrDefault(Function(g) g.Type.ToLower = "view")
+        viewPage = FormHome.ActTable.ActionPages.FirstOrDefault(Function(g) g.Type.ToLower = "view")
         For Each field As ActionListField In FieldToRemove
             FormHome.ActActionPage.ListFields.Remove(field)
-            If Not ViewField Is Nothing Then
-                ViewField.ViewFields.RemoveAll(Function(d) d.FieldName = field.FieldName)
+            If Not viewPage Is Nothing Then
+                viewPage.ViewFields.RemoveAll(Function(d) d.FieldName = field.FieldName)
             End If
         Next
 
         For Each jT As JoinTableModel In JoinList
             Dim JoinTable As DBTable = FormHome.ActiveTables.FirstOrDefault(Function(l) l.Name = jT.Table)
             For Each col In JoinTable.Fields
-                Dim FieldName As String = JoinTable.Name
+                Dim tableQualifier As String = JoinTable.Name
                 If Not jT.TableAlias = "" Then
-                    FieldName = jT.TableAlias
+                    tableQualifier = jT.TableAlias
                 End If
 
-                Dim HasListField As Boolean = FormHome.ActActionPage.ListFields.Exists(Function(l) l.FieldName = FieldName + "_" + col.FieldName)
+                Dim HasListField As Boolean = FormHome.ActActionPage.ListFields.Exists(Function(l) l.FieldName = tableQualifier + "_" + col.FieldName)
                 Dim ListFieldName As String = col.FieldName
                 If Not HasListField Then
                     ' A joined column becomes "<alias or table>_<column>", with expression "<alias
                     ' or table>.<column>". For example, alias o2 and column id give o2_id and
                     ' o2.id.
-                    ListFieldName = FieldName + "_" + ListFieldName
+                    ListFieldName = tableQualifier + "_" + ListFieldName
 
                     Dim newListField As New ActionListField(ListFieldName, JoinTable, FormHome.ActActionPage, False, JoinTable.Name)
-                    newListField.FieldExpression = FieldName + "." + col.FieldName
+                    newListField.FieldExpression = tableQualifier + "." + col.FieldName
                     newListField.FieldAlias = ListFieldName
                     FormHome.ActActionPage.ListFields.Add(newListField)
 
-                    If Not ViewField Is Nothing Then
-                        Dim newViewField As New ActionViewField(ListFieldName, JoinTable, ViewField, False, JoinTable.Name)
-                        newViewField.FieldExpression = FieldName + "." + col.FieldName
-                        ViewField.ViewFields.Add(newViewField)
+                    If Not viewPage Is Nothing Then
+                        Dim newViewField As New ActionViewField(ListFieldName, JoinTable, viewPage, False, JoinTable.Name)
+                        newViewField.FieldExpression = tableQualifier + "." + col.FieldName
+                        viewPage.ViewFields.Add(newViewField)
                     End If
                 End If
             Next
@@ -296,10 +296,10 @@ Public Class FormJoinTableModel
 
         FormHome.ActActionFieldIndex = FormHome.ActActionPage.ListFields.Count - 1
         FormHome.SetActActionFieldsDataSource()
-        If Not ViewField Is Nothing Then
+        If Not viewPage Is Nothing Then
             ' The view page gets the same list instance, so later changes to one are seen by the
             ' other.
-            ViewField.ViewPageProperty.Join = JoinList
+            viewPage.ViewPageProperty.Join = JoinList
         End If
     End Sub
 
