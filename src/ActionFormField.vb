@@ -434,9 +434,7 @@ Public Class ActionFormField : Implements ICloneable
     ''' </summary>
     Public ReadOnly Property PrimaryKey As Boolean
         Get
-            Dim isprmkey As Boolean
-            isprmkey = If(FieldTable.PrimaryKey.ToLower = FieldName.ToLower, True, False)
-            Return isprmkey
+            Return FieldTable.PrimaryKey.ToLower = FieldName.ToLower
         End Get
     End Property
     Public Property CheckDuplicate As Boolean

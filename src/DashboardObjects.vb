@@ -106,8 +106,7 @@ Public Class RecordCountComponent
 
     Sub New(tablename As String, ftitle As String)
         ' The count is returned under the column alias num.
-        Dim sqlstr As New SqlQuery("SELECT COUNT(*) AS num FROM " & tablename, "")
-        Me.Sql = sqlstr.ToString
+        Me.Sql = New SqlQuery("SELECT COUNT(*) AS num FROM " & tablename, "").ToString
         ' Assigning through the Title property also derives Name, so the two stay in step from
         ' construction.
         Me.Title = ftitle

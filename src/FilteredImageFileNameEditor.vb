@@ -74,8 +74,8 @@ Public Class CheckedListBoxUITypeEditor
         With cbx
             For item As Int32 = 0 To .Items.Count - 1
                 Dim itemstring As String = .Items(item)
-                Dim itemchecked As String = .GetItemChecked(item)
-                newlist.Add(New ExportHiddenField(itemstring, CBool(itemchecked)))
+                Dim itemchecked As Boolean = .GetItemChecked(item)
+                newlist.Add(New ExportHiddenField(itemstring, itemchecked))
             Next
         End With
         Return newlist

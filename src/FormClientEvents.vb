@@ -24,6 +24,5 @@ Public Class FormClientEvents
     End Sub
 
     Private Sub TreeViewAllEvents_DoubleClick(sender As Object, e As EventArgs) Handles TreeViewAllEvents.DoubleClick
-        Dim selectedNode = TreeViewAllEvents.SelectedNode
     End Sub
 End Class

@@ -84,7 +84,6 @@ Public Class FormEditOrderByFields
 
     End Sub
     Private Sub WhereGridView_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles OrderByGridView.EditingControlShowing
-        Dim gridView As DataGridView = CType(sender, DataGridView)
         Dim cb As ComboBox = CType(e.Control, ComboBox)
 
         If cb IsNot Nothing Then
@@ -95,7 +94,7 @@ Public Class FormEditOrderByFields
     End Sub
     Private Sub WhereGridView_Validating(ByVal sender As Object, ByVal e As DataGridViewCellValidatingEventArgs) Handles OrderByGridView.CellValidating
         Dim gridView As DataGridView = CType(sender, DataGridView)
-        Dim cb As DataGridViewComboBoxEditingControl = CType(DirectCast(sender, DataGridView).EditingControl, DataGridViewComboBoxEditingControl)
+        Dim cb As DataGridViewComboBoxEditingControl = CType(gridView.EditingControl, DataGridViewComboBoxEditingControl)
         If cb IsNot Nothing Then
 
             Dim grid As DataGridView = cb.EditingControlDataGridView

@@ -93,7 +93,6 @@ Partial Public Class FormHome
 
         If LoginRegistrationConfig.isConfigured Then controllertype = "SecureController"
 
-        Dim AccountControllerCode = ""
         Dim passwordmanagercontroller = ""
         Dim indexclasscode = ""
         Dim accountclasscode = ""
@@ -178,8 +177,7 @@ Partial Public Class FormHome
 
             Dim AccountViewPage = logintable?.ActionPages.FirstOrDefault(Function(f) f.Name.ToLower = "accountview")
             If AccountViewPage IsNot Nothing Then
-                Dim vremove = AccountViewPage.ControllerCode
-                accountclasscode = ReplacePseudoCode(accountclasscode, "viewaccountfunction", vremove, False, False)
+                accountclasscode = ReplacePseudoCode(accountclasscode, "viewaccountfunction", AccountViewPage.ControllerCode, False, False)
             End If
 
             Dim codeauth As String = CodeActions("login_auth_method_statement")

@@ -364,8 +364,8 @@ Partial Public Class FormHome
                 If rx.IsMatch(SqlText) Then
 
 
-                    Dim querytext As String = rx.Matches(SqlText)(0).Groups(1).Value.ToString()
-                    Dim Params As String = rx.Matches(SqlText)(0).Groups(3).Value.ToString()
+                    Dim querytext As String = rx.Matches(SqlText)(0).Groups(1).Value
+                    Dim Params As String = rx.Matches(SqlText)(0).Groups(3).Value
                     Return New SqlQuery(querytext, Params)
                 Else
                     Return New SqlQuery(SqlText, "")
@@ -386,7 +386,6 @@ Partial Public Class FormHome
     Public Sub AddComponentModelCountFunction(ByRef recount As RecordCountComponent)
         Dim fname As String = recount.Name
         Dim sqltext As String = recount.Sql
-        Dim params As String = recount.Sql
 
         If Me.ComponentModelFunctionsList.Exists(Function(m) m.Key = fname And m.Value = sqltext) Then
             recount.Name = fname

@@ -393,9 +393,7 @@ Partial Public Class FormHome
     ''' </summary>
     Public Function GetPageViewCode() As String
         If PageViewEditorBrowser.Document Is Nothing Then Return ActActionPage.CustomViewCode
-        Dim res = PageViewEditorBrowser.Document.InvokeScript("getText")
-
-        Return res
+        Return PageViewEditorBrowser.Document.InvokeScript("getText")
     End Function
 
     Private Sub CheckAppActivated()

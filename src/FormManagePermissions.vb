@@ -204,7 +204,6 @@ Public Class FormManagePermissions
 
             Dim RoleTbls = FormHome.LoginRegistrationConfig.RolePermTables
             Dim DBRoleTable As String = RoleTbls.RoleTable
-            Dim DBRolePermissionTable As String = RoleTbls.RolePermissionTable
 
             Dim strRolesIDS As String = String.Join(",", FormHome.ProjectUsersRoles.Select(Function(d) "'" & Replace(d.RoleID, "'", "''") & "'").ToList())
 
@@ -217,8 +216,7 @@ Public Class FormManagePermissions
                 For Each v In FormHome.ProjectUsersRoles
                     If DBRoles.Contains(v.RoleID) = False Then
                         Dim roleNameValue As String = Replace(v.RoleID, "'", "''")
-                        Dim adsSQl = $"INSERT INTO {RoleTbls.RoleTable} ({RoleTbls.RoleName}) VALUES ('{roleNameValue}');"
-                        addNewRoleSqlQ &= adsSQl
+                        addNewRoleSqlQ &= $"INSERT INTO {RoleTbls.RoleTable} ({RoleTbls.RoleName}) VALUES ('{roleNameValue}');"
                     End If
                 Next
             End If

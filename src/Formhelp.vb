@@ -11,7 +11,6 @@ Public Class Formhelp
     End Sub
     Private Sub Formhelp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The help page is reloaded from the sample-code folder on every load.
-        Dim c As String = IO.Path.Combine(FormHome.SystemSampleCodesDirectory, "samplehtml", "functiondescription.html")
-        WebBrowser1.Navigate(c)
+        WebBrowser1.Navigate(IO.Path.Combine(FormHome.SystemSampleCodesDirectory, "samplehtml", "functiondescription.html"))
     End Sub
 End Class

@@ -256,8 +256,8 @@ Public Class PageComponent
             Link = msubpage.ToLower().Trim()
 
             Dim parts As String() = Link.Split("/"c)
-            TableName = CStr(parts.GetValue(0))
-            PageName = CStr(parts.GetValue(1))
+            TableName = parts(0)
+            PageName = parts(1)
 
             ' The table must exist among the active tables, or the chained ActionPages call
             ' throws. A missing page name only leaves ActPage Nothing, which then makes the

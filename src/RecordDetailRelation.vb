@@ -79,7 +79,7 @@ Public Class RecordDetailRelation
             If RecordDisplayText.StartsWith("[") Then
                 ' With DetailTable "orders", "[orders_total]" becomes "total", which is then
                 ' looked up among that table's fields.
-                Dim cleanprefix = RecordDisplayText.Replace("[" & DetailTable & "_", "").Trim(CChar("]"))
+                Dim cleanprefix = RecordDisplayText.Replace("[" & DetailTable & "_", "").Trim("]"c)
                 Dim tb = (From d In FormHome.ActiveTables Where d.Name = DetailTable).FirstOrDefault
                 If tb.Fields.Exists(Function(d) d.FieldName = cleanprefix) Then
                     Return True

@@ -44,8 +44,7 @@ Imports System.Runtime.Serialization.Formatters.Binary
         ' Letters give the type and the first digit run gives the size. For example,
         ' "varchar(100)" gives VARCHAR with size "100", and "decimal(10,2)" gives DECIMAL with
         ' size "10,2".
-        Dim ftype As String = Regex.Replace(_datatype, "[^a-zA-Z]", "").Trim.ToUpper
-        _fieldtype = ftype
+        _fieldtype = Regex.Replace(_datatype, "[^a-zA-Z]", "").Trim.ToUpper
         If Regex.IsMatch(_datatype, "\d+") = True Then
             _size = Regex.Match(_datatype, "\d+(,\d+)?").Value
         End If
