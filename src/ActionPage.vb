@@ -254,7 +254,7 @@ Public Class ActionPage
             maincolumns.ColumnWidth = "col-md-7"
         End If
         maincolumns.Components.Add(maincomponent)
-        ' This relies on the main section having just been added at 226, so Last is the main
+        ' This relies on the main section having just been added above, so Last is the main
         ' section and not the header; adding another section in between would put the main column
         ' in the wrong place.
         ViewComponents.Last.Components.Add(maincolumns)

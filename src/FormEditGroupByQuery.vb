@@ -18,7 +18,7 @@ Public Class FormEditGroupByQuery
                 If fld.Trim <> "" Then
                     groupby.Add(New GroupByStatement(fld.Trim))
                     ' Existing fields go into the list first, so fields not in the current table
-                    ' still match a combo item. The loop at 211 skips any name already listed.
+                    ' still match a combo item. The loop below skips any name already listed.
                     ColumnList.Add(fld.Trim)
                 End If
             Next

@@ -134,7 +134,7 @@ Partial Public Class FormHome
                 End If
             End If
             ' This lookup runs even when registration is off, so RegisterActionPage must exist
-            ' whenever login is configured. With no matching field, the default hashing at 161 is
+            ' whenever login is configured. With no matching field, the default hashing below is
             ' used.
             Dim passwordfield = LoginRegistrationConfig.RegisterActionPage.FormFields.FirstOrDefault(Function(d) d.FieldName = LoginRegistrationConfig.PasswordField)
             If passwordfield IsNot Nothing Then
@@ -181,8 +181,8 @@ Partial Public Class FormHome
             End If
 
             Dim codeauth As String = CodeActions("login_auth_method_statement")
-            ' The email-only swap edits codeauth before it is inserted at 206. Done later, the
-            ' usernamefield replacement at 208 would fill that slot with the username field
+            ' The email-only swap edits codeauth before it is inserted into authmethodstatement. Done later, the
+            ' usernamefield replacement would fill that slot with the username field
             ' instead.
             If LoginRegistrationConfig.AuthMethod = "Username Or Email" And LoginRegistrationConfig.EmailField <> "" Then
                 codeauth = CodeActions("login_auth_method_statement2")
@@ -206,7 +206,7 @@ Partial Public Class FormHome
             End If
 
             ' The auth statement is inserted before the field placeholders below are filled, so
-            ' placeholders inside it are replaced too. Moving this after 213 would leave them
+            ' placeholders inside it are replaced too. Moving it after those replacements would leave them
             ' unfilled.
             indexclasscode = ReplacePseudoCode(indexclasscode, "authmethodstatement", codeauth, False, False)
             indexclasscode = ReplacePseudoCode(indexclasscode, "emailfield", LoginRegistrationConfig.EmailField, False, False)
@@ -294,13 +294,13 @@ Partial Public Class FormHome
 
             accountclasscode = ReplacePseudoCode(accountclasscode, "controllertype", controllertype, False, False)
             ' This fills useridfield with the login table's primary key. Index and account code
-            ' already had useridfield set from UserIDField at 213 and 247, so here only the
+            ' already had useridfield set from UserIDField above, so here only the
             ' password manager code gets the primary key.
             ReplaceAllLoginParamenter(accountclasscode)
             ReplaceAllLoginParamenter(indexclasscode)
             ReplaceAllLoginParamenter(passwordmanagercontroller)
-            ' Index code is not stripped here. Its leftover placeholders are removed at 344, after
-            ' the language function is inserted at 305.
+            ' Index code is not stripped here. Its leftover placeholders are removed after SharedController is written, once
+            ' the language function is inserted.
             accountclasscode = regReplacePseudoCode.Replace(accountclasscode, "")
             passwordmanagercontroller = regReplacePseudoCode.Replace(passwordmanagercontroller, "")
             accountclasscode = ReplacePagePseudoHTMLLanguage(accountclasscode, False, True)
@@ -339,8 +339,8 @@ Partial Public Class FormHome
             'set other dashboard
             Dim allinclude = ""
             For Each dcp In DashboardPages
-                ' The home page is skipped in the loop; its closing include is appended last at
-                ' 323. Page names are lowercased.
+                ' The home page is skipped in the loop; its closing include is appended last, after
+                ' the loop. Page names are lowercased.
                 If dcp.Name.ToLower <> "home" Then
                     Dim dinc As String = CodeActions("dashboardincludeviewstatementsmultiple")
                     dinc = ReplacePseudoCode(dinc, "pagename", dcp.Name.ToLower, False, False)

@@ -175,7 +175,7 @@ Partial Public Class FormHome
 
                         pagecontent = ReplacePseudoCode(pagecontent, "content", contenthtml)
                         ' Double quotes in the icon markup become single quotes in the panel. The
-                        ' nav at 190 uses the icon as given.
+                        ' tab nav below uses the icon as given.
                         pagecontent = ReplacePseudoCode(pagecontent, "icon", page.ButtonIcon.Replace("""", "'") & " ")
 
                         pagecontent = ReplacePseudoCode(pagecontent, "stepnextbutton", page.NextButtonText)

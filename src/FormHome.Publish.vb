@@ -168,7 +168,7 @@ Partial Public Class FormHome
 
                 Dim dateplugininitjs As String = CodeViews("datepickerplugininit_js")
                 ' Compared case-insensitively. For English, no locale script is added and
-                ' localenprop is left for the blanking pass at 245.
+                ' localenprop is left for the blanking pass on CustomJsHelperCode further down.
                 If SystemConfig.DefaultLanguage.ToLower <> "english" Then
                     Dim datepluginlocalejs As String = CodeViews("datepluginlocalejs")
                     datepluginlocalejs = ReplacePseudoCode(datepluginlocalejs, "datepluginlocale", SystemConfig.DefaultLanguage.ToLower, False, False)
@@ -265,7 +265,7 @@ Partial Public Class FormHome
 
 
         ' For example, template name "Dark" gives bootstrap-theme-dark.css. The same name is used
-        ' in the CSS includes and in the copy at 277.
+        ' in the CSS includes and in the theme file copy below.
         Dim customCssFileName = "bootstrap-theme-" & SystemConfig.TemplateInfo.Name.ToLower & ".css"
 
         ' Not wrapped in Try like the copies are. A missing _cssincludes.txt ends PublishProject
