@@ -1218,15 +1218,7 @@ Public Class FormQueryCreator
                     End If
                 Next
                 If Val = "" Then
-                    ' The rows sorted after the removed one move up one place.
-                    Dim removedPos As Integer
-                    If Integer.TryParse(FldObj.OrderPosition, removedPos) Then
-                        For Each fld As QueryFieldExpression In Builder.Fields
-                            Dim p As Integer
-                            If fld IsNot FldObj AndAlso Integer.TryParse(fld.OrderPosition, p) AndAlso p > removedPos Then fld.OrderPosition = CStr(p - 1)
-                        Next
-                    End If
-                    FldObj.OrderPosition = ""
+                    FldObj.ClearOrderPosition(Builder.Fields)
 
                 ElseIf FldObj.OrderPosition = "" Then
 

@@ -91,16 +91,7 @@ Public Class FormQueryWizard
                     End If
                 Next
                 If columnString = "" Then
-                    Dim removedPos As Integer
-                    If Integer.TryParse(SelectedField.OrderPosition, removedPos) Then
-                        For Each r In SelectedFields
-                            Dim p As Integer
-                            If r IsNot SelectedField AndAlso Integer.TryParse(r.OrderPosition, p) AndAlso p > removedPos Then
-                                r.OrderPosition = p - 1
-                            End If
-                        Next
-                    End If
-                    SelectedField.OrderPosition = ""
+                    SelectedField.ClearOrderPosition(SelectedFields)
                 ElseIf SelectedField.OrderPosition = "" Then
                     ' A field that newly gets a sort direction takes the count of sorted fields as
                     ' its position.

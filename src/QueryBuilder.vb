@@ -111,6 +111,20 @@ End Class
 <Serializable>
 Public Class QueryFieldExpression
     Dim m_aggre As String = ""
+
+    ''' <summary>
+    ''' Takes this field out of the sort order: the fields sorted after it move up one place.
+    ''' </summary>
+    Public Sub ClearOrderPosition(fields As IEnumerable(Of QueryFieldExpression))
+        Dim removedPos As Integer
+        If Integer.TryParse(OrderPosition, removedPos) Then
+            For Each fld As QueryFieldExpression In fields
+                Dim p As Integer
+                If fld IsNot Me AndAlso Integer.TryParse(fld.OrderPosition, p) AndAlso p > removedPos Then fld.OrderPosition = CStr(p - 1)
+            Next
+        End If
+        OrderPosition = ""
+    End Sub
     Public Property Output As Boolean = True
 
     Public Property FieldName As String = ""
