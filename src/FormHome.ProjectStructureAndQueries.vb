@@ -219,7 +219,7 @@ Partial Public Class FormHome
             End If
 
             Using fs As New IO.FileStream(filepath, IO.FileMode.Open)
-                Dim formatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                Dim formatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = New ProjectFileBinder}
                 Me.ProjectObject = CType(formatter.Deserialize(fs), ProjectObjects)
                 fs.Close()
 

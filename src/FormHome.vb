@@ -263,7 +263,7 @@ Partial Public Class FormHome
 
             Using ss As FileStream = New FileStream(AppSettingPath, FileMode.Open)
 
-                Dim formatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+                Dim formatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter() With {.Binder = New ProjectFileBinder}
                 appSettingHolder = CType(formatter.Deserialize(ss), SystemDefaultSettings)
                 AppSettings = appSettingHolder
                 ss.Close()
