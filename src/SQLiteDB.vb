@@ -1,4 +1,5 @@
 Imports System.Data.SQLite
+Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' SQLite implementation of iDB. Connect opens one shared connection, used by the reader methods.
@@ -70,8 +71,29 @@ Public Class SqliteDB
         Return New SQLiteCommand(sql, DBConnection).ExecuteNonQuery
     End Function
 
+    ''' <summary>
+    ''' SQLite's ALTER TABLE has no MODIFY, so the table is rebuilt as the database sync does it:
+    ''' renamed to old_, created again from its stored CREATE statement with the column's definition
+    ''' replaced by FieldType, filled from old_ and old_ dropped; then its indexes and triggers,
+    ''' dropped with old_, are created again. legacy_alter_table keeps the rename from pointing other tables' foreign keys
+    ''' at old_.
+    ''' </summary>
     Public Function ModifyColumn(TableName As String, Fieldname As String, FieldType As String) As Object Implements iDB.ModifyColumn
-        Dim sql As String = "ALTER TABLE `" & TableName & "` MODIFY `" & Fieldname & "` " & FieldType & ";"
+        Dim SchemaCommand As New SQLiteCommand("SELECT sql FROM sqlite_master WHERE tbl_name = @name AND sql IS NOT NULL ORDER BY type <> 'table'", DBConnection)
+        SchemaCommand.Parameters.AddWithValue("@name", TableName)
+        Dim Statements As New List(Of String)
+        Using R As SQLiteDataReader = SchemaCommand.ExecuteReader
+            While R.Read
+                Statements.Add(R("sql").ToString)
+            End While
+        End Using
+        ' The column's definition runs from its name to the next comma or closing bracket outside
+        ' brackets, e.g. "password VARCHAR(50) NOT NULL".
+        Dim ColumnDefinition As New Regex("(?<=[(,]\s*)[`""\[]?" & Regex.Escape(Fieldname) & "[`""\]]?(?=[\s,)])([^,()]|\([^()]*\))*", RegexOptions.IgnoreCase)
+        Statements(0) = ColumnDefinition.Replace(Statements(0), "`" & Fieldname.Replace("$", "$$") & "` " & FieldType.Replace("$", "$$"), 1)
+        Dim sql As String = "PRAGMA foreign_keys=off;PRAGMA legacy_alter_table=on;BEGIN TRANSACTION;ALTER TABLE `" & TableName & "` RENAME TO `old_" & TableName & "`;" &
+            Statements(0) & ";INSERT INTO `" & TableName & "` SELECT * FROM `old_" & TableName & "`;DROP TABLE `old_" & TableName & "`;" &
+            String.Join(";", Statements.Skip(1)) & ";COMMIT;PRAGMA legacy_alter_table=off;PRAGMA foreign_keys=on;"
         Return New SQLiteCommand(sql, DBConnection).ExecuteNonQuery
     End Function
 

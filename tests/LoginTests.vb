@@ -64,6 +64,7 @@ Public Class LoginTests
             Assert.Equal(1, count(If(engine = "sqlite", "SELECT COUNT(*) FROM pragma_table_info('users') WHERE name = '" & column & "'", "SELECT COUNT(*) " & columns & "'" & column & "'")))
         Next
         If engine <> "sqlite" Then Assert.Equal(255, count("SELECT character_maximum_length " & columns & "'password'")) ' SQLite has no column sizes
+        If engine = "sqlite" Then Assert.Equal(1, count("SELECT COUNT(*) FROM pragma_table_info('users') WHERE name = 'password' AND type = 'VARCHAR(255)'")) ' but keeps the declared type
         ' Photo and role are left to the administrator: not required on the register page.
         Dim register = home.ActiveTables.First(Function(t) t.Name = "users").ActionPages.First(Function(p) p.Name = "UserRegister")
         register.FormFields.Where(Function(f) f.FieldName = "photo" OrElse f.FieldName = "role").ToList().ForEach(Sub(f) f.Required = False)
