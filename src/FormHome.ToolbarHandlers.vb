@@ -513,7 +513,7 @@ Partial Class FormHome
                 If ActActionPage.isSubViewPage Then
                     actionfields = ActActionPage.FormFields
                     For Each fd As ActionFormField In actionfields
-                        fd.EditPage = False
+                        If ActActionPage.Type = "add" Then fd.AddPage = False Else fd.EditPage = False
 
                     Next
                 ElseIf ActActionPage.Type = "edit" Then

@@ -63,11 +63,24 @@ Public Class PageSettingTests
                                       End Sub)
         home.ButtonCreateActionPage.PerformClick()
         Assert.Contains("Please Enter The New Page Name", Messages)
+        ' A new add page whose fields are all taken off with Select All, clicked twice.
+        OnShown(Of FormAddActionPage)(Sub(f)
+                                          f.TextBoxPageName.Text = "quick"
+                                          f.ComboBoxPageType.SelectedItem = "add"
+                                          f.ButtonOK.PerformClick()
+                                      End Sub)
+        home.ButtonCreateActionPage.PerformClick()
+        home.DataGridViewActionPages.Rows(home.ActTable.ActionPages.FindIndex(Function(p) p.Name = "quick")).Selected = True
+        Dim toggle = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        toggle.Invoke(home.CheckBoxToggleActionFields, {EventArgs.Empty})
+        toggle.Invoke(home.CheckBoxToggleActionFields, {EventArgs.Empty})
+        Assert.DoesNotContain(home.ActActionPage.FormFields, Function(f) f.AddPage)
         PublishTests.Publish(home)
         PublishTests.Visit("http://localhost:" & port & "/", port,
             Sub(v)
                 Assert.Matches("<input id=""ctrl-email""[^>]*type=""email""", v.GetPage("customers/add"))
                 Assert.Matches("<select id=""ctrl-status""[\s\S]*<option value=""pending""[\s\S]*<option value=""paid""[\s\S]*</select>", v.GetPage("orders/add"))
+                Assert.DoesNotContain("ctrl-status", v.GetPage("orders/quick"))
             End Sub)
     End Sub
 
