@@ -578,11 +578,14 @@ Partial Public Class FormHome
     End Sub
 
     ''' <summary>
-    ''' The completion dialog appears only after a full publish. Collected logs are written once
-    ''' here, and the progress bar is reset for the next run.
+    ''' The completion dialog appears only after a full publish that ran to its end; a publish that
+    ''' stopped on an error shows the error instead. Collected logs are written once here, and the
+    ''' progress bar is reset for the next run.
     ''' </summary>
     Private Sub BackgroundWorkerPublish_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorkerPublish.RunWorkerCompleted
-        If Not PreviewProject Then
+        If e.Error IsNot Nothing Then
+            MsgBox("The project could not be published completely." & vbCrLf & vbCrLf & e.Error.Message, MsgBoxStyle.Critical, "Project Publish")
+        ElseIf Not PreviewProject Then
             FormPublishCompleted.Show()
         End If
         If PublishLogs <> "" Then
@@ -590,9 +593,9 @@ Partial Public Class FormHome
         End If
 
 
-        PublishedFirstCompleted = True
+        If e.Error Is Nothing Then PublishedFirstCompleted = True
         PublishCurrentFilePath.Text = ""
-        FlashFooterMsg("Project Publish Completed")
+        FlashFooterMsg(If(e.Error Is Nothing, "Project Publish Completed", "Project Publish Failed"))
 
         ToolStripProgressBar1.Value = 0
     End Sub

@@ -206,6 +206,17 @@ Public Class PublishTests
     End Sub
 
     <Fact>
+    Public Sub PublishStoppedByAnErrorIsNotShownAsCompleted()
+        ' A site address typed without its http:// can't be read where the PHP server is started, near the end.
+        CreateMySqlShop("shop_badaddr")
+        Dim home = StartHome()
+        ProjectJobTests.NewProject(home, "mysql", "127.0.0.1", "3306", "shop_badaddr", NewFolder("shop_badaddr"), "", "127.0.0.1:" & FreePort() & "/")
+        Publish(home)
+        Assert.Contains(Messages, Function(m) m.StartsWith("The project could not be published completely."))
+        Assert.Equal("Project Publish Failed", home.ProjectMsgStatus.Text)
+    End Sub
+
+    <Fact>
     Public Sub HandEditedViewCodeIsPublished()
         Dim folder As String = ""
         Dim port = FreePort()
