@@ -134,7 +134,7 @@ Partial Class FormHome
         'Add Forms Page to Data Form Collection
         Try
             If PageName <> "" Then
-                If ActTable.ActionPages.FindAll(Function(t) t.Name = PageName).Count > 0 Then
+                If ActTable.ActionPages.FindAll(Function(t) t.Name = AppFunc.SanitizeStringVariable(PageName, "_")).Count > 0 Then
                     MsgBox("A Page With the Name " & PageName & " Already Exit")
                     Exit Sub
                 End If
@@ -169,9 +169,9 @@ Partial Class FormHome
 
                 'Add Action Permission to Roles
                 For Each role In ProjectUsersRoles
-                    ' Each existing role gets a permission entry for the new page. The page name
-                    ' is passed as typed, not sanitised.
-                    Dim newpageperm As New TablePermissions(ActTable.Name, PageName, True)
+                    ' Each existing role gets a permission entry for the new page, under its
+                    ' sanitised name as the page itself.
+                    Dim newpageperm As New TablePermissions(ActTable.Name, ac.Name, True)
                     role.Permissions.Add(newpageperm)
                 Next
 

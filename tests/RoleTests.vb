@@ -57,6 +57,15 @@ Public Class RoleTests
             End Sub)
         home.ToolStripButton9.PerformClick()
         Assert.Equal({"Administrator", "User"}, home.ProjectUsersRoles.Select(Function(r) r.RoleID))
+        If mode = "static" Then ' a page added now, named "top orders" twice, is made once and granted as it is published
+            home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "orders")
+            home.DataGridViewActionPages.Rows(home.ActTable.ActionPages.FindIndex(Function(p) p.Type.ToLower = "list")).Selected = True
+            For i = 1 To 2
+                AnswerInput("top orders")
+                home.ButtonDuplicateActionPage.PerformClick()
+            Next
+            Assert.Single(home.ActTable.ActionPages, Function(p) p.Name = "top_orders")
+        End If
         Assert.False(home.ProjectUsersRoles(1).Permissions.First(Function(p) p.PageName = "orders" AndAlso p.PageAction = "Delete").Permision)
         If mode = "dynamic" Then
             Assert.Equal(2, count("SELECT COUNT(*) FROM roles WHERE role_name IN ('Administrator', 'User')"))
@@ -83,6 +92,7 @@ Public Class RoleTests
             Sub(v)
                 LogIn(v, "bob")
                 Assert.Contains("data-rec-id=""1""", v.GetPage("masterdetail/index/customers/orders/1"))
+                If mode = "static" Then Assert.Contains("data-rec-id=""1""", v.GetPage("orders/top_orders"))
                 Assert.Contains(">User</option>", v.GetPage("users/add")) ' the role field, a select of the roles
                 Assert.Contains("not allowed", Assert.ThrowsAny(Of Exception)(Function() v.GetPage("orders/delete/1")).Message)
                 Assert.Equal(1, count("SELECT COUNT(*) FROM orders"))
