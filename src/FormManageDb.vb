@@ -174,8 +174,9 @@ Public Class FormManageDb
                     End If
                 End If
                 If processOK Then
-                    ' Pending field renames are matched on field name only, not on table.
-                    FormHome.Renamefieldlist.RemoveAll(Function(g) g.FieldName = field.FieldName)
+                    ' Only the dropped field's own pending renames go; a field of the same name in
+                    ' another table keeps its rename.
+                    FormHome.Renamefieldlist.RemoveAll(Function(g) g Is field)
                     Acttable.Fields.Remove(field)
                     UpdateActiveFieldsDatagridView()
                 End If

@@ -76,12 +76,17 @@ Public Class DatabaseToolTests
         Assert.Contains("phone", home.ActiveTables.First(Function(t) t.Name = "customers").Fields.Select(Function(x) x.FieldName))
 
         ' Rename phone to mobile and drop email (customers, the first table, opens selected), keeping its row.
-        Dim row = "INSERT INTO customers(name, email) VALUES ('Ada', 'ada@example.com')"
-        If engine = "mysql" Then RunMySql(database, row) Else RunSqlite(file, row)
+        ' Before the drop, products.name is renamed to email, the name of the dropped field; it keeps its row too.
+        For Each row In {"INSERT INTO customers(name, email) VALUES ('Ada', 'ada@example.com')", "INSERT INTO products(name) VALUES ('Tea')"}
+            If engine = "mysql" Then RunMySql(database, row) Else RunSqlite(file, row)
+        Next
         OnShown(Of FormManageDb)(
             Sub(f)
                 Assert.Equal("customers", f.Acttable.Name)
                 Assert.True(f.DBnameTextbox.TextBox.Width >= 200) ' the table name box can be read
+                ClickNode(f.TreeViewComponents.Nodes("Tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "products"))
+                f.Acttable.Fields.First(Function(x) x.FieldName = "name").FieldName = "email"
+                ClickNode(f.TreeViewComponents.Nodes("Tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "customers"))
                 f.Acttable.Fields.First(Function(x) x.FieldName = "phone").FieldName = "mobile"
                 f.Acttable.Fields.First(Function(x) x.FieldName = "name").FieldType = "TEXT"
                 Dim email = f.Acttable.Fields.FindIndex(Function(x) x.FieldName = "email")
@@ -99,6 +104,7 @@ Public Class DatabaseToolTests
         Assert.DoesNotContain("email", cols)
         Assert.Equal("text", ColumnTypes(engine, database, file, "customers")("name"))
         Assert.Equal(1, CountRows(engine, database, file, "SELECT COUNT(*) FROM customers WHERE name = 'Ada' AND mobile IS NULL"))
+        Assert.Equal(1, CountRows(engine, database, file, "SELECT COUNT(*) FROM products WHERE email = 'Tea'"))
 
         ' A default given to amount keeps its two decimals, and syncing it again raises no size warning.
         OnShown(Of FormManageDb)(
